@@ -1,0 +1,710 @@
+Partial Friend Class Form3
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Label1 As System.Windows.Forms.Label
+
+    '*****  IV-1-④-２ 図4-21  FY　FZ 計算                    *****
+    Sub FUNC_FY_FZ(ByRef N As Short, ByRef X As Double, ByRef D As Double(), ByRef B As Double(,,), ByRef E As Double(,),
+                   ByRef AN As Double(,), ByRef AZ As Double, ByRef KZ As Double, ByRef AX As Double(), ByRef KX As Double(),
+                    ByRef FYR As Double, ByRef FYI As Double, ByRef ABSFY As Double, ByRef SHFY As Double,
+                    ByRef FZR As Double, ByRef FZI As Double, ByRef ABSFZ As Double, ByRef SHFZ As Double,
+                    ByRef EXHR As Double, ByRef EXHI As Double, ByRef EXH As Double, ByRef SHEXH As Double,
+                    ByRef PHOTON As Double, ByRef MODENAME As String)
+        Dim LI As Double, I As Short, FYR1 As Double, FYI1 As Double, FYR2 As Double, FYI2 As Double
+        Dim C As Double = 2.99792458E+8  '   光の速度
+        Dim MYU0 As Double = 1.256637061435916E-06
+        Dim YRk As Double
+        Dim FYRt As Double
+
+        I = 1 : LI = 0
+
+        '    2.2.1  FY の領域判定
+
+        If X >= 0 Then
+
+            Do
+
+                I = I + 1
+
+                ' Here LI = D(2)+…+D(N-1), the start of layer N, and D(N) is never added.
+                If I >= N Then GoTo L01 '   3. へ
+
+                LI = LI + D(I)
+
+            Loop While X > LI
+
+
+            ' LI is moved back to the left interface of layer I, so X - LI is the depth into
+            ' that layer.
+            LI = LI - D(I)
+
+            GoTo L02
+        End If
+
+        ' Only X < 0 reaches here, so I = 1. Past an exponent of 300 the fields are set to 0.
+        ' The jump to L04 leaves ABSFY, SHFY, PHOTON, EXH and the other outputs at the values
+        ' the caller passed in.
+        If Math.Abs(AX(1) * X) > 300 Then
+            FYR = 0
+            FYI = 0
+            FZR = 0
+            FZI = 0
+            GoTo L04
+
+        Else
+
+            FYR = FNX(B(I, 1, 0), B(I, 1, 1), Math.Exp(AX(I) * X) * Math.Cos(KX(I) * X), Math.Exp(AX(I) * X) * Math.Sin(KX(I) * X))
+            FYI = FNY(B(I, 1, 0), B(I, 1, 1), Math.Exp(AX(I) * X) * Math.Cos(KX(I) * X), Math.Exp(AX(I) * X) * Math.Sin(KX(I) * X))
+
+            YRk = FNF3X(-KZ, AZ, E(I, 0), E(I, 1), FYR, FYI)
+            FYRt = FNF3Y(-KZ, AZ, E(I, 0), E(I, 1), FYR, FYI)
+
+            FZR = FNF3X(E(I, 0), E(I, 1), -KX(I), AX(I), FYR, FYI)
+            FZI = FNF3Y(E(I, 0), E(I, 1), -KX(I), AX(I), FYR, FYI)
+        End If
+
+        GoTo L03
+L01:
+        ' In layer N the field is built with exp(-AX(N)·(X - LI)), measured from the last
+        ' interface.
+        If Math.Abs(AX(I) * (X - LI)) > 300 Then
+            FYR = 0
+            FYI = 0
+            FZR = 0
+            FZI = 0
+            GoTo L04
+
+        Else
+
+            FYR = FNX(B(I, 1, 0), B(I, 1, 1), Math.Exp(-AX(I) * (X - LI)) * Math.Cos(-KX(I) * (X - LI)), Math.Exp(-AX(I) * (X - LI)) * Math.Sin(-KX(I) * (X - LI)))
+            FYI = FNY(B(I, 1, 0), B(I, 1, 1), Math.Exp(-AX(I) * (X - LI)) * Math.Cos(-KX(I) * (X - LI)), Math.Exp(-AX(I) * (X - LI)) * Math.Sin(-KX(I) * (X - LI)))
+            YRk = FNF3X(-KZ, AZ, E(I, 0), E(I, 1), FYR, FYI)
+            FYRt = FNF3Y(-KZ, AZ, E(I, 0), E(I, 1), FYR, FYI)
+            FZR = FNF3X(E(I, 0), E(I, 1), KX(I), -AX(I), FYR, FYI)
+            FZI = FNF3Y(E(I, 0), E(I, 1), KX(I), -AX(I), FYR, FYI)
+
+        End If
+        GoTo L03
+L02:
+        ' Inside a layer the field is the sum of a term using B(I,1,…) with exp(-AX·(X - LI))
+        ' and a term using B(I,2,…) with exp(+AX·(X - LI)).
+        FYR1 = FNX(B(I, 1, 0), B(I, 1, 1), Math.Exp(-AX(I) * (X - LI)) * Math.Cos(-KX(I) * (X - LI)), Math.Exp(-AX(I) * (X - LI)) * Math.Sin(-KX(I) * (X - LI)))
+        FYI1 = FNY(B(I, 1, 0), B(I, 1, 1), Math.Exp(-AX(I) * (X - LI)) * Math.Cos(-KX(I) * (X - LI)), Math.Exp(-AX(I) * (X - LI)) * Math.Sin(-KX(I) * (X - LI)))
+        FYR2 = FNX(B(I, 2, 0), B(I, 2, 1), Math.Exp(AX(I) * (X - LI)) * Math.Cos(KX(I) * (X - LI)), Math.Exp(AX(I) * (X - LI)) * Math.Sin(KX(I) * (X - LI)))
+        FYI2 = FNY(B(I, 2, 0), B(I, 2, 1), Math.Exp(AX(I) * (X - LI)) * Math.Cos(KX(I) * (X - LI)), Math.Exp(AX(I) * (X - LI)) * Math.Sin(KX(I) * (X - LI)))
+
+        FYR = FYR1 + FYR2
+        FYI = FYI1 + FYI2
+
+        YRk = FNF3X(-KZ, AZ, E(I, 0), E(I, 1), FYR, FYI)
+        FYRt = FNF3Y(-KZ, AZ, E(I, 0), E(I, 1), FYR, FYI)
+        ' FZ takes FY1 - FY2 because the two exponentials have opposite exponent signs.
+        FZR = FNF3X(KX(I), -AX(I), E(I, 0), E(I, 1), FYR1 - FYR2, FYI1 - FYI2)
+        FZI = FNF3Y(KX(I), -AX(I), E(I, 0), E(I, 1), FYR1 - FYR2, FYI1 - FYI2)
+' At L03, FYR² - FYI² and 2·FYR·FYI are the real and imaginary parts of FY squared.
+L03:
+        '    2.2.2  TESLA単位に変換
+
+        EXHR = -FNF3X(-KZ, AZ, E(I, 0), E(I, 1), FYR ^ 2 - FYI ^ 2, 2 * FYR * FYI)
+        EXHI = -FNF3Y(-KZ, AZ, E(I, 0), E(I, 1), FYR ^ 2 - FYI ^ 2, 2 * FYR * FYI)
+        ABSFY = Math.Sqrt(FYR ^ 2 + FYI ^ 2)
+
+
+        If FYR = 0 Then SHFY = (3.14159265358979 / 2) * Math.Sign(FYI)
+        ' When FYI = 0 this gives 0 for FYR > 0 and π for FYR < 0. When both parts are 0 it
+        ' overrides the line above and gives π/2.
+        If FYI = 0 Then SHFY = (3.14159265358979 / 2) * (1 - Math.Sign(FYR))
+
+        If FYI <> 0 And FYR <> 0 Then SHFY = FNSHITA(FYR, FYI)
+        ABSFZ = Math.Sqrt(FZR ^ 2 + FZI ^ 2)
+
+        If FZR = 0 Then SHFZ = (3.14159265358979 / 2) * Math.Sign(FZI)
+
+        If FZI = 0 Then SHFZ = (3.14159265358979 / 2) * (1 - Math.Sign(FZR))
+
+        If FZI <> 0 And FZR <> 0 Then SHFZ = FNSHITA(FZR, FZI)
+        ' AN(I,0)² - AN(I,1)² is the real part of the squared complex index. Dividing it by
+        ' C²·MYU0 multiplies it by ε0, since c²·μ0 = 1/ε0.
+        If MODENAME = "TE" Then PHOTON = (AN(I, 0) ^ 2 - AN(I, 1) ^ 2) / (C ^ 2 * MYU0) * ABSFY ^ 2 / 4 + MYU0 * (YRk ^ 2 + FYRt ^ 2 + ABSFZ ^ 2) / 4
+
+        If MODENAME = "TM" Then PHOTON = MYU0 * ABSFY ^ 2 / 4 + (AN(I, 0) ^ 2 - AN(I, 1) ^ 2) / (C ^ 2 * MYU0) * (YRk ^ 2 + FYRt ^ 2 + ABSFZ ^ 2) / 4
+
+        EXH = Math.Sqrt(EXHR ^ 2 + EXHI ^ 2)
+
+
+        If EXHR = 0 Then SHEXH = (3.14159265358979 / 2) * Math.Sign(EXHI)
+
+        If EXHI = 0 Then SHEXH = (3.14159265358979 / 2) * (1 - Math.Sign(EXHR))
+
+        If EXHR <> 0 And EXHI <> 0 Then SHEXH = FNSHITA(EXHR, EXHI)
+
+L04:
+
+    End Sub
+
+    '*****  IV-1-③ ２ 図4-20  Hasamiuchi1  複素数計算用   ********
+
+    Sub Hasamiuchi(ByRef N As Short, ByRef AN As Double(,), ByRef KAi As String, ByRef K0 As Double, ByRef KZ As Double,
+                  ByRef L3 As Short, ByRef LL2 As Short, ByRef KZ1 As Double(,), ByRef iiK As Short, ByRef E As Double(,),
+                   ByRef EB As Double, ByRef AX As Double(), ByRef KX As Double(), ByRef AD As Double(),
+                   ByRef KD As Double(), ByRef D As Double())
+
+        Dim M2 As Short
+        Dim M3 As Short
+        Dim MRI As Double
+        Dim MRo As Double
+        Dim DEL2 As Double
+        Dim DELE1 As Double
+        Dim DELE2 As Double
+        Dim DELe4 As Double
+        Dim M As Short
+        Dim realtime2 As Long
+        Dim realtime4 As Long
+        Dim parents As Double
+        Dim M24 As Short
+        Dim hh As Short
+        Dim DS As Double
+        Dim DEL1 As Double
+        Dim aaa As Double
+        Dim EFP As Double
+        Dim EFM1 As Double
+        Dim EFM2 As Double
+        Dim EFM3 As Double
+        Dim EPF1 As Double
+        Dim EPF2 As Double
+        Dim EFP3 As Double
+        Dim gREDPEN As Pen = New Pen(Color.Black, 1) '黒のPenを作成
+
+        Dim gREBrush As SolidBrush = New SolidBrush(Color.Black)
+
+        DEL2 = 0.00000001
+
+        M = -1 : DELE1 = 0 : DELE2 = 0 : DELe4 = 0 : KAi = "      "
+
+
+        Dim aa4 As Double
+        Dim samplehasami As Double
+        Dim realtime3 As Long = 0
+
+
+        ' L3 decides which of KZ1(LL2, 0) and KZ1(LL2, 1) is the MRI end and which is the MRo
+        ' end.
+        If L3 > 0 Then MRI = KZ1(LL2, 0) : MRo = KZ1(LL2, 1) Else MRI = KZ1(LL2, 1) : MRo = KZ1(LL2, 0)
+
+
+        aaa = (MRI + MRo) / 2
+
+
+        KZ = MRI : Call Gyouretsu(M, N, AN, EB, E, AX, KX, AD, KD, D, K0, DELE1, KZ, EFP, aa4, samplehasami)
+
+        EFM1 = EFP
+
+        KZ = MRo : Call Gyouretsu(M, N, AN, EB, E, AX, KX, AD, KD, D, K0, DELE1, KZ, EFP, aa4, samplehasami)
+
+        EFM2 = EFP
+
+        If MRI <> 0 Then M2 = CShort((Math.Log(Math.Abs(MRo / MRI - 1)) - Math.Log(DEL2)) / 0.69315)
+
+        Do
+
+            ' Only large positive values are divided by 1E60. The sign is unchanged, and only
+            ' the sign of the products below is used.
+            If EFM1 > 1.0E+60 Then EPF1 = EFM1 / 1.0E+60 Else EPF1 = EFM1
+            If EFM2 > 1.0E+60 Then EPF2 = EFM2 / 1.0E+60 Else EPF2 = EFM2
+
+
+            ' The two ends must give opposite signs. Otherwise the search stops with "解なし",
+            ' leaving KZ at the last value tried.
+            If EPF1 * EPF2 > 0 Then
+
+                KAi = "解なし" : GoTo L04
+
+            Else
+
+                ' This lets the form handle events during the search; stopflag is checked
+                ' right after.
+                Application.DoEvents()
+            End If
+
+            If stopflag = True Then
+                GoTo L04
+            End If
+
+
+            If realtime3 = 0 Then
+
+                realtime3 = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
+                parents = (Math.Log(Math.Abs(MRo / MRI - 1)) - Math.Log(DEL2)) / 0.69315
+
+            End If
+
+            KZ = aaa : Call Gyouretsu(M, N, AN, EB, E, AX, KX, AD, KD, D, K0, DELE1, KZ, EFP, aa4, samplehasami)
+            EFP3 = EFP
+
+
+            ' The loop stops when the bracket is within 1E-8 of MRI relative to it. KZ then
+            ' holds the last midpoint evaluated.
+            If Math.Abs(MRo - MRI) <= DEL2 * Math.Abs(MRI) Then
+
+                GoTo lastnext
+
+            End If
+
+            realtime2 = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
+
+
+            ' DS is the number of halvings still needed, log2(|MRo/MRI - 1| / DEL2), with
+            ' 0.69315 standing in for ln 2. For example, a relative width of 1E-2 gives
+            ' log2(1E6), about 19.9 halvings.
+            DS = (Math.Log(Math.Abs(MRo / MRI - 1)) - Math.Log(DEL2)) / 0.69315
+
+
+            If MRI <> 0 Then M3 = CShort((Math.Log(Math.Abs(MRo / MRI - 1)) - Math.Log(DEL2)) / 0.69315)
+
+            realtime4 = realtime2 - realtime3
+
+            DEL1 = parents - DS
+
+            If DEL1 <> 0 Then
+
+                ' The remaining minutes are elapsed seconds × remaining halvings / halvings
+                ' done, divided by 60, plus 0.9 before truncation. For example, 30 s, 5 done
+                ' and 15 left gives 1.5 + 0.9, shown as 2.
+                hh = Fix(realtime4 * DS / DEL1 / 60 + 0.9)
+
+                ' M24 is the estimated total minutes. The label is only updated once the total
+                ' reaches at least one minute, so short searches show nothing.
+                M24 = Fix(realtime4 * parents / DEL1 / 60)
+
+                If M24 > 0 Then
+
+                    Label1.Text = " あと" + Str(CShort(hh)) + "分"
+
+                End If
+
+            End If
+
+
+            If EFP3 > 1.0E+60 Then
+
+                EFM3 = EFP3 / 1.0E+60
+
+
+            Else
+
+                EFM3 = EFP3
+
+            End If
+
+            ' The end whose sign matches the midpoint is moved. EFM1 and EFM2 keep the
+            ' unscaled value, which is rescaled at the top of the loop.
+            If EPF1 * EFM3 > 0 Then
+
+                MRI = aaa
+
+                EFM1 = EFP3
+
+                aaa = (MRI + MRo) / 2
+
+
+            ElseIf EFM3 * EPF2 > 0 Then
+
+                MRo = aaa
+
+                EFM2 = EFP3
+
+                aaa = (MRI + MRo) / 2
+
+
+            Else
+                ' The midpoint value is zero (neither product is positive), so aaa is taken as
+                ' the root.
+                GoTo Lastnext_
+
+            End If
+
+        Loop While True
+
+Lastnext_:
+Lastnext:
+
+L04:
+
+
+    End Sub
+
+    '#########################################################################################
+
+    Sub FUNC_FWHM(ByRef N As Short, ByRef MODENAME As String, ByRef AZ As Double, ByRef KZ As Double, ByRef AX As Double(),
+       ByRef KX As Double(), ByRef AD As Double(), ByRef KD As Double(),
+       ByRef B As Double(,,),
+       ByRef E As Double(,), ByRef ETA As Double(,), ByRef EQNL As Double, ByRef EQNR As Double,
+        ByRef shita As Double, ByRef K0 As Double, ByRef D As Double(), ByRef shiko0 As Double,
+         ByRef SAD As Double, ByRef EF As Double, ByRef WFMAX As Double, ByRef FWHM As Double)
+        Dim WFMIN As Double, WFMid As Double, WFMAXR As Double, HWHM As Double
+
+        WFMIN = -90 * 3.14159265358979 / 180 : WFMAXR = WFMAX * 3.14159265358979 / 180
+
+        shita = WFMIN
+
+
+        Call FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
+
+
+        ' If EF already exceeds 0.5 at -90°, there is no half-maximum crossing to find, and
+        ' FWHM is 0.
+        If EF > 0.5 Then FWHM = 0 : GoTo L50
+
+        Do
+
+
+            ' This is a bisection over the angle between -90° and WFMAX degrees for EF = 0.5.
+            ' It ends only on a hit within 0.001 or when EF leaves [0, 1].
+            WFMid = (WFMIN + WFMAXR) / 2
+
+            shita = WFMid
+
+
+            Call FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
+
+
+            If EF > 1 Or EF < 0 Then FWHM = 0 : GoTo L50 '  EF = 1 or 0   μ < 50G より強い場合
+
+
+            If Math.Abs(EF - 0.5) <= 0.001 Then HWHM = shita * 180 / 3.14159265358979 : Exit Do
+
+            If EF < 0.5 Then
+                WFMIN = shita
+            ElseIf EF > 0.5 Then
+                WFMAXR = shita
+            Else
+                Exit Do
+            End If
+
+        Loop
+
+        ' The width is twice the half-width angle, taken as positive.
+        FWHM = Math.Abs(2 * HWHM)
+
+
+L50:
+
+    End Sub
+
+    '*****  IV-1-④-２ ※ 図4-21  HMAX FY,FZ  計算              *****
+
+
+    Sub HMAX_FY_FZ(ByRef N As Short, ByRef D As Double(), ByRef B As Double(,,), ByRef E As Double(,),
+                   ByRef AN As Double(,), ByRef AZ As Double, ByRef KZ As Double, ByRef AX As Double(), ByRef KX As Double(),
+                   ByRef FYR As Double, ByRef FYI As Double, ByRef ABSFY As Double,
+                   ByRef FZR As Double, ByRef FZI As Double, ByRef ABSFZ As Double,
+                   ByRef EXH As Double, ByRef PHOTON As Double,
+                   ByRef HFY As Double, ByRef HFZ As Double, ByRef HEH As Double, ByRef HFYZ As Double,
+                   ByRef PP2 As Double, ByRef MODENAME As String)
+        Dim I As Short, X As Double, FY1 As Double, FY2 As Double
+        Dim SHFY As Double, SHFZ As Double, SHEXH As Double, SSG As Short
+        Dim EXHR As Double, EXHI As Double
+
+        HFY = 0
+        FY1 = 0
+        HFZ = 0
+        FY2 = 0
+        HEH = 0
+        HFYZ = 0
+        Dim MaxYRK As Double
+        Dim j As Short
+        Dim LL As Double
+        Dim K As Short
+
+        ' The maxima start from the values shown on screen, so they only grow across calls.
+        ' HFYZ starts from 0.
+        I = Val(Text3.Text)
+        HFY = Val(Text4.Text)
+        HFZ = Val(Text5.Text)
+        HEH = Val(Text6.Text)
+        SSG = 1
+        j = 0
+        LL = 0
+        Dim P As Short
+        For P = 2 To N - 1 Step 1
+            LL = LL + D(P)
+        Next
+
+        ' LL is the total thickness of layers 2..N-1. There are 23 samples from -LL/20 to
+        ' 21·LL/20, one step beyond each side.
+        For K = -1 To 21
+            X = K * LL / 20.0
+            '                 2.1      FYIの計算
+
+            Call FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX,
+                   FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ,
+                   EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
+            If ABSFY > HFY Then HFY = ABSFY
+            If ABSFZ > HFZ Then HFZ = ABSFZ
+            If EXH > HEH Then HEH = EXH
+            If PHOTON > HFYZ Then HFYZ = PHOTON
+            ' A crossing is counted when sign(FYR) = -SSG. SSG starts at 1, so the first
+            ' negative FYR counts. FYR = 0 never counts.
+            If Math.Abs(SSG + Math.Sign(FYR)) < 0.001 Then j = j + 1 : SSG = SSG * (-1)
+
+        Next K
+
+        If I < j Then I = j
+
+        Text3.Text = Str(I)
+        Text4.Text = Str(HFY)
+        Text5.Text = Str(HFZ)
+        Text6.Text = Str(HEH)
+
+        If PP2 = 0 Then GoTo L54
+        MaxYRK = HFYZ / PP2
+
+L54:
+
+    End Sub
+
+    '*****  IV-1-④-② 図4-68  HMAX_FYIFZI 精密計算 *****
+
+    Sub HMAX_FFP(ByRef N As Short, ByRef MODENAME As String, ByRef MODE As Short, ByRef AZ As Double, ByRef KZ As Double, ByRef AX As Double(),
+                 ByRef KX As Double(), ByRef AD As Double(), ByRef KD As Double(), ByRef B As Double(,,),
+                  ByRef E As Double(,), ByRef ETA As Double(,), ByRef EQNL As Double, ByRef EQNR As Double,
+                  ByRef shita As Double, ByRef K0 As Double, ByRef D As Double(), ByRef SAD As Double, ByRef EF As Double,
+                 ByRef iMax As Double, ByRef shiko0 As Double, ByRef WFMAX As Double, ByRef FWHM As Double)
+
+        Dim ISHI As Short
+        Dim MSD0 As Double
+        Dim IP As Short
+        Dim WF As Double
+
+
+        MSD0 = 0 : FWHM = 90
+
+        ' The coarse scan covers 11 angles from 0 to |iMax| degrees in steps of |iMax|/10.
+        For IP = 0 To 300 Step 30
+
+
+            WF = IP * Math.Abs(iMax) / 300
+            shita = WF * 3.14159265358979 / 180 '   shitaは　　MMAX 度 に設定する
+
+            Call FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
+
+
+            If MSD0 < SAD Then
+                MSD0 = SAD
+                WFMAX = shita * 180 / 3.14159265358979
+            ElseIf SAD < 0.6 * MSD0 And SAD > 0.4 * MSD0 Then
+                ' For example, MODE = 0 and WF = 10 gives 10·1·2/0.7 ≈ 28.6. FWHM stays 90 if
+                ' no sample falls between 40% and 60% of the running peak.
+                FWHM = WF * (MODE + 1) * 2 / (0.7 + 2 * (MODE Mod 2))
+            End If
+
+        Next
+
+        ' iMax must be nonzero. With 0 the ratio is not finite, and the conversion to Short
+        ' throws OverflowException.
+        ISHI = WFMAX * 300 / Math.Abs(iMax)
+
+        ' The fine scan covers ±|iMax|/15 degrees around the coarse peak in steps of
+        ' |iMax|/150, and may go below 0.
+        For IP = ISHI - 20 To ISHI + 20 Step 2
+
+            WF = IP * Math.Abs(iMax) / 300
+            shita = WF * 3.14159265358979 / 180 '   shitaは　　MMAX 度 に設定する
+
+            Call FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
+
+            If MSD0 < SAD Then MSD0 = SAD : WFMAX = shita * 180 / 3.14159265358979
+
+        Next
+
+        If MODE > 0 Then shiko0 = MSD0
+
+    End Sub
+
+    Public Sub Hyouji_Hz(ByVal obj As Object, ByVal mypen As System.Drawing.Pen, ByVal myBrush As System.Drawing.SolidBrush, ByVal myFont1 As Font, ByRef bai As Single)
+
+        Dim Zmax As Double, TEF As Double, ABSFY As Double, ABSFZ As Double
+        Dim AD As Double(), DD As Double()
+        Dim AN(,) As Double
+        Dim AX As Double()
+        Dim AZ As Double
+        Dim B(,,) As Double
+        Dim TS0(,) As Double
+        Dim ND As Short
+        Dim HYOUJI As String = ""
+        Dim D As Double()
+        Dim KTEIM As Short
+        Dim sety As String
+        Dim E(,) As Double
+        Dim TMUO As Double, TND As Double, TGKEI As Double
+        Dim EXH As Double, EXHI As Double, EXHR As Double
+        Dim fname As String
+        Dim KINYUU As String
+        Dim IW As Double, FYI As Double, FYR As Double, FZI As Double, EXHMAX As Double, FZR As Double
+        Dim HEH As Double, HFY As Double, HFYZ As Double, HFZ As Double, HFZ0 As Double
+        Dim SSG As Short, Zmin As Short, SEIDO As Short
+        Dim TRR As Short()
+        Dim AP1 As Double
+        Dim KSTEP As Short, K As Short
+        Dim K0 As Double
+        Dim KD As Double(), KX As Double()
+        Dim KZ As Double
+        Dim MODE As Short, EQNL As Short, PLOTSHU As Short, EQNR As Short, KKK As Short, UCHOUSEI As Short, Tekline As Short
+        Dim FZIMIN As Double
+        Dim MODENO As Short, KOSUU As Short
+        Dim MODENAME As String = ""
+        Dim HS1(40) As Double
+        Dim HS2(40) As Double
+        Dim N As Short, KYUURYOU As Short, tbyoug As Short
+        Dim Q_KAU(40, 1) As Double
+        Dim TSt1(40) As Double
+        Dim MaxYRK As Double, PHOTON As Double, PP2 As Double, SHEXH As Double, SHFY As Double, SHFZ As Double
+        Dim xg As Single, yg As Single
+        Dim LAMDA As Double, TGAP As Double, X As Double
+        Dim PSC As Single, henkaX As Single, Ey As Single
+        Dim shou As Double
+        Dim TmaxByoug As Double, GENKAX As Double, EFh As Double
+        Dim PSCY As Single, HENKA_kiritsu As Single, Ex As Single
+
+        KINYUU = ""
+        sety = ""
+
+        fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
+        ' get_kekka must run while file number 1 is open on NL5.tmp.
+        FileOpen(1, fname, OpenMode.Input)
+
+        Call get_kekka(HYOUJI, MODE, EQNL, PLOTSHU, EQNR, KKK, UCHOUSEI, Tekline, N, SEIDO,
+                       KYUURYOU, tbyoug, TGAP, shou, IW, AP1, MODENAME, HS1, HS2, Q_KAU,
+                       TSt1, TRR, TS0, KZ, AZ, MODENO, KTEIM, sety, KINYUU, PP2)
+
+        FileClose(1)
+
+
+        ' The arrays can only be sized after get_kekka has set N.
+        ReDim AX(N)
+        ReDim KX(N)
+        ReDim AD(N)
+        ReDim KD(N)
+        ReDim D(N)
+        ReDim AN(N, 1)
+        ReDim DD(N)
+        ReDim E(N, 1)
+
+        '************    画面描画データ入力　　     *****************
+
+        shou = Val(Text10.Text)
+        TmaxByoug = 0 : If TmaxByoug < 0 Or Math.Abs(shou) - TmaxByoug <= 0 Then TmaxByoug = 0
+
+        IW = Val(Text11.Text)
+        AP1 = Val(Text12.Text)
+        KKK = CShort(Val(Text13.Text))
+        SEIDO = CShort(Val(Text14.Text))
+        PLOTSHU = CShort(Val(Text15.Text))
+        UCHOUSEI = CShort(Val(Text16.Text))
+
+        Call data_conv(MODE, EQNL, KKK, N, LAMDA, TGAP, shou, MODENAME, DD, HS1, HS2, AN, Q_KAU, D, TSt1, E, TND, TGKEI, TMUO)
+
+        ' K0 = 2π/λ must be set before Kari_keisuu, which receives it.
+        K0 = 6.28318530717958 / LAMDA
+
+        Call Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)
+        Call AX_KX2AD_KD(N, AX, KX, AD, KD, D)
+
+        ReDim B(N, 2, 1)
+
+        Call FY_keisu(N, B, AX, KX, AD, KD, E)
+
+        PSC = 250
+        ' TmaxByoug is 0 here, so GENKAX = 400/|shou|, and shou must be nonzero.
+        GENKAX = 400 / (Math.Abs(shou) - TmaxByoug)
+        PSCY = 265
+
+        WAKU_NFP_moji(obj, myBrush, myFont1, bai, shou, TmaxByoug)
+
+        WAKU_Ey(obj, mypen, bai, UCHOUSEI, shou, TmaxByoug, PSC, PSCY, N, D)
+
+        ' For example, SEIDO = 0 gives a step of 100, SEIDO = 5 gives 10, and SEIDO ≥ 10 gives
+        ' 1 when bai = 1. A larger bai also refines the step.
+        KSTEP = CShort(1 + Int(99 * 10 ^ (-SEIDO / 5)) / bai)
+
+        MODENO = CShort(Val(Text3.Text))
+        HFY = Val(Text4.Text)
+        HFZ = Val(Text5.Text)
+        HEH = Val(Text6.Text)
+        HFZ0 = HFZ
+
+        Ey = 0
+        Ex = 0
+        xg = 0
+        yg = 0
+        ND = 10
+        Zmax = 0
+        TEF = 0
+        Zmin = 0
+        SSG = 1
+        KOSUU = 0
+        EXHMAX = 0
+
+        For K = -800 To 1600 Step KSTEP
+
+            ' K from -800 to 1600 maps X from -|shou|/2 to |shou|.
+            X = K * (Math.Abs(shou) - TmaxByoug) / 1600 + TmaxByoug
+
+            Call FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX,
+                   FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ,
+                   EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
+
+            ' EFh is scaled by the FZ maximum read before the loop, not the running maximum.
+            ' With IW = 0 it keeps its previous value.
+            If IW < 0 Then
+                EFh = FZI / Math.Abs(HFZ0)
+            End If
+
+            If ABSFY > HFY Then HFY = ABSFY
+            If ABSFZ > HFZ Then HFZ = ABSFZ
+            If EXH > HEH Then HEH = EXH
+            If PHOTON > HFYZ Then HFYZ = PHOTON
+            If FZI < FZIMIN Then FZIMIN = FZI
+
+            If Math.Abs(SSG + Math.Sign(FYR)) < 0.001 Then KOSUU = KOSUU + 1 : SSG = SSG * (-1)
+
+            If IW > 0 Then
+                EFh = FZI / AX(1) / E(1, 0) * IW
+            End If
+
+            ' EFh = 1 is drawn at y = 15 and EFh = -1 at y = 515.
+            HENKA_kiritsu = PSCY - Int(EFh * 250)
+
+            ' Screen x runs from 50 at X = -|shou|/2 to 650 at X = |shou|.
+            henkaX = Int((X - TmaxByoug) * GENKAX) + PSC
+
+            If TmaxByoug = 0 Or X >= TmaxByoug Then
+
+                PLOT1(obj, mypen, bai, PLOTSHU, Ey, Ex, henkaX, HENKA_kiritsu, ND)
+
+                Picture1.Refresh()
+
+                ' Ey and Ex carry the previous screen point (x in Ey, y in Ex). They are 0
+                ' before the first point.
+                Ey = henkaX
+                Ex = HENKA_kiritsu
+
+            End If
+
+        Next K
+
+        ' Text3 keeps the larger of the stored and newly counted sign changes.
+        If MODENO < KOSUU Then MODENO = KOSUU
+
+        Text3.Text = Str(MODENO)
+        Text4.Text = Str(HFY)
+        Text5.Text = Str(HFZ)
+        Text6.Text = Str(HEH)
+
+        If PP2 = 0 Then GoTo L4
+        MaxYRK = HFYZ / PP2
+
+L4:
+
+    End Sub
+End Class
