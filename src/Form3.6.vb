@@ -111,4 +111,26 @@ Partial Friend Class Form3
 		obj.DrawString(VB6.Format((System.Math.Abs(Xmin) * 1000000), "##0.####"), myFont1, myBrush, 230 * bai, 270 * bai)
 		obj.DrawString(VB6.Format((System.Math.Abs(XMAX) * 1000000), "##0.####") & "μm", myFont1, myBrush, 630 * bai, 270 * bai)
 	End Sub
+	
+	''' <summary>
+	''' Frame text of the all-in-one plot: the two field frames at X0 = 250 and 950 and the near-field
+	''' frame at X0 = 250 share the range XMAX, and the far-field frame at X0 = 1050 the angle iMax.
+	''' </summary>
+	Sub WAKU4_moji(ByVal obj As Object, ByVal myBrush As System.Drawing.SolidBrush, ByVal myFont1 As System.Drawing.Font, ByRef bai As Single, ByRef MODENAME As String, ByRef XMAX As Double, ByRef iMax As Double, ByRef FWHM As Double)
+		Dim X0 As Short
+		
+		' Clear wipes the whole surface, so it must run before the frames are drawn.
+		obj.Clear(System.Drawing.Color.White)
+		obj.DrawString(MODENAME & "モード", myFont1, myBrush, 20 * bai, 0 * bai)
+		For X0 = 250 To 950 Step 700
+			obj.DrawString("0", myFont1, myBrush, (X0 - 20) * bai, 295 * bai)
+			obj.DrawString(VB6.Format((System.Math.Abs(XMAX) * 1000000), "##0.####") & "μm", myFont1, myBrush, (X0 + 380) * bai, 295 * bai)
+		Next X0
+		obj.DrawString("0", myFont1, myBrush, 230 * bai, 855 * bai)
+		obj.DrawString(VB6.Format((System.Math.Abs(XMAX) * 1000000), "##0.####") & "μm", myFont1, myBrush, 630 * bai, 855 * bai)
+		obj.DrawString("半値全幅= " & VB6.Format(FWHM, "##0.0") & "[deg]", myFont1, myBrush, 1180 * bai, 600 * bai)
+		obj.DrawString(VB6.Format(-System.Math.Abs(iMax), "##0.#") & "deg", myFont1, myBrush, 720 * bai, 870 * bai)
+		obj.DrawString("0", myFont1, myBrush, 1040 * bai, 870 * bai)
+		obj.DrawString(VB6.Format(System.Math.Abs(iMax), "##0.#") & "deg", myFont1, myBrush, 1320 * bai, 870 * bai)
+	End Sub
 End Class

@@ -210,6 +210,36 @@ hairimasen:
     End Sub
 	
 	''' <summary>
+	''' The plot buttons: Command2 Ey (Hx), Command3 Hz (Ez), Command4 NFP, Command5 FFP and Command6
+	''' ALL. The button's number goes to Text2, which pd_PrintPage reads to print the same plot.
+	''' </summary>
+	Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click, Command3.Click, Command4.Click, Command5.Click, Command6.Click
+        Dim gs As System.Drawing.Graphics = AutoRepaint(Picture1)
+        Dim mypen As New System.Drawing.Pen(Color.Black, 1)
+        Dim mybrush As New System.Drawing.SolidBrush(Color.Black)
+        Dim Myfont As New Font("MS UI Gothic", 10.5, FontStyle.Regular)
+        Dim moji As Single = 1
+        stopflag = False
+        Text2.Text = Mid(eventSender.Name, 8)
+        Select Case Val(Text2.Text)
+            Case 2
+                Hyouji_Ey(gs, mypen, mybrush, Myfont, moji)
+            Case 3
+                Hyouji_Hz(gs, mypen, mybrush, Myfont, moji)
+            Case 4
+                Hyouji_NFP(gs, mypen, mybrush, Myfont, moji)
+            Case 5
+                Hyouji_FFP(gs, mypen, mybrush, Myfont, moji)
+            Case 6
+                ' ALL is laid out 1350 wide, so it is drawn at the half scale of the print.
+                moji = 1 / 2
+                Hyouji_ALL(gs, mypen, mybrush, Myfont, moji)
+        End Select
+        gs.Dispose()
+        Picture1.Refresh()
+    End Sub
+	
+	''' <summary>
 	''' Draws one page: the chosen plot, then a header line and one text row per layer read from
 	''' NL5.tmp. The number of decimal places comes from digit.tmp.
 	''' </summary>
