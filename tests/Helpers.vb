@@ -1,0 +1,69 @@
+Imports System.IO
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Sets up the data folder and answers the program's modal dialogs.</summary>
+Module Helpers
+
+    Public ReadOnly Education As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/Education"
+    Public ReadOnly SrcDir As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src"))
+
+    ''' <summary>A fresh data folder holding only the default input, and no screen left open.</summary>
+    Public Sub FreshFolder()
+        CloseAll()
+        If Directory.Exists(Education) Then Directory.Delete(Education, True)
+        Directory.CreateDirectory(Education)
+        File.Copy(Path.Combine(SrcDir, "NL5-0.DNL"), Path.Combine(Education, "NL5-0.DNL"))
+        stopflag = False
+    End Sub
+
+    ''' <summary>Closes every screen without ending the process (endflag False).</summary>
+    Public Sub CloseAll()
+        endflag = False
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        My.Forms.Form1 = Nothing
+        My.Forms.Form2 = Nothing
+        My.Forms.Form3 = Nothing
+        My.Forms.Form8 = Nothing
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Calls a form's private handler as its event would.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
+        target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, New Object() {target, If(e, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>Runs an action; each modal window it opens is answered by answer (or closed), and
+    ''' the text of its caption and message is returned.</summary>
+    Public Function WithDialogs(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal AndAlso Not known.Contains(f) Then
+                                       known.Add(f)
+                                       Dim msg As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                       seen.Add(f.Text & "|" & If(msg Is Nothing, "", CStr(msg.GetValue(f))))
+                                       If answer IsNot Nothing Then answer(f) Else f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    Public Sub WriteFile(ByVal name As String, ByVal text As String)
+        File.WriteAllText(Path.Combine(Education, name), text)
+    End Sub
+
+End Module
