@@ -66,4 +66,33 @@ Module Helpers
         File.WriteAllText(Path.Combine(Education, name), text)
     End Sub
 
+    ''' <summary>The fields of a file that put_kekka wrote: four lines of 40, then the fifth with
+    ''' iK(1..N), κz, αz and the rest.</summary>
+    Public Function Fields(ByVal name As String) As String()()
+        Return File.ReadAllLines(Path.Combine(Education, name)).Select(Function(l) l.Split(","c).Select(Function(x) x.Trim(""""c)).ToArray()).ToArray()
+    End Function
+
+    Public Function Kz(ByVal name As String) As Double
+        Dim f = Fields(name)
+        Return Val(f(4)(CInt(Val(f(0)(3)))))
+    End Function
+
+    ''' <summary>The effective index κz/k0.</summary>
+    Public Function Neff(ByVal name As String) As Double
+        Return Kz(name) * Val(Fields(name)(0)(4)) / 1000000.0 / (2 * Math.PI)
+    End Function
+
+    ''' <summary>Writes an input with the given core thickness (µm) as NL5-0.DNL, opens the input
+    ''' screen and runs the calculation as 計算実行 does.</summary>
+    Public Sub Calculate(Optional ByVal core As String = " .2")
+        FreshFolder()
+        Dim lines() As String = File.ReadAllLines(Path.Combine(Education, "NL5-0.DNL"))
+        lines(3) = lines(3).Replace(""" .2""", """" & core & """")
+        File.WriteAllLines(Path.Combine(Education, "NL5-0.DNL"), lines)
+        My.Forms.Form2.Visible = True
+        Application.DoEvents()
+        Raise(My.Forms.Form2, "Command31_Click")
+        Application.DoEvents()
+    End Sub
+
 End Module

@@ -1,0 +1,101 @@
+Imports System.IO
+
+Public Class InputTests
+
+    <Fact>
+    Public Sub OpeningFillsTheScreenFromTheDefaultInput()
+        FreshFolder()
+        Dim f As Form2 = My.Forms.Form2
+        f.Visible = True
+        Application.DoEvents()
+        Assert.Equal(3, Val(f.Text4.Text))
+        Assert.Equal(" 3.5", f.Text41(1).Text)
+        Assert.Equal(" .2", f.Text43(1).Text)
+        Assert.Equal("ＴＥ", f.Label6.Text)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub CalculationFindsTheGuidedModeAndOpensTheResults()
+        Calculate()
+        Assert.InRange(Neff("NL5.tmp"), 3.17, 3.5)
+        Assert.True(My.Forms.Form3.Visible)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub SaveSlotWritesTheScreenAndLoadSlotReadsItBack()
+        FreshFolder()
+        Dim f As Form2 = My.Forms.Form2
+        f.Visible = True
+        Application.DoEvents()
+        f.Text5.Text = "1.3"
+        f.Text43(1).Text = "0.5"
+        Raise(f, "Command13_Click")
+        Assert.True(File.Exists(Path.Combine(Education, "NL5-3.DNL")))
+        f.Text5.Text = "0.78"
+        f.Text43(1).Text = "0.2"
+        Raise(f, "Command3_Click")
+        Assert.Equal(1.3, Val(f.Text5.Text))
+        Assert.Equal(0.5, Val(f.Text43(1).Text))
+        Assert.Equal("NL5-3", f.Label100.Text)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub SwitchesChangeWhatTheyName()
+        FreshFolder()
+        Dim f As Form2 = My.Forms.Form2
+        f.Visible = True
+        Application.DoEvents()
+        Raise(f, "Command22_Click")
+        Assert.Equal("TM", f.Text6.Text)
+        Assert.Equal("ＴＭ", f.Label6.Text)
+        Raise(f, "Command23_Click")
+        Assert.Equal("高次ﾓｰド", f.Label28.Text)
+        Raise(f, "Command21_Click")
+        Assert.Equal("Ａｌの組成比", f.Label3.Text)
+        Raise(f, "Command25_Click")
+        Assert.Equal(1, Val(f.Text30.Text))
+        Raise(f, "Command28_Click")
+        Assert.Equal(" 無し  ", f.Label33.Text)
+        Raise(f, "Command29_Click")
+        Assert.Equal("点で表示", f.Label35.Text)
+        Raise(f, "Command30_Click")
+        Assert.Equal("両端のみ", f.Label36.Text)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub RangeChecksPutBackTheirDefaults()
+        FreshFolder()
+        Dim f As Form2 = My.Forms.Form2
+        f.Visible = True
+        Application.DoEvents()
+        f.Text4.Text = "41"
+        Assert.Equal("3", f.Text4.Text)
+        f.Text14.Text = "0"
+        Assert.Equal("7", f.Text14.Text)
+        f.Text18.Text = "20000"
+        Assert.Equal("10", f.Text18.Text)
+        f.Text31.Text = "2"
+        Assert.Equal("0.1", f.Text31.Text)
+        Assert.Equal("0.1", f.Text11.Text)
+        f.Text32.Text = "95"
+        Assert.Equal("90", f.Text32.Text)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub MenuScreenGoesBackToTheLauncher()
+        FreshFolder()
+        Dim f As Form2 = My.Forms.Form2
+        f.Visible = True
+        Application.DoEvents()
+        WithDialogs(Sub() f.NlayMenu.PerformClick())
+        Assert.True(My.Forms.Form1.Visible)
+        Assert.False(f.Visible)
+        CloseAll()
+    End Sub
+
+End Class
