@@ -98,4 +98,26 @@ Public Class InputTests
         CloseAll()
     End Sub
 
+    <Fact>
+    Public Sub FileMenuWritesAndReadsAnInputFile()
+        FreshFolder()
+        Dim f As Form2 = My.Forms.Form2
+        f.Visible = True
+        Application.DoEvents()
+        Dim saved As String = Path.Combine(Education, "slab.DNL")
+        f.Text5.Text = "1.55"
+        WithDialogs(Sub() f.NlayWrite.PerformClick(), Sub(d)
+                                                           f.SaveFileDialog1.FileName = saved
+                                                           d.Close()
+                                                       End Sub)
+        Assert.Equal("slab", f.Label100.Text)
+        f.Text5.Text = "0.78"
+        WithDialogs(Sub() f.NlayRead.PerformClick(), Sub(d)
+                                                          f.OpenFileDialog1.FileName = saved
+                                                          d.Close()
+                                                      End Sub)
+        Assert.Equal(1.55, Val(f.Text5.Text))
+        CloseAll()
+    End Sub
+
 End Class
