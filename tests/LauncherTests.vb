@@ -27,4 +27,54 @@ Public Class LauncherTests
         CloseAll()
     End Sub
 
+    <Fact>
+    Public Sub EnterInTheFolderBoxListsThatFolder()
+        FreshFolder()
+        Dim other As String = Path.Combine(Education, "other")
+        Directory.CreateDirectory(other)
+        File.WriteAllText(Path.Combine(other, "c.NL5"), """c"",")
+        Dim f As New Form1
+        f.TextBox2.Text = other
+        Raise(f, "TextBox2_KeyPress", New KeyPressEventArgs(ChrW(13)))
+        Assert.Equal(New String() {"c.NL5"}, f.ListBox1.Items.Cast(Of String).ToArray())
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub ReadingAChosenResultCopiesItAndOpensTheResults()
+        Calculate()
+        File.Move(Path.Combine(Education, "NL5.tmp"), Path.Combine(Education, "r.NL5"))
+        CloseAll()
+        Dim f As Form1 = My.Forms.Form1
+        Raise(f, "Form1_VisibleChanged")
+        f.ListBox1.SelectedItem = "r.NL5"
+        Raise(f, "Command2_Click")
+        Assert.Equal(File.ReadAllText(Path.Combine(Education, "r.NL5")), File.ReadAllText(Path.Combine(Education, "NL5.tmp")))
+        Assert.True(My.Forms.Form3.Visible)
+        Assert.Contains("等価屈折率=3.350", My.Forms.Form3.Text1.Text)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub NewCalculationOpensTheInputScreen()
+        FreshFolder()
+        Dim f As Form1 = My.Forms.Form1
+        Raise(f, "Command1_Click")
+        Assert.True(My.Forms.Form2.Visible)
+        Assert.False(f.Visible)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub VersionOpensTheVersionDialogOnEachScreen()
+        Calculate()
+        Dim seen As New List(Of String)
+        For Each item As ToolStripMenuItem In {New Form1().NlayVer, My.Forms.Form2.NlayVer, My.Forms.Form3.NlayVer}
+            seen.AddRange(WithDialogs(Sub() item.PerformClick()))
+        Next
+        Assert.Equal(3, seen.Count)
+        Assert.All(seen, Sub(s) Assert.StartsWith("バージョン情報", s))
+        CloseAll()
+    End Sub
+
 End Class
