@@ -82,6 +82,15 @@ Module Helpers
         Return Kz(name) * Val(Fields(name)(0)(4)) / 1000000.0 / (2 * Math.PI)
     End Function
 
+    ''' <summary>Opens the input screen as 新規計算 does, on a fresh data folder unless told
+    ''' otherwise.</summary>
+    Public Function InputScreen(Optional ByVal fresh As Boolean = True) As Form2
+        If fresh Then FreshFolder()
+        My.Forms.Form2.Visible = True
+        Application.DoEvents()
+        Return My.Forms.Form2
+    End Function
+
     ''' <summary>Writes an input with the given core thickness (µm) as NL5-0.DNL, opens the input
     ''' screen and runs the calculation as 計算実行 does.</summary>
     Public Sub Calculate(Optional ByVal core As String = " .2")
@@ -89,9 +98,7 @@ Module Helpers
         Dim lines() As String = File.ReadAllLines(Path.Combine(Education, "NL5-0.DNL"))
         lines(3) = lines(3).Replace(""" .2""", """" & core & """")
         File.WriteAllLines(Path.Combine(Education, "NL5-0.DNL"), lines)
-        My.Forms.Form2.Visible = True
-        Application.DoEvents()
-        Raise(My.Forms.Form2, "Command31_Click")
+        Raise(InputScreen(False), "Command31_Click")
         Application.DoEvents()
     End Sub
 

@@ -4,10 +4,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub OpeningFillsTheScreenFromTheDefaultInput()
-        FreshFolder()
-        Dim f As Form2 = My.Forms.Form2
-        f.Visible = True
-        Application.DoEvents()
+        Dim f As Form2 = InputScreen()
         Assert.Equal(3, Val(f.Text4.Text))
         Assert.Equal(" 3.5", f.Text41(1).Text)
         Assert.Equal(" .2", f.Text43(1).Text)
@@ -25,10 +22,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub SaveSlotWritesTheScreenAndLoadSlotReadsItBack()
-        FreshFolder()
-        Dim f As Form2 = My.Forms.Form2
-        f.Visible = True
-        Application.DoEvents()
+        Dim f As Form2 = InputScreen()
         f.Text5.Text = "1.3"
         f.Text43(1).Text = "0.5"
         Raise(f, "Command13_Click")
@@ -44,10 +38,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub SwitchesChangeWhatTheyName()
-        FreshFolder()
-        Dim f As Form2 = My.Forms.Form2
-        f.Visible = True
-        Application.DoEvents()
+        Dim f As Form2 = InputScreen()
         Raise(f, "Command22_Click")
         Assert.Equal("TM", f.Text6.Text)
         Assert.Equal("ＴＭ", f.Label6.Text)
@@ -68,10 +59,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub RangeChecksPutBackTheirDefaults()
-        FreshFolder()
-        Dim f As Form2 = My.Forms.Form2
-        f.Visible = True
-        Application.DoEvents()
+        Dim f As Form2 = InputScreen()
         f.Text4.Text = "41"
         Assert.Equal("3", f.Text4.Text)
         f.Text14.Text = "0"
@@ -88,10 +76,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub MenuScreenGoesBackToTheLauncher()
-        FreshFolder()
-        Dim f As Form2 = My.Forms.Form2
-        f.Visible = True
-        Application.DoEvents()
+        Dim f As Form2 = InputScreen()
         WithDialogs(Sub() f.NlayMenu.PerformClick())
         Assert.True(My.Forms.Form1.Visible)
         Assert.False(f.Visible)
@@ -100,10 +85,7 @@ Public Class InputTests
 
     <Fact>
     Public Sub FileMenuWritesAndReadsAnInputFile()
-        FreshFolder()
-        Dim f As Form2 = My.Forms.Form2
-        f.Visible = True
-        Application.DoEvents()
+        Dim f As Form2 = InputScreen()
         Dim saved As String = Path.Combine(Education, "slab.DNL")
         f.Text5.Text = "1.55"
         WithDialogs(Sub() f.NlayWrite.PerformClick(), Sub(d)

@@ -63,10 +63,7 @@ Public Class SolverTests
     Public Sub TmModeLiesBelowTheTeModeOfTheSameSlab()
         Calculate()
         Dim te As Double = Neff("NL5.tmp")
-        FreshFolder()
-        Dim f As Form2 = My.Forms.Form2
-        f.Visible = True
-        Application.DoEvents()
+        Dim f As Form2 = InputScreen()
         Raise(f, "Label6_Click")
         Raise(f, "Command31_Click")
         Assert.Equal("TM", Fields("NL5.tmp")(0)(5))
@@ -82,9 +79,7 @@ Public Class SolverTests
         head(3) = """0""" : head(4) = """-1""" : head(5) = """XX""" : head(13) = """99"""
         lines(0) = String.Join(",", head)
         File.WriteAllLines(Path.Combine(Education, "NL5-1.DNL"), lines)
-        Dim f As Form2 = My.Forms.Form2
-        f.Visible = True
-        Application.DoEvents()
+        Dim f As Form2 = InputScreen(False)
         Raise(f, "Command1_Click")
         Assert.Equal(2, Val(f.Text4.Text))
         Assert.Equal(0.78, Val(f.Text5.Text))
