@@ -343,7 +343,7 @@ L04:
          ByRef SAD As Double, ByRef EF As Double, ByRef WFMAX As Double, ByRef FWHM As Double)
         Dim WFMIN As Double, WFMid As Double, WFMAXR As Double, HWHM As Double
 
-        WFMIN = -90 * 3.14159265358979 / 180 : WFMAXR = WFMAX * 3.14159265358979 / 180
+        WFMIN = -90 * System.Math.PI / 180 : WFMAXR = WFMAX * 3.14159265358979 / 180
 
         shita = WFMIN
 

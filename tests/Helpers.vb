@@ -103,3 +103,25 @@ Module Helpers
     End Sub
 
 End Module
+
+''' <summary>Stands where the plot routines expect a Graphics (they call it late-bound) and keeps
+''' the strings they write.</summary>
+Public Class TextRecorder
+    Public ReadOnly Strings As New List(Of String)
+
+    Public Sub DrawString(ByVal s As Object, ByVal font As Object, ByVal brush As Object, ByVal x As Object, ByVal y As Object)
+        Strings.Add(CStr(s))
+    End Sub
+
+    Public Sub Clear(ByVal color As Object)
+    End Sub
+
+    Public Sub DrawLine(ByVal pen As Object, ByVal x1 As Object, ByVal y1 As Object, ByVal x2 As Object, ByVal y2 As Object)
+    End Sub
+
+    Public Sub DrawRectangle(ByVal pen As Object, ByVal x As Object, ByVal y As Object, ByVal w As Object, ByVal h As Object)
+    End Sub
+
+    Public Sub DrawEllipse(ByVal pen As Object, ByVal x As Object, ByVal y As Object, ByVal w As Object, ByVal h As Object)
+    End Sub
+End Class

@@ -146,4 +146,15 @@ Public Class ResultsTests
         CloseAll()
     End Sub
 
+    <Fact>
+    Public Sub FarFieldPlotShowsTheHalfWidthOfThePattern()
+        Calculate()
+        Dim rec As New TextRecorder
+        My.Forms.Form3.Hyouji_FFP(rec, New Pen(Color.Black), New SolidBrush(Color.Black), New Font("Arial", 10), 1)
+        Dim fwhm As String = rec.Strings.Single(Function(s) s.StartsWith("半値全幅= "))
+        ' The slab's pattern falls to half at about ±37 degrees.
+        Assert.InRange(Val(fwhm.Substring(6)), 60, 85)
+        CloseAll()
+    End Sub
+
 End Class
