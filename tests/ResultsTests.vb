@@ -39,6 +39,18 @@ Public Class ResultsTests
         Assert.NotEqual(first, Kz("NL5.tmp"))
         Assert.InRange(Neff("NL5.tmp"), 3.17, 3.5)
         Assert.NotEqual(constants, f.Text1.Text)
+        Raise(f, "Command8_Click")
+        Assert.Equal(first, Kz("NL5.tmp"), 3)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub WithNoFurtherModeTheStepGoesBackToTheLauncher()
+        Calculate()
+        Dim f As Form3 = My.Forms.Form3
+        WithDialogs(Sub() Raise(f, "Command9_Click"))
+        Assert.False(f.Visible)
+        Assert.True(My.Forms.Form1.Visible)
         CloseAll()
     End Sub
 
