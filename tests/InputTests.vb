@@ -102,4 +102,24 @@ Public Class InputTests
         CloseAll()
     End Sub
 
+    <Fact>
+    Public Sub StopEndsARunningSearchAndStaysOnTheInputScreen()
+        Dim f As Form2 = InputScreen()
+        f.Text4.Text = "40"
+        For i As Short = 0 To 39
+            f.Text41(i).Text = If(i Mod 2 = 0 Or i = 39, "3.17", "3.5")
+            f.Text43(i).Text = "0.1"
+        Next
+        ' The search clears stopflag once before its passes, so the stop is clicked on every tick.
+        Dim t As New Timer With {.Interval = 1}
+        AddHandler t.Tick, Sub() f.NlayInt.PerformClick()
+        t.Start()
+        Raise(f, "Command31_Click")
+        t.Stop()
+        Assert.True(stopflag)
+        Assert.True(f.Visible)
+        Assert.False(File.Exists(Path.Combine(Education, "NL5.tmp")))
+        CloseAll()
+    End Sub
+
 End Class
