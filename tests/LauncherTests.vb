@@ -77,4 +77,31 @@ Public Class LauncherTests
         CloseAll()
     End Sub
 
+    <Fact>
+    Public Sub HelpHandsItsPageToTheOpenerOnEachScreen()
+        Calculate()
+        ' A recording xdg-open first on PATH; the pages are found from the current directory.
+        Dim bin As String = Path.Combine(Education, "bin"), record As String = Path.Combine(Education, "opened")
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & record & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH"), oldDir As String = CurDir()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+        ChDir(SrcDir)
+        Try
+            For Each item As ToolStripMenuItem In {New Form1().NlayWay, My.Forms.Form2.NlayWay, My.Forms.Form3.NlayWay}
+                item.PerformClick()
+            Next
+            For i As Integer = 1 To 50
+                If File.Exists(record) AndAlso File.ReadAllLines(record).Length = 3 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal(New String() {"gamen1.htm", "gamen2.htm", "gamen3.htm"}, File.ReadAllLines(record).Select(Function(l) Path.GetFileName(l)).OrderBy(Function(l) l).ToArray())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+            ChDir(oldDir)
+            CloseAll()
+        End Try
+    End Sub
+
 End Class
