@@ -71,6 +71,7 @@ Friend Class Form1
 		Form3.Visible = True
 		Exit Sub
 Event_hdr:
+		FileClose(1)
 		MsgBox("ファイルが見つかりません。")
 	End Sub
 
@@ -104,7 +105,7 @@ Event_hdr:
 		'ダイアログの終了
 		Folder.Dispose()
 		'パスが選択されたとき
-		If S <> "" Then
+		If S <> "" And IO.Directory.Exists(S) Then
 			'選択フォルダの保存内容を表示
 			File = IO.Directory.GetFiles(S, "*")
 			ListBox1.Items.Clear()
@@ -146,6 +147,7 @@ Event_hdr:
 		Koumoku = ""
 		' Items.Clear raises this event with no selection, so there is nothing to read.
 		If Me.ListBox1.SelectedItem Is Nothing Then Exit Sub
+		On Error GoTo Event_hdr
 		NLfile = Me.TextBox2.Text & "\" & (Me.ListBox1.SelectedItem)
 		FileOpen(1, NLfile, OpenMode.Input)
 		' Input stops at a comma or line end, so only the first field of the file is shown as its
@@ -153,6 +155,10 @@ Event_hdr:
 		Input(1, Koumoku)
 		Me.TextBox1.Text = Koumoku
 		FileClose(1)
+		Exit Sub
+Event_hdr:
+		FileClose(1)
+		MsgBox("ファイルが見つかりません。")
 	End Sub
 
 	Private Sub ListBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.DoubleClick
@@ -178,6 +184,7 @@ Event_hdr:
 		Form3.Visible = True
 		Exit Sub
 Event_hdr:
+		FileClose(1)
 		MsgBox("ファイルが見つかりません。")
 	End Sub
 
@@ -190,6 +197,7 @@ Event_hdr:
 			Folder = Me.TextBox2.Text
 			'パスが選択されたとき
 			If Folder <> "" Then
+				If Not IO.Directory.Exists(Folder) Then MsgBox("フォルダが見つかりません。") : Exit Sub
 				'選択フォルダの保存内容を表示
 				File = IO.Directory.GetFiles(Folder, "*")
 				ListBox1.Items.Clear()
@@ -227,7 +235,7 @@ Event_hdr:
 		'ダイアログの終了
 		Folder.Dispose()
 		'パスが選択されたとき
-		If S <> "" Then
+		If S <> "" And IO.Directory.Exists(S) Then
 			'選択フォルダの保存内容を表示
 			File = IO.Directory.GetFiles(S, "*")
 			ListBox1.Items.Clear()

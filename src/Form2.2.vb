@@ -139,8 +139,9 @@ Partial Friend Class Form2
 			Dim dSeido As Long = seido1 - seido2
 			dZ = dSekaiKosuu - dKZ
 			' On the first pass dKZ equals dSekaiKosuu, so dZ is 0. The guard skips the estimate
-			' until at least one halving is done.
-			If dZ <> 0 Then
+			' until at least one halving is done, and when a zero z0 end has made the counts
+			' infinite or NaN (every comparison with NaN is false).
+			If dZ > 0 And dZ < dSekaiKosuu Then
 				Dim Jikan As Short
 				' Remaining time in minutes is elapsed seconds × halvings left / halvings done.
 				' With 30 s, 5 done and 20 left: 120 s, 2 minutes. Adding 0.9 before Fix rounds
@@ -173,6 +174,7 @@ Partial Friend Class Form2
 				Exit Do
 			End If
 		Loop 
+		Gr.Dispose() : Pen1.Dispose() : Brush1.Dispose()
 	End Sub
 	Sub put_data(ByRef file As String)
 		
@@ -321,8 +323,8 @@ Partial Friend Class Form2
 	''' </summary>
 	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
 		
-		' Because of On Error Resume Next, a missing or short file does not stop the handler; the
-		' later steps still run and the label still changes.
+		' Because of On Error Resume Next, a missing or short file does not stop the read; the
+		' error is reported after it, and the screen and the label keep what they showed.
 		On Error Resume Next
 		
 		Dim Z As String
@@ -352,13 +354,6 @@ Partial Friend Class Form2
 		Dim AD() As Double
 		Dim KD() As Double
 		
-		'エラー処理コード
-		If Err.Number <> 0 Then
-			Dim ErrorMSG As String
-			ErrorMSG = "エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description
-			MsgBox(ErrorMSG, , "エラー")
-		End If
-		
 		CT0 = ""
 		CT1 = ""
 		' Sized to 40 entries, CF with 40 rows, to match the 40-field lines in the file.
@@ -372,6 +367,14 @@ Partial Friend Class Form2
 		Fl = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-1.DNL"
 		FileOpen(1, Fl, OpenMode.Input)
 		Call get_data(CT0, LMD, MODE, DMD, NN, iK, m1, a, VF, m0, N, k, KZ, AZ, S3, PP2, CT1, b, c, CF, d)
+		'エラー処理コード
+		If Err.Number <> 0 Then
+			FileClose(1)
+			Dim ErrorMSG As String
+			ErrorMSG = "エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description
+			MsgBox(ErrorMSG, , "エラー")
+			Exit Sub
+		End If
 		'UPGRADE_WARNING: オブジェクト msg, NN の既定プロパティが規定値に解決されました。詳細については、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"' をクリックしてください。
 		Call hyouji_moji(CT0, LMD, MODE, DMD, NN, iK, m1, a, VF, KZ, CT1, AZ, S3, PP2, m0, N, k, b, c, CF, d)
 		FileClose(1)
@@ -604,13 +607,6 @@ Partial Friend Class Form2
 		Dim AD() As Double
 		Dim KD() As Double
 		
-		'エラー処理コード
-		If Err.Number <> 0 Then
-			Dim ErrorMSG As String
-			ErrorMSG = "エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description
-			MsgBox(ErrorMSG, , "エラー")
-		End If
-		
 		CT0 = ""
 		CT1 = ""
 		ReDim b(40)
@@ -622,6 +618,14 @@ Partial Friend Class Form2
 		
 		FileOpen(1, Fl, OpenMode.Input)
 		Call get_data(CT0, LMD, MODE, DMD, NN, iK, m1, a, VF, m0, N, k, KZ, AZ, S3, PP2, CT1, b, c, CF, d)
+		'エラー処理コード
+		If Err.Number <> 0 Then
+			FileClose(1)
+			Dim ErrorMSG As String
+			ErrorMSG = "エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description
+			MsgBox(ErrorMSG, , "エラー")
+			Exit Sub
+		End If
 		'UPGRADE_WARNING: オブジェクト msg, NN の既定プロパティが規定値に解決されました。詳細については、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"' をクリックしてください。
 		Call hyouji_moji(CT0, LMD, MODE, DMD, NN, iK, m1, a, VF, KZ, CT1, AZ, S3, PP2, m0, N, k, b, c, CF, d)
 		FileClose(1)

@@ -136,7 +136,6 @@ Partial Friend Class Form2
         'Long型は-9223372036854775808～9223372036854775807
         On Error Resume Next
         Err.Clear()
-        If Err.Number <> 0 Then MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー")
         Dim Filename_to_read, Filename_full As String
         Dim aoi_moji As String = "", nazo1_moji As String = ""
         Dim Xdata(40), ZL(40) As Double
@@ -149,8 +148,8 @@ Partial Friend Class Form2
         Dim X_mae, kaidenritu_mae As Double
         Dim X_ato, kaidenritu_ato As Double
         Dim X_atarasii, tyouhukugo_dori_kaisu As Short
-        ' Under On Error Resume Next a missing file does not stop the handler. The reads and
-        ' display calls that follow still run, and Label100 is still set from the file name.
+        ' Under On Error Resume Next a missing or short file is reported after the read, and the
+        ' screen and Label100 keep what they showed.
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-3.DNL"
         ' File number 1 is shared by every loader here and by Command31_Click. It must be closed
         ' before any of them opens it again, so FileClose(1) stays at the end of each handler.
@@ -158,6 +157,7 @@ Partial Friend Class Form2
         ' The two calls list the same variables in different orders. Each list must follow its own
         ' routine's parameters.
         Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
         Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
@@ -348,7 +348,6 @@ Partial Friend Class Form2
         'Long型は-9223372036854775808～9223372036854775807
         On Error Resume Next
         Err.Clear()
-        If Err.Number <> 0 Then MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー")
         Dim Filename_to_read, Filename_full As String
         Dim aoi_moji As String = "", nazo1_moji As String = ""
         Dim Xdata(40), ZL(40) As Double
@@ -364,6 +363,7 @@ Partial Friend Class Form2
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-4.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
         Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
         Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
@@ -374,7 +374,6 @@ Partial Friend Class Form2
         'Long型は-9223372036854775808～9223372036854775807
         On Error Resume Next
         Err.Clear()
-        If Err.Number <> 0 Then MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー")
         Dim Filename_to_read, Filename_full As String
         Dim aoi_moji As String = "", nazo1_moji As String = ""
         Dim Xdata(40), ZL(40) As Double
@@ -390,6 +389,7 @@ Partial Friend Class Form2
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-5.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
         Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
         Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
@@ -400,7 +400,6 @@ Partial Friend Class Form2
         'Long型は-9223372036854775808～9223372036854775807
         On Error Resume Next
         Err.Clear()
-        If Err.Number <> 0 Then MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー")
         Dim Filename_to_read, Filename_full As String
         Dim aoi_moji As String = "", nazo1_moji As String = ""
         Dim Xdata(40), ZL(40) As Double
@@ -416,6 +415,7 @@ Partial Friend Class Form2
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-6.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
         Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
         Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
@@ -426,7 +426,6 @@ Partial Friend Class Form2
         'Long型は-9223372036854775808～9223372036854775807
         On Error Resume Next
         Err.Clear()
-        If Err.Number <> 0 Then MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー")
         Dim Filename_to_read, Filename_full As String
         Dim aoi_moji As String = "", nazo1_moji As String = ""
         Dim Xdata(40), ZL(40) As Double
@@ -442,6 +441,7 @@ Partial Friend Class Form2
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-7.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
         Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
         Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
@@ -452,7 +452,6 @@ Partial Friend Class Form2
         'Long型は-9223372036854775808～9223372036854775807
         On Error Resume Next
         Err.Clear()
-        If Err.Number <> 0 Then MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー")
         Dim Filename_to_read, Filename_full As String
         Dim aoi_moji As String = "", nazo1_moji As String = ""
         Dim Xdata(40), ZL(40) As Double
@@ -468,6 +467,7 @@ Partial Friend Class Form2
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-8.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
         Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
         Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
@@ -478,7 +478,6 @@ Partial Friend Class Form2
         'Long型は-9223372036854775808～9223372036854775807
         On Error Resume Next
         Err.Clear()
-        If Err.Number <> 0 Then MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー")
         Dim Filename_to_read, Filename_full As String
         Dim aoi_moji As String = "", nazo1_moji As String = ""
         Dim Xdata(40), ZL(40) As Double
@@ -494,6 +493,7 @@ Partial Friend Class Form2
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-9.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
         Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
         Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)

@@ -309,6 +309,7 @@ Partial Friend Class Form2
 		' repaints.
 		CID.FillRectangle(Brush, 0, 0, 10000, 100)
 		Label1.Text = ""
+		CID.Dispose() : Pen.Dispose() : Brush.Dispose()
 	End Sub
 	Public Sub NlayMenu_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles NlayMenu.Click
 		' endflag is cleared before Close so the FormClosed handler does not end the program, and
@@ -331,10 +332,6 @@ Partial Friend Class Form2
 		Dim Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, GK, GH, GZ As Short
 		Dim ANG(40, 2) As Double
 		Dim MG(40) As Double
-		If Err.Number <> 0 Then
-			err_message = "エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & Chr(13) & Err.Description
-			MsgBox(err_message, MsgBoxStyle.OKOnly, "エラー")
-		End If
 		kow = ""
 		name = ""
 		'--ファイル読込み
@@ -350,6 +347,13 @@ Partial Friend Class Form2
 		End If
 		FileOpen(1, path, OpenMode.Input)
 		get_data(kow, Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, GK, GH, GZ, lam0, MZ, GI, GR, name, d, EX, ANG, MG)
+		' A file that fails to open or read is reported, and the screen keeps its values.
+		If Err.Number <> 0 Then
+			FileClose(1)
+			err_message = "エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & Chr(13) & Err.Description
+			MsgBox(err_message, MsgBoxStyle.OKOnly, "エラー")
+			Exit Sub
+		End If
 		'--文字の表示
 		hyouji_moji(kow, Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, lam0, name, MZ, GI, GR, GK, GH, GZ, d, EX, ANG, MG)
 		FileClose(1)
@@ -380,7 +384,7 @@ Partial Friend Class Form2
 		SaveFileDialog1.CreatePrompt = False
 		ansOK = SaveFileDialog1.ShowDialog
 		path = SaveFileDialog1.FileName
-		If path = "" Then
+		If path = "" Or ansOK <> DialogResult.OK Then
 			Exit Sub
 		End If
 		' The normal path jumps over the error handler.
@@ -388,8 +392,9 @@ Partial Friend Class Form2
 FileError:
 		FileClose(1)
 		' Any error in this routine, including one raised inside put_data, closes file number 1
-		' and restarts at Write_go, so put_data still runs.
-		Resume Write_go
+		' and is reported; the title is left as it was.
+		MsgBox("エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & Chr(13) & Err.Description, MsgBoxStyle.OKOnly, "エラー")
+		Exit Sub
 Write_go:
 		put_data(path)
 		' ファイル名をタイトルとする

@@ -457,6 +457,7 @@ continue1:
             KPRE = KZ3
         End If
 FINAL:
+        Px.Dispose() : Pen1.Dispose() : Myblush1.Dispose()
 
     End Sub
 
@@ -474,7 +475,7 @@ FINAL:
         loss = Int(Val(s(2)) + 0.5)
         If loss <> 1 And loss <> -1 Then loss = -1
         L1 = Int(Val(s(3)) + 0.5)
-        If L1 < 0 And L1 > 3 Then L1 = 1
+        If L1 < 0 Or L1 > 3 Then L1 = 1
         n = Val(s(4))
         If n <= 1 Then n = 2
         WLH = Val(s(5))

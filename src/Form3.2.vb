@@ -329,6 +329,7 @@ Lastnext_:
 Lastnext:
 
 L04:
+        gREDPEN.Dispose() : gREBrush.Dispose()
 
 
     End Sub

@@ -81,8 +81,8 @@ Partial Friend Class Form3
 			I = 0
 			Do 
 				obj.DrawLine(mypen, (X0 + I) * bai, (Y0 - 4) * bai, (X0 + I) * bai, Y0 * bai)
-				I = I + 400
-			Loop Until I > 4000
+				I = I + 40
+			Loop Until I > 400
 		End If
 		
 		J = 0

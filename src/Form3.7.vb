@@ -554,7 +554,7 @@ Partial Friend Class Form3
 		
 		ReDim digit(12)
 		' Any failure while reading the digit settings (missing file, too few values) jumps to
-		' 1000.
+		' 1000, which closes the file and writes the defaults back.
 		On Error GoTo 1000
 		' 画面のlayerに対するteisuuの書き上げ
 		FNum = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\digit.tmp"
@@ -577,6 +577,7 @@ Partial Friend Class Form3
 		digit(10) = 0
 		digit(11) = 0
 		digit(12) = 3
+		FileClose(1)
 		FileOpen(1, FNum, OpenMode.Output)
 		For i = 1 To 12
 			Write(1, digit(i))

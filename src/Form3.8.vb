@@ -178,8 +178,8 @@ Partial Friend Class Form3
         SaveFileDialog1.CreatePrompt = False
         hozon_shori = SaveFileDialog1.ShowDialog() '上の規定でダイアログを開く
         hozon_file = SaveFileDialog1.FileName '探したファイル名を代入
-        ' A blank name skips writing and leaves the handler through label 19.
-        If hozon_file = "" Then GoTo 19 'ファイル名が与えられていない時終了
+        ' A blank name or a cancelled dialog skips writing and leaves the handler through label 19.
+        If hozon_file = "" Or hozon_shori <> DialogResult.OK Then GoTo 19 'ファイル名が与えられていない時終了
         '結果ファイルに書き込むデータも変わるテキストボックスの中から取り出す
         mdfie = Val(Text3.Text)
         lmobe = Val(Text10.Text)
@@ -194,6 +194,7 @@ Partial Friend Class Form3
 hairimasen: 
         '開いていなかったらここに飛ぶ
         FileClose(1) 'ファイルを閉じる
+        MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー")
 19:
     End Sub
 	Sub PrinterShow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PrinterShow.Click
@@ -368,6 +369,7 @@ D_nai, nL, nL_saikeisan, omega, lmbd0, kai)
                 gs.DrawString(" n=" + VB6.Format(dousetu(ixn, 0), shotai(8)) + "  γx=" + VB6.Format(gx(ixn), shotai(10)) + FNsgn(neffx(ixn)) + "j" + VB6.Format(Abs(neffx(ixn)), shotai(11)) + "  閉込=" + VB6.Format(tojikome(ixn, 0), shotai(12)), Myfont, mybrush, 300 * moji, (1000 + ixn * 30) * moji)
             Next
         Next
+        mypen.Dispose() : mybrush.Dispose() : Myfont.Dispose()
     End Sub
 	Private Sub Text1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.DoubleClick
         Form7.Visible = True

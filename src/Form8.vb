@@ -44,6 +44,7 @@ Partial Friend Class Form8
 		Exit Sub
 ' Any failure in the copy, open, read or conversion shows the same message.
 err: 
+		FileClose(1)
 		buf = MsgBox("ファイルが見つかりません。")
 		Exit Sub
 		
@@ -76,7 +77,7 @@ err:
 		TextBox2.Text = file1
 		dlg.Dispose()
 		
-		If file1 = "" Then Exit Sub
+		If file1 = "" Or Not System.IO.Directory.Exists(file1) Then Exit Sub
 		f = System.IO.Directory.GetFiles(file1, "*")
 		'VBではFindFileが無いので、listbox1に書いて逃げる
 		ListBox1.Items.Clear()
@@ -109,6 +110,7 @@ err:
 		
 		Commnnt = ""
 		
+		On Error GoTo err
 		' Items.Clear also fires this handler with no selection.
 		If ListBox1.SelectedItem Is Nothing Then Exit Sub
 		buf = TextBox2.Text & "\" & ListBox1.SelectedItem
@@ -117,7 +119,10 @@ err:
 		Input(1, Commnnt)
 		TextBox1.Text = Commnnt
 		FileClose(1)
-		
+		Exit Sub
+err: 
+		FileClose(1)
+		buf = MsgBox("ファイルが見つかりません。")
 		
 	End Sub
 	
@@ -153,6 +158,7 @@ err:
 		End If
 		Exit Sub
 err: 
+		FileClose(1)
 		buf = MsgBox("ファイルが見つかりません。")
 		Exit Sub
 		
@@ -171,6 +177,7 @@ err:
 			inputStr = TextBox2.Text
 
 			If inputStr = "" Then Exit Sub
+			If Not System.IO.Directory.Exists(inputStr) Then MsgBox("フォルダが見つかりません。") : Exit Sub
 			f = System.IO.Directory.GetFiles(inputStr, "*")
 			'VBではFindFileが無いので、listbox1に書いて逃げる
 			ListBox1.Items.Clear()

@@ -247,14 +247,14 @@ Module Module1
             Input(1, item(I1))
         Next
         For I1 = 1 To N
-            ' CDbl, unlike Val, throws on an empty or non-numeric field.
-            CF(I1, 0) = CDbl(item(I1))
+            ' Val reads the dot that Str writes, whatever the system's decimal separator.
+            CF(I1, 0) = Val(item(I1))
         Next
         For I1 = 1 To N
             Input(1, item(I1))
         Next
         For I1 = 1 To N
-            CF(I1, 1) = CDbl(item(I1))
+            CF(I1, 1) = Val(item(I1))
         Next
     End Sub
 
@@ -474,6 +474,8 @@ FindRow:
                     ' 3.484, and the layer drops out at M = 11, where 11/3 > 3.5.
                     If AN(J, 0) < M / NN * Pi / (K0 * D(J)) Then Continue For
                     AN(i3, 0) = Math.Sqrt(AN(J, 0) ^ 2 - (M / NN * Pi / (K0 * D(J))) ^ 2)
+                Else
+                    Continue For
                 End If
                 ' In the lossless case, candidates at or below the layer 1 index are dropped.
                 If loss < 0 And AN(i3, 0) <= AN(1, 0) Then Continue For
@@ -1449,11 +1451,11 @@ Finish:
 
         ' Within equal imaginary parts, order by real part, descending
         I3 = 0
-        I2 = 0
+        I2 = 1
         Do While I3 < L - 1 And I2 < L
-            I3 = I2 + 1
+            I3 = I2
             I2 = I3 + 1
-            Do While W(I3, 1) = W(I2, 1) And I2 < L
+            Do While I2 <= L AndAlso W(I3, 1) = W(I2, 1)
                 I2 = I2 + 1
             Loop
             For I1 = I3 To I2 - 1
@@ -1505,13 +1507,13 @@ Finish:
         Dim i, m, j, jj, k As Short
         Dim den, pvi, pvr, fi, fr, si, sr, tr, ti As Double
 
-        ' No partial pivoting. A zero pivot triggers a row swap, and each row k is divided by its
-        ' pivot, so back substitution treats the diagonal as 1.
+        ' No partial pivoting. A zero pivot triggers a swap with a row below it, and each row k is
+        ' divided by its pivot, so back substitution treats the diagonal as 1.
         For k = 1 To N - 1
             pvr = Aa(k, k, 0)
             pvi = Aa(k, k, 1)
             den = pvr * pvr + pvi * pvi
-            m = 0
+            m = k
             Do While den = 0
                 m = m + 1
                 ' On failure a message is shown and xx is left unchanged.
@@ -1703,6 +1705,7 @@ Finish:
         K0 = 6.28318530717958 / WL
         Gyouretsu2(L, A, ANN, DeltaX, K0)
         cg(L, L, A, W, ierr)
+        If ierr <> 0 Then MsgBox("固有値が収束しません。", MsgBoxStyle.OkOnly) : Exit Sub
         Application.DoEvents()
         If stopflag Then Exit Sub
 

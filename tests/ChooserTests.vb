@@ -6,6 +6,7 @@ Public Class ChooserTests
     Public Sub ListsTheResultFilesAndShowsTheComment()
         FreshFolder()
         WriteFile("a.NL5", """first"",")
+        WriteFile("e.NL5", "")
         WriteFile("NL5.tmp", """t"",")
         Dim other As String = Path.Combine(Education, "other")
         Directory.CreateDirectory(other)
@@ -13,12 +14,25 @@ Public Class ChooserTests
         Dim f As Form8 = My.Forms.Form8
         f.Visible = True
         Application.DoEvents()
-        Assert.Equal(New String() {"a.NL5"}, f.ListBox1.Items.Cast(Of String).ToArray())
-        f.ListBox1.SelectedIndex = 0
+        Assert.Equal(New String() {"a.NL5", "e.NL5"}, f.ListBox1.Items.Cast(Of String).OrderBy(Function(s) s).ToArray())
+        ' An empty file is reported and closed again.
+        Assert.Single(WithDialogs(Sub() f.ListBox1.SelectedItem = "e.NL5"))
+        f.ListBox1.SelectedItem = "a.NL5"
         Assert.Equal("first", f.TextBox1.Text)
+        Dim seen = WithDialogs(Sub()
+                                   f.TextBox2.Text = Path.Combine(Education, "missing")
+                                   Raise(f, "TextBox2_KeyPress", New KeyPressEventArgs(ChrW(13)))
+                               End Sub)
+        Assert.Contains("フォルダが見つかりません。", seen.Single())
         f.TextBox2.Text = other
         Raise(f, "TextBox2_KeyPress", New KeyPressEventArgs(ChrW(13)))
         Assert.Equal(New String() {"c.nl5"}, f.ListBox1.Items.Cast(Of String).ToArray())
+        ' With no data folder the list is empty.
+        CloseAll()
+        Directory.Delete(Education, True)
+        f = My.Forms.Form8
+        f.Visible = True
+        Assert.Empty(f.ListBox1.Items)
         CloseAll()
     End Sub
 
@@ -41,12 +55,21 @@ Public Class ChooserTests
     <Fact>
     Public Sub ReadWithNothingChosenSaysFileNotFound()
         FreshFolder()
+        WriteFile("a.NL5", """first"",")
+        WriteFile("s.NL5", """short""")
         Dim f As Form8 = My.Forms.Form8
         f.Visible = True
         Application.DoEvents()
         Dim seen = WithDialogs(Sub() f.Command2.PerformClick())
         Assert.Single(seen)
         Assert.Contains("ファイルが見つかりません。", seen(0))
+        ' A file with no type field is reported too, and file 1 is closed again.
+        For Each handler As String In {"Command2_Click", "ListBox1_DoubleClick"}
+            f.ListBox1.SelectedItem = "s.NL5"
+            Assert.Contains("ファイルが見つかりません。", WithDialogs(Sub() Raise(f, handler)).Single())
+            f.ListBox1.SelectedItem = "a.NL5"
+            Assert.Equal("first", f.TextBox1.Text)
+        Next
         CloseAll()
     End Sub
 

@@ -62,6 +62,15 @@ Module Helpers
         Return seen
     End Function
 
+    ''' <summary>Answers a file dialog as a user does: types the name and presses its Save or Open
+    ''' button. Any other window is closed.</summary>
+    Public Sub TypeFileName(ByVal d As Form, ByVal name As String)
+        Dim box As ComboBox = d.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then d.Close() : Return
+        box.Text = name
+        d.AcceptButton.PerformClick()
+    End Sub
+
     Public Sub WriteFile(ByVal name As String, ByVal text As String)
         File.WriteAllText(Path.Combine(Education, name), text)
     End Sub
@@ -105,9 +114,10 @@ Module Helpers
 End Module
 
 ''' <summary>Stands where the plot routines expect a Graphics (they call it late-bound) and keeps
-''' the strings they write.</summary>
+''' the strings they write and the x of each end of the lines they draw.</summary>
 Public Class TextRecorder
     Public ReadOnly Strings As New List(Of String)
+    Public ReadOnly LineX As New List(Of Single)
 
     Public Sub DrawString(ByVal s As Object, ByVal font As Object, ByVal brush As Object, ByVal x As Object, ByVal y As Object)
         Strings.Add(CStr(s))
@@ -117,6 +127,8 @@ Public Class TextRecorder
     End Sub
 
     Public Sub DrawLine(ByVal pen As Object, ByVal x1 As Object, ByVal y1 As Object, ByVal x2 As Object, ByVal y2 As Object)
+        LineX.Add(CSng(x1))
+        LineX.Add(CSng(x2))
     End Sub
 
     Public Sub DrawRectangle(ByVal pen As Object, ByVal x As Object, ByVal y As Object, ByVal w As Object, ByVal h As Object)

@@ -33,6 +33,12 @@ Public Class InputTests
         Assert.Equal(1.3, Val(f.Text5.Text))
         Assert.Equal(0.5, Val(f.Text43(1).Text))
         Assert.Equal("NL5-3", f.Label100.Text)
+        ' Slot 1 was never saved: the load says so and the screen keeps its values.
+        Dim seen = WithDialogs(Sub() Raise(f, "Command1_Click"))
+        Assert.Single(seen)
+        Assert.StartsWith("エラー", seen(0))
+        Assert.Equal(1.3, Val(f.Text5.Text))
+        Assert.Equal("NL5-3", f.Label100.Text)
         CloseAll()
     End Sub
 
@@ -88,17 +94,27 @@ Public Class InputTests
         Dim f As Form2 = InputScreen()
         Dim saved As String = Path.Combine(Education, "slab.DNL")
         f.Text5.Text = "1.55"
-        WithDialogs(Sub() f.NlayWrite.PerformClick(), Sub(d)
-                                                           f.SaveFileDialog1.FileName = saved
-                                                           d.Close()
-                                                       End Sub)
+        WithDialogs(Sub() f.NlayWrite.PerformClick(), Sub(d) TypeFileName(d, saved))
         Assert.Equal("slab", f.Label100.Text)
+        ' A cancelled save writes nothing, not even to the last file's name.
+        File.Copy(saved, saved & ".bak")
+        File.Delete(saved)
+        WithDialogs(Sub() f.NlayWrite.PerformClick())
+        Assert.False(File.Exists(saved))
+        File.Move(saved & ".bak", saved)
         f.Text5.Text = "0.78"
-        WithDialogs(Sub() f.NlayRead.PerformClick(), Sub(d)
-                                                          f.OpenFileDialog1.FileName = saved
-                                                          d.Close()
-                                                      End Sub)
+        WithDialogs(Sub() f.NlayRead.PerformClick(), Sub(d) TypeFileName(d, saved))
         Assert.Equal(1.55, Val(f.Text5.Text))
+        ' A file that can't be read, or a place that can't be written, is reported and changes
+        ' nothing.
+        WriteFile("bad.DNL", """cut short""")
+        Dim seen = WithDialogs(Sub() f.NlayRead.PerformClick(), Sub(d) TypeFileName(d, Path.Combine(Education, "bad.DNL")))
+        Assert.Contains(seen, Function(s) s.StartsWith("エラー"))
+        Assert.Equal(1.55, Val(f.Text5.Text))
+        Assert.Equal("slab", f.Label100.Text)
+        seen = WithDialogs(Sub() f.NlayWrite.PerformClick(), Sub(d) TypeFileName(d, Path.Combine(Education, "missing", "x.DNL")))
+        Assert.Contains(seen, Function(s) s.StartsWith("エラー"))
+        Assert.Equal("slab", f.Label100.Text)
         CloseAll()
     End Sub
 

@@ -37,6 +37,11 @@ Public Class LauncherTests
         f.TextBox2.Text = other
         Raise(f, "TextBox2_KeyPress", New KeyPressEventArgs(ChrW(13)))
         Assert.Equal(New String() {"c.NL5"}, f.ListBox1.Items.Cast(Of String).ToArray())
+        ' A folder that isn't there is reported, and the list stays.
+        f.TextBox2.Text = Path.Combine(Education, "missing")
+        Dim seen = WithDialogs(Sub() Raise(f, "TextBox2_KeyPress", New KeyPressEventArgs(ChrW(13))))
+        Assert.Contains("フォルダが見つかりません。", seen.Single())
+        Assert.Equal(New String() {"c.NL5"}, f.ListBox1.Items.Cast(Of String).ToArray())
         CloseAll()
     End Sub
 

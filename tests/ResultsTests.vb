@@ -60,11 +60,21 @@ Public Class ResultsTests
         Dim f As Form3 = My.Forms.Form3
         Dim constants As String = f.Text1.Text
         Dim saved As String = Path.Combine(Education, "r.NL5")
-        WithDialogs(Sub() f.NlayWrite.PerformClick(), Sub(d)
-                                                           f.SaveFileDialog1.FileName = saved
-                                                           d.Close()
-                                                       End Sub)
+        ' Saved where a comma is the decimal separator, the confinement factors keep their value.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            WithDialogs(Sub() f.NlayWrite.PerformClick(), Sub(d) TypeFileName(d, saved))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         Assert.True(File.Exists(saved))
+        Assert.Equal(Fields("NL5.tmp")(4).Skip(10).Take(3).Select(Function(x) Val(x)), Fields("r.NL5")(4).Skip(10).Take(3).Select(Function(x) Val(x)))
+        ' A cancelled save writes nothing, not even to the last file's name.
+        File.Delete(saved)
+        WithDialogs(Sub() f.NlayWrite.PerformClick())
+        Assert.False(File.Exists(saved))
+        WithDialogs(Sub() f.NlayWrite.PerformClick(), Sub(d) TypeFileName(d, saved))
         WithDialogs(Sub() f.NlayMenu.PerformClick())
         Dim launcher As Form1 = My.Forms.Form1
         Assert.Contains("r.NL5", launcher.ListBox1.Items.Cast(Of String))
@@ -118,6 +128,10 @@ Public Class ResultsTests
         Assert.Equal("1", File.ReadAllText(Path.Combine(Education, "digit.tmp")).Split(","c)(2))
         Raise(f, "Form3_Load")
         Assert.Matches("κz=\d+\.\d（", f.Text1.Text)
+        ' A digits file that is cut short is replaced by the defaults.
+        File.WriteAllText(Path.Combine(Education, "digit.tmp"), "3,0,0")
+        Raise(f, "Form3_Load")
+        Assert.StartsWith("3,0,0,3,3,3,2,4,4,0,0,3,", File.ReadAllText(Path.Combine(Education, "digit.tmp")))
         CloseAll()
     End Sub
 
@@ -166,6 +180,17 @@ Public Class ResultsTests
         Dim fwhm As String = rec.Strings.Single(Function(s) s.StartsWith("半値全幅= "))
         ' The slab's pattern falls to half at about ±37 degrees.
         Assert.InRange(Val(fwhm.Substring(6)), 60, 85)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub NearFieldFrameFromANonZeroMinimumKeepsItsTicksInside()
+        Calculate()
+        Dim rec As New TextRecorder
+        Dim D() As Double = {0, 0, 0.0000002, 0}
+        My.Forms.Form3.WAKU_NFP(rec, New Pen(Color.Black), 1, -1, 0.000002, 0.0000005, 250, 265, 3, D)
+        ' The frame runs from x 250 to 650.
+        Assert.InRange(rec.LineX.Max(), 250, 650)
         CloseAll()
     End Sub
 

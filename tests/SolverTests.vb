@@ -88,4 +88,42 @@ Public Class SolverTests
         CloseAll()
     End Sub
 
+    <Fact>
+    Public Sub FiniteDifferenceRootsAreSortedAndZeroPivotsSwapWithLowerRows()
+        ' Lossless roots 2, 3, 4 come back in descending order with their original indices.
+        Dim L As Short = 3
+        Dim B(L, 2) As Double
+        B(1, 0) = 4 : B(2, 0) = 9 : B(3, 0) = 16
+        junbanB(B, L, 10, 0, 0, 0)
+        Assert.Equal({16.0, 9.0, 4.0}, {B(1, 0), B(2, 0), B(3, 0)})
+        Assert.Equal({3.0, 2.0, 1.0}, {B(1, 2), B(2, 2), B(3, 2)})
+        ' x1 = 1, x3 = 2, x2 = 3: the second pivot is zero.
+        Dim N As Short = 3
+        Dim A(N, N, 1), bb(N, 1), xx(N, 1) As Double
+        A(1, 1, 0) = 1 : A(2, 3, 0) = 1 : A(3, 2, 0) = 1
+        bb(1, 0) = 1 : bb(2, 0) = 2 : bb(3, 0) = 3
+        Assert.Empty(WithDialogs(Sub() cleq(A, bb, xx, N)))
+        Assert.Equal({1.0, 3.0, 2.0}, {xx(1, 0), xx(2, 0), xx(3, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub BisectionWithAZeroEndRunsToItsEnd()
+        Dim f As Form2 = InputScreen()
+        Dim n As Short = 3, L3 As Short = -1, LL2 As Short = 1, iiK As Short = 0
+        Dim K0 As Double = 2 * Math.PI / 0.00000078, KZ As Double, EB As Double = 3162277660.1683793
+        Dim AN(n, 1), E(n, 1), KZ1(1, 1) As Double
+        Dim AX(n), KX(n), AD(n), KD(n) As Double
+        Dim D() As Double = {0, 0, 0.0000002, 0}
+        Dim KAi As String = ""
+        AN(1, 0) = 3.17 : AN(2, 0) = 3.5 : AN(3, 0) = 3.17
+        For i As Integer = 1 To n
+            E(i, 0) = 1 / (K0 * 1.256637061435916E-06 * 299792458.0)
+        Next
+        KZ1(1, 0) = 3.5 * K0 * 0.9999999999
+        f.Hasamiuchi(n, AN, KAi, K0, KZ, L3, LL2, KZ1, iiK, E, EB, AX, KX, AD, KD, D)
+        ' The time estimate has no halving count to go on from a zero end and is left out.
+        Assert.InRange(KZ, 0, KZ1(1, 0))
+        CloseAll()
+    End Sub
+
 End Class
