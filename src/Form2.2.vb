@@ -33,7 +33,7 @@ Partial Friend Class Form2
 		Dim Y2 As Double
 		Dim Y3 As Double
 		Dim Epsilon As Double
-		Dim MODE As Short
+		Dim loss As Short
 		Dim i As Short
 		Dim z0 As Double
 		Dim z1 As Double
@@ -53,14 +53,14 @@ Partial Friend Class Form2
 		Dim Pen1 As New System.Drawing.Pen(Color.Black, 1) '太さ1ペン
 		Dim Brush1 As New System.Drawing.SolidBrush(Color.Black)
 		Epsilon = 0.00000001
-		MODE = -1
+		loss = -1
 		AZ = 0
 		Y1 = 0
 		Y3 = 0
 		KAi = "      "
-		Dim SekaiKosuu, SekaiKosuu2, dSekaiKosuu, dZ, dKZ As Double
-		Dim seido2 As Long
-		seido2 = 0
+		Dim S1, S2, TotalHalvings, DoneHalvings, LeftHalvings As Double
+		Dim StartSec As Long
+		StartSec = 0
 		If L3 > 0 Then
 			z0 = KZ1(LL2, 0)
 			z1 = KZ1(LL2, 1)
@@ -71,10 +71,10 @@ Partial Friend Class Form2
 		
 		Y13 = (z0 + z1) / 2
 		KZ = z0
-		Gyouretsu(MODE, n, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, SekaiKosuu, SekaiKosuu2)
+		Gyouretsu(loss, n, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, S1, S2)
 		Y1 = Ret
 		KZ = z1
-		Gyouretsu(MODE, n, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, SekaiKosuu, SekaiKosuu2)
+		Gyouretsu(loss, n, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, S1, S2)
 		Y3 = Ret
 		If z0 <> 0 Then
 			' Halvings needed to shrink the relative gap to Epsilon, log2(|z1/z0 - 1| / Epsilon),
@@ -110,24 +110,24 @@ Partial Friend Class Form2
 			' Lets the form repaint and handle clicks, so stopflag can change between iterations.
 			System.Windows.Forms.Application.DoEvents()
 			If stopflag = True Then Exit Do
-			If seido2 = 0 Then
+			If StartSec = 0 Then
 				' Seconds since midnight, taken from the hh:mm:ss fields of TimeString.
-				seido2 = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
+				StartSec = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
 				' Set once, on the first pass, as the total halving count the time estimate is
 				' measured against.
-				dSekaiKosuu = (Math.Log(System.Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315
+				TotalHalvings = (Math.Log(System.Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315
 			End If
 			KZ = Y13
-			Gyouretsu(MODE, n, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, SekaiKosuu, SekaiKosuu2)
+			Gyouretsu(loss, n, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, S1, S2)
 			Y2 = Ret
 			' Stops when the interval is within Epsilon of |z0| relative to it, for example |z0| =
 			' 2 stops at a width of 2e-8 or less. Y2 has just been evaluated at the midpoint, but
 			' it is not copied into the result.
 			If (System.Math.Abs(z1 - z0) <= Epsilon * System.Math.Abs(z0)) Then Exit Do
-			Dim seido1 As Long
-			seido1 = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
+			Dim NowSec As Long
+			NowSec = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
 			' Halvings still left for the current interval.
-			dKZ = (Math.Log(System.Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315
+			LeftHalvings = (Math.Log(System.Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315
 			If z0 <> 0 Then
 				zz3 = (Math.Log(System.Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315
 				Brush1.Color = Color.Yellow
@@ -136,22 +136,22 @@ Partial Friend Class Form2
 				Brush1.Color = Color.Lime
 				Gr.DrawRectangle(Pen1, 0, 0, (zz1 - zz3) * 100, 100)
 			End If
-			Dim dSeido As Long = seido1 - seido2
-			dZ = dSekaiKosuu - dKZ
-			' On the first pass dKZ equals dSekaiKosuu, so dZ is 0. The guard skips the estimate
+			Dim ElapsedSec As Long = NowSec - StartSec
+			DoneHalvings = TotalHalvings - LeftHalvings
+			' On the first pass LeftHalvings equals TotalHalvings, so DoneHalvings is 0. The guard skips the estimate
 			' until at least one halving is done, and when a zero z0 end has made the counts
 			' infinite or NaN (every comparison with NaN is false).
-			If dZ > 0 And dZ < dSekaiKosuu Then
-				Dim Jikan As Short
+			If DoneHalvings > 0 And DoneHalvings < TotalHalvings Then
+				Dim LeftMinutes As Short
 				' Remaining time in minutes is elapsed seconds × halvings left / halvings done.
 				' With 30 s, 5 done and 20 left: 120 s, 2 minutes. Adding 0.9 before Fix rounds
 				' any fraction above 0.1 up, so 2.2 shows 3.
-				Jikan = Fix((dSeido * dKZ / dZ) / 60 + 0.9)
-				Dim Jikan_fix As Short
-				Jikan_fix = Fix((dSeido * dSekaiKosuu / dZ) / 60)
+				LeftMinutes = Fix((ElapsedSec * LeftHalvings / DoneHalvings) / 60 + 0.9)
+				Dim TotalMinutes As Short
+				TotalMinutes = Fix((ElapsedSec * TotalHalvings / DoneHalvings) / 60)
 				' The label updates only when the projected total run is at least a minute.
-				If Jikan_fix > 0 Then
-					Label1.Text = " あと" & Str(Jikan) & "分"
+				If TotalMinutes > 0 Then
+					Label1.Text = " あと" & Str(LeftMinutes) & "分"
 				End If
 			End If
 			
@@ -334,39 +334,39 @@ Partial Friend Class Form2
 		'エラーをクリア
 		Err.Clear()
 		
-		Dim m, k, m0, mm, N, NN As Short
+		Dim m, NB2, IDV, mm, NB1, L3 As Short
 		Dim msg As String
-		Dim AZ, KZ As Double
-		Dim iK As Short
-		Dim Label1, LMD, MODE, DMD, m1, m2, m0a As Short
+		Dim XMAX, WLH As Double
+		Dim L4 As Short
+		Dim Label1, loss, L1, L2, L5, m2, m0a As Short
 		Dim CT As String
-		Dim CT1, CT2 As String
-		Dim b(), c() As Double
-		Dim a As Short
-		Dim CT0 As String
-		Dim d() As Double
+		Dim MODENAME, CT2 As String
+		Dim ALH(), ALF() As Double
+		Dim L6 As Short
+		Dim Comment As String
+		Dim DH() As Double
 		Dim Fl As String
-		Dim VF As Short
-		Dim CF(,) As Double
+		Dim n As Short
+		Dim NH(,) As Double
 		Dim AX() As Double
 		Dim KX() As Double
-		Dim S3, S4, PP2 As Double
+		Dim FX0, S4, imax As Double
 		Dim AD() As Double
 		Dim KD() As Double
 		
-		CT0 = ""
-		CT1 = ""
-		' Sized to 40 entries, CF with 40 rows, to match the 40-field lines in the file.
-		ReDim b(40)
-		ReDim c(40)
-		ReDim CF(40, 2)
-		ReDim d(40)
+		Comment = ""
+		MODENAME = ""
+		' Sized to 40 entries, NH with 40 rows, to match the 40-field lines in the file.
+		ReDim ALH(40)
+		ReDim ALF(40)
+		ReDim NH(40, 2)
+		ReDim DH(40)
 		
 		' Relative to the user's documents folder, so each Windows user has their own sample
 		' files.
 		Fl = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-1.DNL"
 		FileOpen(1, Fl, OpenMode.Input)
-		Call get_data(CT0, LMD, MODE, DMD, NN, iK, m1, a, VF, m0, N, k, KZ, AZ, S3, PP2, CT1, b, c, CF, d)
+		Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
 		'エラー処理コード
 		If Err.Number <> 0 Then
 			FileClose(1)
@@ -376,7 +376,7 @@ Partial Friend Class Form2
 			Exit Sub
 		End If
 		'UPGRADE_WARNING: オブジェクト msg, NN の既定プロパティが規定値に解決されました。詳細については、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"' をクリックしてください。
-		Call hyouji_moji(CT0, LMD, MODE, DMD, NN, iK, m1, a, VF, KZ, CT1, AZ, S3, PP2, m0, N, k, b, c, CF, d)
+		Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
 		FileClose(1)
 		
 		Dim iefilepath As String
@@ -587,37 +587,37 @@ Partial Friend Class Form2
 		'エラーをクリア
 		Err.Clear()
 		
-		Dim m, k, m0, mm, N, NN As Short
+		Dim m, NB2, IDV, mm, NB1, L3 As Short
 		Dim msg As String
-		Dim AZ, KZ As Double
-		Dim iK As Short
-		Dim Label1, LMD, MODE, DMD, m1, m2, m0a As Short
+		Dim XMAX, WLH As Double
+		Dim L4 As Short
+		Dim Label1, loss, L1, L2, L5, m2, m0a As Short
 		Dim CT As String
-		Dim CT1, CT2 As String
-		Dim b(), c() As Double
-		Dim a As Short
-		Dim CT0 As String
-		Dim d() As Double
+		Dim MODENAME, CT2 As String
+		Dim ALH(), ALF() As Double
+		Dim L6 As Short
+		Dim Comment As String
+		Dim DH() As Double
 		Dim Fl As String
-		Dim VF As Short
-		Dim CF(,) As Double
+		Dim n As Short
+		Dim NH(,) As Double
 		Dim AX() As Double
 		Dim KX() As Double
-		Dim S3 As Double, S4 As Double, PP2 As Double
+		Dim FX0 As Double, S4 As Double, imax As Double
 		Dim AD() As Double
 		Dim KD() As Double
 		
-		CT0 = ""
-		CT1 = ""
-		ReDim b(40)
-		ReDim c(40)
-		ReDim CF(40, 2)
-		ReDim d(40)
+		Comment = ""
+		MODENAME = ""
+		ReDim ALH(40)
+		ReDim ALF(40)
+		ReDim NH(40, 2)
+		ReDim DH(40)
 		
 		Fl = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-2.DNL"
 		
 		FileOpen(1, Fl, OpenMode.Input)
-		Call get_data(CT0, LMD, MODE, DMD, NN, iK, m1, a, VF, m0, N, k, KZ, AZ, S3, PP2, CT1, b, c, CF, d)
+		Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
 		'エラー処理コード
 		If Err.Number <> 0 Then
 			FileClose(1)
@@ -627,7 +627,7 @@ Partial Friend Class Form2
 			Exit Sub
 		End If
 		'UPGRADE_WARNING: オブジェクト msg, NN の既定プロパティが規定値に解決されました。詳細については、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"' をクリックしてください。
-		Call hyouji_moji(CT0, LMD, MODE, DMD, NN, iK, m1, a, VF, KZ, CT1, AZ, S3, PP2, m0, N, k, b, c, CF, d)
+		Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
 		FileClose(1)
 		
 		Dim iefilepath As String

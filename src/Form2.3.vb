@@ -137,17 +137,17 @@ Partial Friend Class Form2
         On Error Resume Next
         Err.Clear()
         Dim Filename_to_read, Filename_full As String
-        Dim aoi_moji As String = "", nazo1_moji As String = ""
-        Dim Xdata(40), ZL(40) As Double
-        Dim Ydata(40, 2) As Double
-        Dim DATA_ti_to_data(40) As Double
-        Dim N_Yousosuu As Short
-        Dim haba_only As Short, moji_size_kaisuu As Short
-        Dim hougaku_ability_ari_nasi As Short, moji_hyouji_suu As Short
-        Dim freq, Mue, Bunsan_z1, Henn As Short
-        Dim X_mae, kaidenritu_mae As Double
-        Dim X_ato, kaidenritu_ato As Double
-        Dim X_atarasii, tyouhukugo_dori_kaisu As Short
+        Dim Comment As String = "", MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 2) As Double
+        Dim DH(40) As Double
+        Dim L4 As Short
+        Dim L6 As Short, L5 As Short
+        Dim n As Short, IDV As Short
+        Dim loss, L1, L2, L3 As Short
+        Dim WLH, FX0 As Double
+        Dim XMAX, imax As Double
+        Dim NB1, NB2 As Short
         ' Under On Error Resume Next a missing or short file is reported after the read, and the
         ' screen and Label100 keep what they showed.
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-3.DNL"
@@ -156,9 +156,9 @@ Partial Friend Class Form2
         FileOpen(1, Filename_full, OpenMode.Input)
         ' The two calls list the same variables in different orders. Each list must follow its own
         ' routine's parameters.
-        Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
         If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
-        Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
         ' Drops the last four characters, the dot and extension, so "NL5-3.DNL" becomes "NL5-3". A
@@ -183,149 +183,149 @@ Partial Friend Class Form2
     ''' either does it close the form and show Form1.
     ''' </summary>
     Private Sub Command31_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command31.Click
-        Dim NL_title_file, NL_card_type, get_card_type, owari_gensho As String
+        Dim Comment, MODENAME, DT, KAi As String
         Dim card_type_moji() As String
-        Dim Mysyori_ari_nasi, Error_code As Integer
-        Dim i, haba_only, haba_a, haba_b, zouhuku_count As Short
-        Dim zeropoint_for, zeropoint_back, zeropoint_shita, zeropoint_ue As Short
-        Dim zu_niti_open, zu_niti_close, bunpu_for, bunpu_back, Kakudo_keisoku As Short
-        Dim jikkuraico, zouhuku_mode, hougaku_ability_ari_nasi, moji_hukugouti_x, moji_hukugouti_y, N_sekisou, N_X1, N_X2 As Short
-        Dim west, dense As Short
-        Dim bunpu_x, bunpu_y, bunpu_omega, dr, zu_backcolor, az_keisuu, indef_a, jiba_mu0 As Double
-        Dim mou_kakudo_keisoku, zanzo_kadenritu_keisan, zanzo_kadenritu_keisan_gawari As Double
-        Dim zu_hosoj_mae, zu_hosoj_ato, zu_hosoj_ue, zu_hosoj_shita As Double
-        Dim ko_moji(), ko_moji_koshin(), moji_tyuusei(), akiyousu() As Short
-        Dim bunpu_A(), bunpu_B(), bunpu_C(), bunpu_D(), C(), ZL_henkan(), ZL_junban(), moji_kesu(), moji_kesu2(), kairyou_ZL() As Double
-        Dim Mar_giho(,), Mar_giho_w(,), moji_kesu_mode(,), bunpu_B_m(,), ato_moji(,), k_meski(,), moji_bitti(,), bunpu_A_m2(,), bunpu_B_m2(,) As Double
-        Dim kairyou_moji(,,) As Double
-        Dim Filename_full As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-0.DNL"
+        Dim backcol, forcol As Integer
+        Dim i, L6, LL, N, DMD As Short
+        Dim i3, loss, Pos1, PosN As Short
+        Dim LLmax, L, LL1, LL0, direction As Short
+        Dim L3, L1, L2, L4, L5, IDV, NB1, NB2 As Short
+        Dim iiK, MODE As Short
+        Dim KZ, AZ, WL, imax, FX0, KZREF, C, MU0 As Double
+        Dim K0, XMAX, WLH As Double
+        Dim EB, KPRE, EQNR, EQNL As Double
+        Dim H1(), ko_moji_koshin(), iK(), akiyousu() As Short
+        Dim ALH(), ALF(), AX(), KX(), AL(), DH(), D(), AD(), KD(), kairyou_ZL() As Double
+        Dim AN(,), Mar_giho_w(,), NH(,), KZ1(,), ato_moji(,), KZ0(,), moji_bitti(,), E(,), bunpu_B_m2(,) As Double
+        Dim B(,,) As Double
+        Dim file As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-0.DNL"
         ' put_data is given the same path that get_data reads below, and it runs before that file
         ' is opened.
-        Call put_data(Filename_full)
+        Call put_data(file)
         ' The stop path below passes &H80000005 and &H80000008 to hyouji_shusei instead of this
         ' pair.
-        Mysyori_ari_nasi = &H8000000F : Error_code = &H8000000F
-        Call hyouji_shusei(Mysyori_ari_nasi, Error_code)
+        backcol = &H8000000F : forcol = &H8000000F
+        Call hyouji_shusei(backcol, forcol)
         ' Handles pending window messages so the form can repaint after hyouji_shusei before the
         ' long calculation starts.
         System.Windows.Forms.Application.DoEvents()
         '表示設定
-        NL_title_file = ""
-        NL_card_type = ""
+        Comment = ""
+        MODENAME = ""
         ' Bounds 0 to 40, set before get_data receives these arrays.
-        ReDim bunpu_A(40), bunpu_B(40), moji_kesu_mode(40, 1), ZL_henkan(40)
+        ReDim ALH(40), ALF(40), NH(40, 1), DH(40)
         ReDim card_type_moji(40)
-        get_card_type = "" : ReDim akiyousu(40)
-        owari_gensho = "" : haba_only = Val(Text17.Text)
+        DT = "" : ReDim akiyousu(40)
+        KAi = "" : L6 = Val(Text17.Text)
         '以前データ
-        FileOpen(1, Filename_full, OpenMode.Input)
-        Call get_data(NL_title_file, zeropoint_back, zouhuku_mode, hougaku_ability_ari_nasi, jikkuraico, moji_hukugouti_x, moji_hukugouti_y, haba_only, haba_b, N_sekisou, N_X1, N_X2, zanzo_kadenritu_keisan_gawari, zanzo_kadenritu_keisan, zu_backcolor, dr, NL_card_type, bunpu_A, bunpu_B, moji_kesu_mode, ZL_henkan)
+        FileOpen(1, file, OpenMode.Input)
+        Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
         FileClose(1)
-        ' The ReDim statements below size arrays from haba_b, zouhuku_count, N_X1 and N_X2, so
+        ' The ReDim statements below size arrays from N, DMD, NB1 and NB2, so
         ' these must hold their final values by then.
-        Call get_N_DMD_NB(haba_b, zouhuku_count, N_X1, N_X2)
-        ReDim Mar_giho(zouhuku_count, 1), C(haba_b), ZL_junban(haba_b)
-        ReDim bunpu_D(haba_b), bunpu_C(haba_b), k_meski(zouhuku_count, 1)
-        ' moji_kesu and moji_kesu2 get upper bound haba_b - 1. A haba_b of 0 gives them no
-        ' elements, and a negative haba_b makes this ReDim fail.
-        ReDim bunpu_B_m(N_X1, 1), Mar_giho_w(haba_b * 2, 1), ato_moji(N_X2, 1), kairyou_moji(haba_b, 2, 1), moji_kesu2(haba_b - 1), moji_kesu(haba_b - 1)
-        ReDim ko_moji(zouhuku_count), ko_moji_koshin(zouhuku_count), kairyou_ZL(zouhuku_count), moji_tyuusei(haba_b)
-        ReDim moji_bitti(haba_b, 1), bunpu_A_m2(haba_b, 1), bunpu_B_m2(haba_b, 1)
+        Call get_N_DMD_NB(N, DMD, NB1, NB2)
+        ReDim AN(DMD, 1), AL(N), D(N)
+        ReDim KX(N), AX(N), KZ0(DMD, 1)
+        ' AD and KD get upper bound N - 1. An N of 0 gives them no
+        ' elements, and a negative N makes this ReDim fail.
+        ReDim KZ1(NB1, 1), Mar_giho_w(N * 2, 1), ato_moji(NB2, 1), B(N, 2, 1), KD(N - 1), AD(N - 1)
+        ReDim H1(DMD), ko_moji_koshin(DMD), kairyou_ZL(DMD), iK(N)
+        ReDim moji_bitti(N, 1), E(N, 1), bunpu_B_m2(N, 1)
         '点群の色データ変換
-        Call data_conv(zeropoint_back, zouhuku_mode, moji_hukugouti_x, haba_b, bunpu_omega, zanzo_kadenritu_keisan_gawari, zanzo_kadenritu_keisan, NL_card_type, C, bunpu_A, bunpu_B, Mar_giho, moji_kesu_mode, ZL_junban, ZL_henkan, bunpu_A_m2, zu_hosoj_shita, zu_hosoj_ue, zu_hosoj_mae)
+        Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
         ' Speed of light in m/s.
-        indef_a = 2.99792458E+08
-        ' Period from angular frequency, 2π/ω; ω = 3.14159 gives 2. A zero bunpu_omega gives
+        C = 2.99792458E+08
+        ' Wavenumber 2π/WL; WL = 3.14159 gives 2. A zero WL gives
         ' Infinity rather than an exception, because this is Double division.
-        mou_kakudo_keisoku = 6.28318530717958 / bunpu_omega
+        K0 = 6.28318530717958 / WL
         ' Vacuum permeability, 4π×10^-7 H/m.
-        jiba_mu0 = 1.256637061435916E-06
-        az_keisuu = bunpu_x
-        ' For haba_b = 5 this is 8.
-        zu_niti_close = 2 * haba_b - 2
+        MU0 = 1.256637061435916E-06
+        KZREF = KZ
+        ' For N = 5 this is 8.
+        L = 2 * N - 2
         '地層番号付け
-        Call NR_junban(zeropoint_back, haba_b, Mar_giho, zouhuku_count, ko_moji, mou_kakudo_keisoku, ZL_junban, zeropoint_for)
+        Call NR_junban(loss, N, AN, DMD, H1, K0, D, i3)
         ' Cleared before the passes. It is read only after each DoEvents below, so a stop takes
         ' effect between passes.
         stopflag = False
         '折れ曲りのシミュレーション開始
-        If zeropoint_back > 0 Then
-            zu_niti_open = zeropoint_for
+        If loss > 0 Then
+            LLmax = i3
         Else
-            For zu_niti_open = 1 To zeropoint_for
+            For LLmax = 1 To i3
                 ' If a layer number appears more than once, the last position wins. If neither is
-                ' found, both stay 0, zu_niti_open is 0 and the loop below runs no pass.
-                If ko_moji(zu_niti_open) = 1 Then zeropoint_shita = zu_niti_open
-                If ko_moji(zu_niti_open) = haba_b Then zeropoint_ue = zu_niti_open
-            Next zu_niti_open
-            If zeropoint_shita >= zeropoint_ue Then
-                zu_niti_open = zeropoint_shita
+                ' found, both stay 0, LLmax is 0 and the loop below runs no pass.
+                If H1(LLmax) = 1 Then Pos1 = LLmax
+                If H1(LLmax) = N Then PosN = LLmax
+            Next LLmax
+            If Pos1 >= PosN Then
+                LLmax = Pos1
             Else
-                zu_niti_open = zeropoint_ue
+                LLmax = PosN
             End If
         End If
         '元の傾斜
-        zu_hosoj_ato = Mar_giho(ko_moji(1), 0) * mou_kakudo_keisoku * 2
-        ' Each pass uses haba_a and haba_a + 1 as positions in ko_moji, so the range ends at
-        ' zu_niti_open - 1. When jikkuraico > 0 the positions run upward from 1; otherwise they
+        KPRE = AN(H1(1), 0) * K0 * 2
+        ' Each pass uses LL and LL + 1 as positions in H1, so the range ends at
+        ' LLmax - 1. When L3 > 0 the positions run upward from 1; otherwise they
         ' run downward to 1.
-        If jikkuraico > 0 Then
-            bunpu_back = 1 : bunpu_for = zu_niti_open - 1 : Kakudo_keisoku = 1
+        If L3 > 0 Then
+            LL0 = 1 : LL1 = LLmax - 1 : direction = 1
         Else
-            bunpu_back = zu_niti_open - 1 : bunpu_for = 1 : Kakudo_keisoku = -1
+            LL0 = LLmax - 1 : LL1 = 1 : direction = -1
         End If
         '入れ替り開始
-        For haba_a = bunpu_back To bunpu_for Step Kakudo_keisoku
-            dense = 0
+        For LL = LL0 To LL1 Step direction
+            MODE = 0
             ' Zero takes this branch here but the Loss_ARI branch below, which tests < 0.
-            If zeropoint_back <= 0 Then
+            If loss <= 0 Then
                 '流向きを決める（流量がプラスの時には東西入れ替って計算する）
-                For i = 1 To haba_b
+                For i = 1 To N
                     ' Marks each layer against the mean of the pair. With values 2 and 4 the mean
                     ' is 3, so a layer at 5 gets -1 and one at 3 gets 1; equal to the mean counts
                     ' as 1.
-                    If (Mar_giho(ko_moji(haba_a), 0) + Mar_giho(ko_moji(haba_a + 1), 0)) / 2 < Mar_giho(i, 0) Then moji_tyuusei(i) = -1 Else moji_tyuusei(i) = 1
+                    If (AN(H1(LL), 0) + AN(H1(LL + 1), 0)) / 2 < AN(i, 0) Then iK(i) = -1 Else iK(i) = 1
                 Next
                 ' Both outer layers must be at or below the mean, otherwise this pair is skipped.
-                If moji_tyuusei(1) < 0 Or moji_tyuusei(haba_b) < 0 Then Continue For
-                ' west counts the inner layers marked 1. With haba_b of 2 or less there are none,
+                If iK(1) < 0 Or iK(N) < 0 Then Continue For
+                ' iiK counts the inner layers marked 1. With N of 2 or less there are none,
                 ' and it stays 0.
-                west = 0
-                For i = 2 To haba_b - 1
+                iiK = 0
+                For i = 2 To N - 1
                     '界面のない地層はスキップ
-                    If moji_tyuusei(i) > 0 Then west = west + moji_tyuusei(i)
+                    If iK(i) > 0 Then iiK = iiK + iK(i)
                 Next i
             End If
-            Call KZ_shoki1(haba_a, k_meski, Mar_giho, mou_kakudo_keisoku, ko_moji)
-            If k_meski(haba_a, 0) < k_meski(haba_a, 1) Then Continue For '記号変換されていない地層はスキップ
-            Call KZ_shoki2(zeropoint_back, west, haba_a, k_meski, bunpu_B_m, N_X1)
+            Call KZ_shoki1(LL, KZ0, AN, K0, H1)
+            If KZ0(LL, 0) < KZ0(LL, 1) Then Continue For '記号変換されていない地層はスキップ
+            Call KZ_shoki2(loss, iiK, LL, KZ0, KZ1, NB1)
             '地層数が少ない場合
-            If zeropoint_back < 0 Then
-                Call Loss_NASHI(haba_b, zouhuku_count, Mar_giho, moji_tyuusei, west, az_keisuu, dense, mou_kakudo_keisoku, bunpu_y, bunpu_x, bunpu_C, bunpu_D, moji_kesu, moji_kesu2, bunpu_A_m2, zu_hosoj_mae, jikkuraico, N_X1, bunpu_B_m, kairyou_moji, get_card_type, ZL_junban, owari_gensho)
+            If loss < 0 Then
+                Call Loss_NASHI(N, DMD, AN, iK, iiK, KZREF, MODE, K0, AZ, KZ, AX, KX, AD, KD, E, EB, L3, NB1, KZ1, B, DT, D, KAi)
                 System.Windows.Forms.Application.DoEvents()
                 '解がある
-                If owari_gensho = "解あり" Then
+                If KAi = "解あり" Then
                     ' Leaves the form open with the result shown. Me.Close below is not reached.
                     Exit Sub
                     '中止
                 ElseIf stopflag Then
-                    Mysyori_ari_nasi = &H80000005 : Error_code = &H80000008
-                    Call hyouji_shusei(Mysyori_ari_nasi, Error_code) : Exit Sub
+                    backcol = &H80000005 : forcol = &H80000008
+                    Call hyouji_shusei(backcol, forcol) : Exit Sub
                 End If
                 '地層数が多い場合
             Else
-                Call Loss_ARI(haba_b, zouhuku_count, jikkuraico, Mar_giho, moji_tyuusei, bunpu_B_m, N_X1, N_X2, mou_kakudo_keisoku, bunpu_y, bunpu_x, dense, bunpu_C, bunpu_D, moji_kesu, moji_kesu2, ZL_junban, kairyou_moji, zu_hosoj_mae, bunpu_A_m2, az_keisuu, zu_hosoj_ato, get_card_type, owari_gensho)
+                Call Loss_ARI(N, DMD, L3, AN, iK, KZ1, NB1, NB2, K0, AZ, KZ, MODE, AX, KX, AD, KD, D, B, EB, E, KZREF, KPRE, DT, KAi)
                 System.Windows.Forms.Application.DoEvents()
                 '解がある
-                If owari_gensho = "解あり" Then
+                If KAi = "解あり" Then
                     Exit Sub
                     '中止
                 ElseIf stopflag Then
-                    Mysyori_ari_nasi = &H80000005 : Error_code = &H80000008
-                    Call hyouji_shusei(Mysyori_ari_nasi, Error_code) : Exit Sub
+                    backcol = &H80000005 : forcol = &H80000008
+                    Call hyouji_shusei(backcol, forcol) : Exit Sub
                 End If
             End If
-        Next haba_a
+        Next LL
         ' Reached only after all passes finish without a result or a stop.
         endflag = False
         Me.Close()
@@ -349,22 +349,22 @@ Partial Friend Class Form2
         On Error Resume Next
         Err.Clear()
         Dim Filename_to_read, Filename_full As String
-        Dim aoi_moji As String = "", nazo1_moji As String = ""
-        Dim Xdata(40), ZL(40) As Double
-        Dim Ydata(40, 2) As Double
-        Dim DATA_ti_to_data(40) As Double
-        Dim N_Yousosuu As Short
-        Dim haba_only As Short, moji_size_kaisuu As Short
-        Dim hougaku_ability_ari_nasi As Short, moji_hyouji_suu As Short
-        Dim freq, Mue, Bunsan_z1, Henn As Short
-        Dim X_mae, kaidenritu_mae As Double
-        Dim X_ato, kaidenritu_ato As Double
-        Dim X_atarasii, tyouhukugo_dori_kaisu As Short
+        Dim Comment As String = "", MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 2) As Double
+        Dim DH(40) As Double
+        Dim L4 As Short
+        Dim L6 As Short, L5 As Short
+        Dim n As Short, IDV As Short
+        Dim loss, L1, L2, L3 As Short
+        Dim WLH, FX0 As Double
+        Dim XMAX, imax As Double
+        Dim NB1, NB2 As Short
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-4.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
-        Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
         If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
-        Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
         Me.Label100.Text = Strings.Left(Filename_to_read, Len(Filename_to_read) - 4)
@@ -375,22 +375,22 @@ Partial Friend Class Form2
         On Error Resume Next
         Err.Clear()
         Dim Filename_to_read, Filename_full As String
-        Dim aoi_moji As String = "", nazo1_moji As String = ""
-        Dim Xdata(40), ZL(40) As Double
-        Dim Ydata(40, 2) As Double
-        Dim DATA_ti_to_data(40) As Double
-        Dim N_Yousosuu As Short
-        Dim haba_only As Short, moji_size_kaisuu As Short
-        Dim hougaku_ability_ari_nasi As Short, moji_hyouji_suu As Short
-        Dim freq, Mue, Bunsan_z1, Henn As Short
-        Dim X_mae, kaidenritu_mae As Double
-        Dim X_ato, kaidenritu_ato As Double
-        Dim X_atarasii, tyouhukugo_dori_kaisu As Short
+        Dim Comment As String = "", MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 2) As Double
+        Dim DH(40) As Double
+        Dim L4 As Short
+        Dim L6 As Short, L5 As Short
+        Dim n As Short, IDV As Short
+        Dim loss, L1, L2, L3 As Short
+        Dim WLH, FX0 As Double
+        Dim XMAX, imax As Double
+        Dim NB1, NB2 As Short
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-5.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
-        Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
         If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
-        Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
         Me.Label100.Text = Strings.Left(Filename_to_read, Len(Filename_to_read) - 4)
@@ -401,22 +401,22 @@ Partial Friend Class Form2
         On Error Resume Next
         Err.Clear()
         Dim Filename_to_read, Filename_full As String
-        Dim aoi_moji As String = "", nazo1_moji As String = ""
-        Dim Xdata(40), ZL(40) As Double
-        Dim Ydata(40, 2) As Double
-        Dim DATA_ti_to_data(40) As Double
-        Dim N_Yousosuu As Short
-        Dim haba_only As Short, moji_size_kaisuu As Short
-        Dim hougaku_ability_ari_nasi As Short, moji_hyouji_suu As Short
-        Dim freq, Mue, Bunsan_z1, Henn As Short
-        Dim X_mae, kaidenritu_mae As Double
-        Dim X_ato, kaidenritu_ato As Double
-        Dim X_atarasii, tyouhukugo_dori_kaisu As Short
+        Dim Comment As String = "", MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 2) As Double
+        Dim DH(40) As Double
+        Dim L4 As Short
+        Dim L6 As Short, L5 As Short
+        Dim n As Short, IDV As Short
+        Dim loss, L1, L2, L3 As Short
+        Dim WLH, FX0 As Double
+        Dim XMAX, imax As Double
+        Dim NB1, NB2 As Short
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-6.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
-        Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
         If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
-        Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
         Me.Label100.Text = Strings.Left(Filename_to_read, Len(Filename_to_read) - 4)
@@ -427,22 +427,22 @@ Partial Friend Class Form2
         On Error Resume Next
         Err.Clear()
         Dim Filename_to_read, Filename_full As String
-        Dim aoi_moji As String = "", nazo1_moji As String = ""
-        Dim Xdata(40), ZL(40) As Double
-        Dim Ydata(40, 2) As Double
-        Dim DATA_ti_to_data(40) As Double
-        Dim N_Yousosuu As Short
-        Dim haba_only As Short, moji_size_kaisuu As Short
-        Dim hougaku_ability_ari_nasi As Short, moji_hyouji_suu As Short
-        Dim freq, Mue, Bunsan_z1, Henn As Short
-        Dim X_mae, kaidenritu_mae As Double
-        Dim X_ato, kaidenritu_ato As Double
-        Dim X_atarasii, tyouhukugo_dori_kaisu As Short
+        Dim Comment As String = "", MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 2) As Double
+        Dim DH(40) As Double
+        Dim L4 As Short
+        Dim L6 As Short, L5 As Short
+        Dim n As Short, IDV As Short
+        Dim loss, L1, L2, L3 As Short
+        Dim WLH, FX0 As Double
+        Dim XMAX, imax As Double
+        Dim NB1, NB2 As Short
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-7.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
-        Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
         If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
-        Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
         Me.Label100.Text = Strings.Left(Filename_to_read, Len(Filename_to_read) - 4)
@@ -453,22 +453,22 @@ Partial Friend Class Form2
         On Error Resume Next
         Err.Clear()
         Dim Filename_to_read, Filename_full As String
-        Dim aoi_moji As String = "", nazo1_moji As String = ""
-        Dim Xdata(40), ZL(40) As Double
-        Dim Ydata(40, 2) As Double
-        Dim DATA_ti_to_data(40) As Double
-        Dim N_Yousosuu As Short
-        Dim haba_only As Short, moji_size_kaisuu As Short
-        Dim hougaku_ability_ari_nasi As Short, moji_hyouji_suu As Short
-        Dim freq, Mue, Bunsan_z1, Henn As Short
-        Dim X_mae, kaidenritu_mae As Double
-        Dim X_ato, kaidenritu_ato As Double
-        Dim X_atarasii, tyouhukugo_dori_kaisu As Short
+        Dim Comment As String = "", MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 2) As Double
+        Dim DH(40) As Double
+        Dim L4 As Short
+        Dim L6 As Short, L5 As Short
+        Dim n As Short, IDV As Short
+        Dim loss, L1, L2, L3 As Short
+        Dim WLH, FX0 As Double
+        Dim XMAX, imax As Double
+        Dim NB1, NB2 As Short
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-8.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
-        Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
         If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
-        Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
         Me.Label100.Text = Strings.Left(Filename_to_read, Len(Filename_to_read) - 4)
@@ -479,22 +479,22 @@ Partial Friend Class Form2
         On Error Resume Next
         Err.Clear()
         Dim Filename_to_read, Filename_full As String
-        Dim aoi_moji As String = "", nazo1_moji As String = ""
-        Dim Xdata(40), ZL(40) As Double
-        Dim Ydata(40, 2) As Double
-        Dim DATA_ti_to_data(40) As Double
-        Dim N_Yousosuu As Short
-        Dim haba_only As Short, moji_size_kaisuu As Short
-        Dim hougaku_ability_ari_nasi As Short, moji_hyouji_suu As Short
-        Dim freq, Mue, Bunsan_z1, Henn As Short
-        Dim X_mae, kaidenritu_mae As Double
-        Dim X_ato, kaidenritu_ato As Double
-        Dim X_atarasii, tyouhukugo_dori_kaisu As Short
+        Dim Comment As String = "", MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 2) As Double
+        Dim DH(40) As Double
+        Dim L4 As Short
+        Dim L6 As Short, L5 As Short
+        Dim n As Short, IDV As Short
+        Dim loss, L1, L2, L3 As Short
+        Dim WLH, FX0 As Double
+        Dim XMAX, imax As Double
+        Dim NB1, NB2 As Short
         Filename_full = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5-9.DNL"
         FileOpen(1, Filename_full, OpenMode.Input)
-        Call get_data(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, X_mae, X_ato, kaidenritu_mae, kaidenritu_ato, nazo1_moji, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
         If Err.Number <> 0 Then FileClose(1) : MsgBox(Prompt:="エラー番号 " & Str(Err.Number) & Err.Source & " でエラーが発生しました。 " & vbCr & Err.Description, Title:="エラー") : Exit Sub
-        Call hyouji_moji(aoi_moji, freq, Mue, Bunsan_z1, Henn, N_Yousosuu, moji_size_kaisuu, haba_only, hougaku_ability_ari_nasi, X_mae, nazo1_moji, X_ato, kaidenritu_mae, kaidenritu_ato, moji_hyouji_suu, X_atarasii, tyouhukugo_dori_kaisu, Xdata, ZL, Ydata, DATA_ti_to_data)
+        Call hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
         FileClose(1)
         Filename_to_read = System.IO.Path.GetFileName(Filename_full)
         Me.Label100.Text = Strings.Left(Filename_to_read, Len(Filename_to_read) - 4)

@@ -21,16 +21,16 @@ Partial Friend Class Form2
 		Err.Clear()
 
 		Dim red, blue As Integer
-		Dim GI, GR As Double
-		Dim lam0, MZ As Double
-		Dim d(40) As Double
+		Dim FX0, imax As Double
+		Dim WLH, XMAX As Double
+		Dim ALH(40) As Double
 		Dim err_message As String
-		Dim kow, path As String
-		Dim EX(40) As Double
-		Dim name As String
-		Dim Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, GK, GH, GZ As Short
-		Dim ANG(40, 1) As Double
-		Dim MG(40) As Double
+		Dim Comment, path As String
+		Dim ALF(40) As Double
+		Dim MODENAME As String
+		Dim loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2 As Short
+		Dim NH(40, 1) As Double
+		Dim DH(40) As Double
 
 		If Err.Number <> 0 Then
 			' Chr(13) puts the description on its own line in the message box.
@@ -46,21 +46,21 @@ Partial Friend Class Form2
 		color_change(red, blue)
 		'==========
 		'--ファイル読み込み
-		kow = ""
-		name = ""
+		Comment = ""
+		MODENAME = ""
 		'私の文書の位置
 		path = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\" & "NL5-0.DNL"
 		' File number 1 stays open through get_data and hyouji_moji. NlayRead opens the same
 		' number and NlayWrite's handler closes it, so it must be closed here before either runs.
 		FileOpen(1, path, OpenMode.Input)
-		get_data(kow, Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, GK, GH, GZ, lam0, MZ, GI, GR, name, d, EX, ANG, MG)
+		get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
 		'代表モード設定
-		If (MOD1 = 0 And MOD2 = 0 And MOD3 = 0 And MOD4 = 0) Then
-			' With no mode flag set, K is forced to 1 before display.
-			K = 1
+		If (L2 = 0 And L3 = 0 And L4 = 0 And L5 = 0) Then
+			' With no mode flag set, L1 is forced to 1 before display.
+			L1 = 1
 		End If
 		'--文字の表示
-		hyouji_moji(kow, Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, lam0, name, MZ, GI, GR, GK, GH, GZ, d, EX, ANG, MG)
+		hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
 		FileClose(1)
 	End Sub
 	'(2) クローズ
@@ -322,18 +322,18 @@ Partial Friend Class Form2
 		On Error Resume Next
 		Err.Clear()
 
-		Dim kow, name As String
+		Dim Comment, MODENAME As String
 		Dim err_message As String
-		Dim d(40) As Double
-		Dim EX(40) As Double
+		Dim ALH(40) As Double
+		Dim ALF(40) As Double
 		Dim path As String
 		Dim ansOK As DialogResult
-		Dim GI, GR, lam0, MZ As Double
-		Dim Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, GK, GH, GZ As Short
-		Dim ANG(40, 2) As Double
-		Dim MG(40) As Double
-		kow = ""
-		name = ""
+		Dim FX0, imax, WLH, XMAX As Double
+		Dim loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2 As Short
+		Dim NH(40, 2) As Double
+		Dim DH(40) As Double
+		Comment = ""
+		MODENAME = ""
 		'--ファイル読込み
 		OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education"
 		' The name is cleared so that a cancelled dialog returns an empty name and the read is
@@ -346,7 +346,7 @@ Partial Friend Class Form2
 			Exit Sub
 		End If
 		FileOpen(1, path, OpenMode.Input)
-		get_data(kow, Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, GK, GH, GZ, lam0, MZ, GI, GR, name, d, EX, ANG, MG)
+		get_data(Comment, loss, L1, L2, L3, L4, L5, L6, n, IDV, NB1, NB2, WLH, XMAX, FX0, imax, MODENAME, ALH, ALF, NH, DH)
 		' A file that fails to open or read is reported, and the screen keeps its values.
 		If Err.Number <> 0 Then
 			FileClose(1)
@@ -355,7 +355,7 @@ Partial Friend Class Form2
 			Exit Sub
 		End If
 		'--文字の表示
-		hyouji_moji(kow, Khan, K, MOD1, MOD2, MOD3, MOD4, SWITCH, NC, lam0, name, MZ, GI, GR, GK, GH, GZ, d, EX, ANG, MG)
+		hyouji_moji(Comment, loss, L1, L2, L3, L4, L5, L6, n, WLH, MODENAME, XMAX, FX0, imax, IDV, NB1, NB2, ALH, ALF, NH, DH)
 		FileClose(1)
 		' ファイル名をタイトルとする
 		Dim filename1 As String

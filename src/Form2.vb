@@ -177,43 +177,43 @@ Partial Friend Class Form2
     ''' form closes, so one run yields at most one mode.
     ''' </summary>
     Sub Loss_ARI(ByRef n As Short, ByRef DMD As Short, ByRef L3 As Short, ByRef AN(,) As Double, ByRef iK() As Short, ByRef KZ1(,) As Double, ByRef NB1 As Short, ByRef NB2 As Short, ByRef K0 As Double, ByRef AZ As Double, ByRef KZ As Double, ByRef MODE As Short, ByRef AX() As Double, ByRef KX() As Double, ByRef AD() As Double, ByRef KD() As Double, ByRef D() As Double, ByRef B(,,) As Double, ByRef EB As Double, ByRef E(,) As Double, ByRef KZREF As Double, ByRef KPRE As Double, ByRef DT As String, ByRef KAi As String)
-        Dim S1 As String = ""
-        Dim KS(DMD) As Short, AZ1(,), CONF(,), CONF1(,) As Double
-        Dim NK1, NE1, NK, i, j, iK1 As Short
-        Dim CONFINEMENTfactor As Double
+        Dim FILE0 As String = ""
+        Dim H2(DMD) As Short, AZ1(,), AZ0(,), CF(,) As Double
+        Dim NK1, LL2, I4, i, j, iK1 As Short
+        Dim PP2 As Double
         Dim DL As Double
-        Dim NAME1 As String
-        ReDim CONF1(n, 1)
-        ReDim CONF(NB2 + n * 2, 1)
+        Dim file As String
+        ReDim CF(n, 1)
+        ReDim AZ0(NB2 + n * 2, 1)
         ReDim AZ1(NB2, 1)
         If DT = "有限差分法" Then NB1 = 1
         If L3 > 0 Then
-            NE1 = 1 : NK1 = NB1 : i = 1
+            LL2 = 1 : NK1 = NB1 : i = 1
         Else
-            NE1 = NB1 : NK1 = 1 : i = -1
+            LL2 = NB1 : NK1 = 1 : i = -1
         End If
-        For NE1 = NE1 To NK1 Step i
+        For LL2 = LL2 To NK1 Step i
             ' Skips a bracket whose upper end KZ1(,0) does not exceed its lower end.
-            If KZ1(NE1, 0) <= KZ1(NE1, 1) Then GoTo CONTINUE1
+            If KZ1(LL2, 0) <= KZ1(LL2, 1) Then GoTo CONTINUE1
             ' A KZREF of zero means there is no reference. Otherwise brackets on the wrong side of
             ' the reference for the search direction are skipped.
-            If KZREF <> Nothing And L3 > 0 And KZREF < KZ1(NE1, 0) Then
+            If KZREF <> Nothing And L3 > 0 And KZREF < KZ1(LL2, 0) Then
                 GoTo CONTINUE1
-            ElseIf KZREF <> Nothing And L3 < 0 And KZREF > KZ1(NE1, 1) Then
+            ElseIf KZREF <> Nothing And L3 < 0 And KZREF > KZ1(LL2, 1) Then
                 GoTo CONTINUE1
             End If
-            Call Ni_junban(NE1, n, DMD, AN, KS, K0, KZ1, NK)
+            Call Ni_junban(LL2, n, DMD, AN, H2, K0, KZ1, I4)
 
-            For j = 1 To NK - 1
+            For j = 1 To I4 - 1
                 For iK1 = 1 To NB2
-                    Call AZ_shoki(n, iK1, NB2, CONF, AZ1, KZ1, AN, K0, KS, j)
-                    If Not (CONF(iK1, 0) = Nothing) And Not (CONF(iK1, 1) = Nothing) And CONF(iK1, 0) >= CONF(iK1, 1) Then GoTo CONTINUE3
+                    Call AZ_shoki(n, iK1, NB2, AZ0, AZ1, KZ1, AN, K0, H2, j)
+                    If Not (AZ0(iK1, 0) = Nothing) And Not (AZ0(iK1, 1) = Nothing) And AZ0(iK1, 0) >= AZ0(iK1, 1) Then GoTo CONTINUE3
                     If DT = "有限差分法" And AZ <> Nothing Then
                         NB2 = 1
                     End If
                     ' DL is reset before each call because Newton changes it in place.
                     DL = 0.000000001
-                    Call Newton(n, KAi, DL, L3, KPRE, NE1, iK1, AN, AZ1, KZ1, K0, AZ, KZ, EB, E, AX, KX, AD, KD, D, DT)
+                    Call Newton(n, KAi, DL, L3, KPRE, LL2, iK1, AN, AZ1, KZ1, K0, AZ, KZ, EB, E, AX, KX, AD, KD, D, DT)
                     ' Lets the stop control set stopflag between searches.
                     System.Windows.Forms.Application.DoEvents()
                     If stopflag = True Then GoTo final
@@ -222,9 +222,9 @@ Partial Friend Class Form2
                     ' next bracket.
                     If Math.Abs((KZ - KZREF) / KZ) < DL * 1000 Then GoTo CONTINUE1
                     Call FY_keisu(n, B, AX, KX, AD, KD, E)
-                    Call CONFINEMENT_factor(n, AZ, KZ, B, AX, KX, AD, KD, D, iK, E, CONF1, CONFINEMENTfactor)
-                    NAME1 = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
-                    Call put_kekka(NAME1, iK, AZ, KZ, MODE, DMD, CONF1, DT, S1, CONFINEMENTfactor)
+                    Call CONFINEMENT_factor(n, AZ, KZ, B, AX, KX, AD, KD, D, iK, E, CF, PP2)
+                    file = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
+                    Call put_kekka(file, iK, AZ, KZ, MODE, DMD, CF, DT, FILE0, PP2)
                     endflag = False
                     Close()
                     KAi = "解あり"
@@ -233,7 +233,7 @@ CONTINUE3:
                 Next iK1
             Next j
 CONTINUE1:
-        Next NE1
+        Next LL2
 final:
 
     End Sub
@@ -242,15 +242,15 @@ final:
     ''' solution is saved before the form closes and Form3 is shown.
     ''' </summary>
     Sub Loss_NASHI(ByRef n As Short, ByRef DMD As Short, ByRef AN(,) As Double, ByRef iK() As Short, ByRef iiK As Short, ByRef KZREF As Double, ByRef MODE As Short, ByRef K0 As Double, ByRef AZ As Double, ByRef KZ As Double, ByRef AX() As Double, ByRef KX() As Double, ByRef AD() As Double, ByRef KD() As Double, ByRef E(,) As Double, ByRef EB As Double, ByRef L3 As Short, ByRef NB1 As Short, ByRef KZ1(,) As Double, ByRef B(,,) As Double, ByRef DT As String, ByRef D() As Double, ByRef KAi As String)
-        Dim CONF(,) As Double
-        Dim S1 As String = ""
+        Dim CF(,) As Double
+        Dim FILE0 As String = ""
 
-        ReDim CONF(n, 1)
+        ReDim CF(n, 1)
 
         Dim K As Short
         Dim i, i1 As Short
-        Dim CONFINEMENTfactor As Double
-        Dim NAME1 As String
+        Dim PP2 As Double
+        Dim file As String
         If L3 > 0 Then
             i1 = 1 : i = NB1 : K = 1
         Else
@@ -268,9 +268,9 @@ final:
             If stopflag = True Then GoTo final
             If KAi = "解なし" Then GoTo CONTINUE1
             Call FY_keisu(n, B, AX, KX, AD, KD, E)
-            Call CONFINEMENT_factor(n, AZ, KZ, B, AX, KX, AD, KD, D, iK, E, CONF, CONFINEMENTfactor)
-            NAME1 = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
-            Call put_kekka(NAME1, iK, AZ, KZ, MODE, DMD, CONF, DT, S1, CONFINEMENTfactor)
+            Call CONFINEMENT_factor(n, AZ, KZ, B, AX, KX, AD, KD, D, iK, E, CF, PP2)
+            file = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
+            Call put_kekka(file, iK, AZ, KZ, MODE, DMD, CF, DT, FILE0, PP2)
             endflag = False
             Close()
             Form3.Visible = True

@@ -149,73 +149,73 @@ L04:
                    ByRef EB As Double, ByRef AX As Double(), ByRef KX As Double(), ByRef AD As Double(),
                    ByRef KD As Double(), ByRef D As Double())
 
-        Dim M2 As Short
-        Dim M3 As Short
-        Dim MRI As Double
-        Dim MRo As Double
-        Dim DEL2 As Double
-        Dim DELE1 As Double
+        Dim zz1 As Short
+        Dim zz3 As Short
+        Dim z0 As Double
+        Dim z1 As Double
+        Dim Epsilon As Double
+        Dim AZ As Double
         Dim DELE2 As Double
         Dim DELe4 As Double
-        Dim M As Short
-        Dim realtime2 As Long
-        Dim realtime4 As Long
-        Dim parents As Double
-        Dim M24 As Short
-        Dim hh As Short
-        Dim DS As Double
-        Dim DEL1 As Double
-        Dim aaa As Double
-        Dim EFP As Double
-        Dim EFM1 As Double
-        Dim EFM2 As Double
-        Dim EFM3 As Double
-        Dim EPF1 As Double
-        Dim EPF2 As Double
-        Dim EFP3 As Double
+        Dim loss As Short
+        Dim NowSec As Long
+        Dim ElapsedSec As Long
+        Dim TotalHalvings As Double
+        Dim TotalMinutes As Short
+        Dim LeftMinutes As Short
+        Dim LeftHalvings As Double
+        Dim DoneHalvings As Double
+        Dim Y13 As Double
+        Dim Ret As Double
+        Dim Y1 As Double
+        Dim Y3 As Double
+        Dim checks2 As Double
+        Dim checks1 As Double
+        Dim checks3 As Double
+        Dim Y2 As Double
         Dim gREDPEN As Pen = New Pen(Color.Black, 1) '黒のPenを作成
 
         Dim gREBrush As SolidBrush = New SolidBrush(Color.Black)
 
-        DEL2 = 0.00000001
+        Epsilon = 0.00000001
 
-        M = -1 : DELE1 = 0 : DELE2 = 0 : DELe4 = 0 : KAi = "      "
-
-
-        Dim aa4 As Double
-        Dim samplehasami As Double
-        Dim realtime3 As Long = 0
+        loss = -1 : AZ = 0 : DELE2 = 0 : DELe4 = 0 : KAi = "      "
 
 
-        ' L3 decides which of KZ1(LL2, 0) and KZ1(LL2, 1) is the MRI end and which is the MRo
+        Dim S1 As Double
+        Dim S2 As Double
+        Dim StartSec As Long = 0
+
+
+        ' L3 decides which of KZ1(LL2, 0) and KZ1(LL2, 1) is the z0 end and which is the z1
         ' end.
-        If L3 > 0 Then MRI = KZ1(LL2, 0) : MRo = KZ1(LL2, 1) Else MRI = KZ1(LL2, 1) : MRo = KZ1(LL2, 0)
+        If L3 > 0 Then z0 = KZ1(LL2, 0) : z1 = KZ1(LL2, 1) Else z0 = KZ1(LL2, 1) : z1 = KZ1(LL2, 0)
 
 
-        aaa = (MRI + MRo) / 2
+        Y13 = (z0 + z1) / 2
 
 
-        KZ = MRI : Call Gyouretsu(M, N, AN, EB, E, AX, KX, AD, KD, D, K0, DELE1, KZ, EFP, aa4, samplehasami)
+        KZ = z0 : Call Gyouretsu(loss, N, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, S1, S2)
 
-        EFM1 = EFP
+        Y1 = Ret
 
-        KZ = MRo : Call Gyouretsu(M, N, AN, EB, E, AX, KX, AD, KD, D, K0, DELE1, KZ, EFP, aa4, samplehasami)
+        KZ = z1 : Call Gyouretsu(loss, N, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, S1, S2)
 
-        EFM2 = EFP
+        Y3 = Ret
 
-        If MRI <> 0 Then M2 = CShort((Math.Log(Math.Abs(MRo / MRI - 1)) - Math.Log(DEL2)) / 0.69315)
+        If z0 <> 0 Then zz1 = CShort((Math.Log(Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315)
 
         Do
 
             ' Only large positive values are divided by 1E60. The sign is unchanged, and only
             ' the sign of the products below is used.
-            If EFM1 > 1.0E+60 Then EPF1 = EFM1 / 1.0E+60 Else EPF1 = EFM1
-            If EFM2 > 1.0E+60 Then EPF2 = EFM2 / 1.0E+60 Else EPF2 = EFM2
+            If Y1 > 1.0E+60 Then checks1 = Y1 / 1.0E+60 Else checks1 = Y1
+            If Y3 > 1.0E+60 Then checks3 = Y3 / 1.0E+60 Else checks3 = Y3
 
 
             ' The two ends must give opposite signs. Otherwise the search stops with "解なし",
             ' leaving KZ at the last value tried.
-            If EPF1 * EPF2 > 0 Then
+            If checks1 * checks3 > 0 Then
 
                 KAi = "解なし" : GoTo L04
 
@@ -231,93 +231,93 @@ L04:
             End If
 
 
-            If realtime3 = 0 Then
+            If StartSec = 0 Then
 
-                realtime3 = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
-                parents = (Math.Log(Math.Abs(MRo / MRI - 1)) - Math.Log(DEL2)) / 0.69315
+                StartSec = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
+                TotalHalvings = (Math.Log(Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315
 
             End If
 
-            KZ = aaa : Call Gyouretsu(M, N, AN, EB, E, AX, KX, AD, KD, D, K0, DELE1, KZ, EFP, aa4, samplehasami)
-            EFP3 = EFP
+            KZ = Y13 : Call Gyouretsu(loss, N, AN, EB, E, AX, KX, AD, KD, D, K0, AZ, KZ, Ret, S1, S2)
+            Y2 = Ret
 
 
-            ' The loop stops when the bracket is within 1E-8 of MRI relative to it. KZ then
+            ' The loop stops when the bracket is within 1E-8 of z0 relative to it. KZ then
             ' holds the last midpoint evaluated.
-            If Math.Abs(MRo - MRI) <= DEL2 * Math.Abs(MRI) Then
+            If Math.Abs(z1 - z0) <= Epsilon * Math.Abs(z0) Then
 
                 GoTo lastnext
 
             End If
 
-            realtime2 = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
+            NowSec = (Val(Mid(TimeString, 1, 2)) * 3600 + Val(Mid(TimeString, 4, 2)) * 60 + Val(Mid(TimeString, 7, 2)))
 
 
-            ' DS is the number of halvings still needed, log2(|MRo/MRI - 1| / DEL2), with
+            ' LeftHalvings is the number of halvings still needed, log2(|z1/z0 - 1| / Epsilon), with
             ' 0.69315 standing in for ln 2. For example, a relative width of 1E-2 gives
             ' log2(1E6), about 19.9 halvings.
-            DS = (Math.Log(Math.Abs(MRo / MRI - 1)) - Math.Log(DEL2)) / 0.69315
+            LeftHalvings = (Math.Log(Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315
 
 
-            If MRI <> 0 Then M3 = CShort((Math.Log(Math.Abs(MRo / MRI - 1)) - Math.Log(DEL2)) / 0.69315)
+            If z0 <> 0 Then zz3 = CShort((Math.Log(Math.Abs(z1 / z0 - 1)) - Math.Log(Epsilon)) / 0.69315)
 
-            realtime4 = realtime2 - realtime3
+            ElapsedSec = NowSec - StartSec
 
-            DEL1 = parents - DS
+            DoneHalvings = TotalHalvings - LeftHalvings
 
-            If DEL1 <> 0 Then
+            If DoneHalvings <> 0 Then
 
                 ' The remaining minutes are elapsed seconds × remaining halvings / halvings
                 ' done, divided by 60, plus 0.9 before truncation. For example, 30 s, 5 done
                 ' and 15 left gives 1.5 + 0.9, shown as 2.
-                hh = Fix(realtime4 * DS / DEL1 / 60 + 0.9)
+                LeftMinutes = Fix(ElapsedSec * LeftHalvings / DoneHalvings / 60 + 0.9)
 
-                ' M24 is the estimated total minutes. The label is only updated once the total
+                ' TotalMinutes is the estimated total minutes. The label is only updated once the total
                 ' reaches at least one minute, so short searches show nothing.
-                M24 = Fix(realtime4 * parents / DEL1 / 60)
+                TotalMinutes = Fix(ElapsedSec * TotalHalvings / DoneHalvings / 60)
 
-                If M24 > 0 Then
+                If TotalMinutes > 0 Then
 
-                    Label1.Text = " あと" + Str(CShort(hh)) + "分"
+                    Label1.Text = " あと" + Str(CShort(LeftMinutes)) + "分"
 
                 End If
 
             End If
 
 
-            If EFP3 > 1.0E+60 Then
+            If Y2 > 1.0E+60 Then
 
-                EFM3 = EFP3 / 1.0E+60
+                checks2 = Y2 / 1.0E+60
 
 
             Else
 
-                EFM3 = EFP3
+                checks2 = Y2
 
             End If
 
-            ' The end whose sign matches the midpoint is moved. EFM1 and EFM2 keep the
+            ' The end whose sign matches the midpoint is moved. Y1 and Y3 keep the
             ' unscaled value, which is rescaled at the top of the loop.
-            If EPF1 * EFM3 > 0 Then
+            If checks1 * checks2 > 0 Then
 
-                MRI = aaa
+                z0 = Y13
 
-                EFM1 = EFP3
+                Y1 = Y2
 
-                aaa = (MRI + MRo) / 2
+                Y13 = (z0 + z1) / 2
 
 
-            ElseIf EFM3 * EPF2 > 0 Then
+            ElseIf checks2 * checks3 > 0 Then
 
-                MRo = aaa
+                z1 = Y13
 
-                EFM2 = EFP3
+                Y3 = Y2
 
-                aaa = (MRI + MRo) / 2
+                Y13 = (z0 + z1) / 2
 
 
             Else
-                ' The midpoint value is zero (neither product is positive), so aaa is taken as
+                ' The midpoint value is zero (neither product is positive), so Y13 is taken as
                 ' the root.
                 GoTo Lastnext_
 
@@ -525,58 +525,58 @@ L54:
     Public Sub Hyouji_Hz(ByVal obj As Object, ByVal mypen As System.Drawing.Pen, ByVal myBrush As System.Drawing.SolidBrush, ByVal myFont1 As Font, ByRef bai As Single)
 
         Dim Zmax As Double, TEF As Double, ABSFY As Double, ABSFZ As Double
-        Dim AD As Double(), DD As Double()
+        Dim AD As Double(), AL As Double()
         Dim AN(,) As Double
         Dim AX As Double()
         Dim AZ As Double
         Dim B(,,) As Double
-        Dim TS0(,) As Double
-        Dim ND As Short
-        Dim HYOUJI As String = ""
+        Dim CF(,) As Double
+        Dim col As Short
+        Dim Comment As String = ""
         Dim D As Double()
-        Dim KTEIM As Short
-        Dim sety As String
+        Dim DMD As Short
+        Dim DT As String
         Dim E(,) As Double
-        Dim TMUO As Double, TND As Double, TGKEI As Double
+        Dim EB As Double, EQNL As Double, EQNR As Double
         Dim EXH As Double, EXHI As Double, EXHR As Double
         Dim fname As String
-        Dim KINYUU As String
-        Dim IW As Double, FYI As Double, FYR As Double, FZI As Double, EXHMAX As Double, FZR As Double
+        Dim FILE0 As String
+        Dim FX0 As Double, FYI As Double, FYR As Double, FZI As Double, EXHMAX As Double, FZR As Double
         Dim HEH As Double, HFY As Double, HFYZ As Double, HFZ As Double, HFZ0 As Double
-        Dim SSG As Short, Zmin As Short, SEIDO As Short
-        Dim TRR As Short()
-        Dim AP1 As Double
+        Dim SSG As Short, Zmin As Short, IDV As Short
+        Dim iK As Short()
+        Dim iMax As Double
         Dim KSTEP As Short, K As Short
         Dim K0 As Double
         Dim KD As Double(), KX As Double()
         Dim KZ As Double
-        Dim MODE As Short, EQNL As Short, PLOTSHU As Short, EQNR As Short, KKK As Short, UCHOUSEI As Short, Tekline As Short
+        Dim loss As Short, L1 As Short, L2 As Short, L3 As Short, L4 As Short, L5 As Short, L6 As Short
         Dim FZIMIN As Double
-        Dim MODENO As Short, KOSUU As Short
+        Dim MODE As Short, KOSUU As Short
         Dim MODENAME As String = ""
-        Dim HS1(40) As Double
-        Dim HS2(40) As Double
-        Dim N As Short, KYUURYOU As Short, tbyoug As Short
-        Dim Q_KAU(40, 1) As Double
-        Dim TSt1(40) As Double
+        Dim ALH(40) As Double
+        Dim ALF(40) As Double
+        Dim N As Short, NB1 As Short, NB2 As Short
+        Dim NH(40, 1) As Double
+        Dim DH(40) As Double
         Dim MaxYRK As Double, PHOTON As Double, PP2 As Double, SHEXH As Double, SHFY As Double, SHFZ As Double
         Dim xg As Single, yg As Single
-        Dim LAMDA As Double, TGAP As Double, X As Double
-        Dim PSC As Single, henkaX As Single, Ey As Single
-        Dim shou As Double
-        Dim TmaxByoug As Double, GENKAX As Double, EFh As Double
-        Dim PSCY As Single, HENKA_kiritsu As Single, Ex As Single
+        Dim WL As Double, WLH As Double, X As Double
+        Dim X0 As Single, XC As Single, XC0 As Single
+        Dim XMAX As Double
+        Dim Xmin As Double, GENKAX As Double, EFh As Double
+        Dim Y0 As Single, YC As Single, YC0 As Single
 
-        KINYUU = ""
-        sety = ""
+        FILE0 = ""
+        DT = ""
 
         fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
         ' get_kekka must run while file number 1 is open on NL5.tmp.
         FileOpen(1, fname, OpenMode.Input)
 
-        Call get_kekka(HYOUJI, MODE, EQNL, PLOTSHU, EQNR, KKK, UCHOUSEI, Tekline, N, SEIDO,
-                       KYUURYOU, tbyoug, TGAP, shou, IW, AP1, MODENAME, HS1, HS2, Q_KAU,
-                       TSt1, TRR, TS0, KZ, AZ, MODENO, KTEIM, sety, KINYUU, PP2)
+        Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV,
+                       NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH,
+                       DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
 
         FileClose(1)
 
@@ -588,25 +588,25 @@ L54:
         ReDim KD(N)
         ReDim D(N)
         ReDim AN(N, 1)
-        ReDim DD(N)
+        ReDim AL(N)
         ReDim E(N, 1)
 
         '************    画面描画データ入力　　     *****************
 
-        shou = Val(Text10.Text)
-        TmaxByoug = 0 : If TmaxByoug < 0 Or Math.Abs(shou) - TmaxByoug <= 0 Then TmaxByoug = 0
+        XMAX = Val(Text10.Text)
+        Xmin = 0 : If Xmin < 0 Or Math.Abs(XMAX) - Xmin <= 0 Then Xmin = 0
 
-        IW = Val(Text11.Text)
-        AP1 = Val(Text12.Text)
-        KKK = CShort(Val(Text13.Text))
-        SEIDO = CShort(Val(Text14.Text))
-        PLOTSHU = CShort(Val(Text15.Text))
-        UCHOUSEI = CShort(Val(Text16.Text))
+        FX0 = Val(Text11.Text)
+        iMax = Val(Text12.Text)
+        L4 = CShort(Val(Text13.Text))
+        IDV = CShort(Val(Text14.Text))
+        L2 = CShort(Val(Text15.Text))
+        L5 = CShort(Val(Text16.Text))
 
-        Call data_conv(MODE, EQNL, KKK, N, LAMDA, TGAP, shou, MODENAME, DD, HS1, HS2, AN, Q_KAU, D, TSt1, E, TND, TGKEI, TMUO)
+        Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
 
         ' K0 = 2π/λ must be set before Kari_keisuu, which receives it.
-        K0 = 6.28318530717958 / LAMDA
+        K0 = 6.28318530717958 / WL
 
         Call Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)
         Call AX_KX2AD_KD(N, AX, KX, AD, KD, D)
@@ -615,30 +615,30 @@ L54:
 
         Call FY_keisu(N, B, AX, KX, AD, KD, E)
 
-        PSC = 250
-        ' TmaxByoug is 0 here, so GENKAX = 400/|shou|, and shou must be nonzero.
-        GENKAX = 400 / (Math.Abs(shou) - TmaxByoug)
-        PSCY = 265
+        X0 = 250
+        ' Xmin is 0 here, so GENKAX = 400/|XMAX|, and XMAX must be nonzero.
+        GENKAX = 400 / (Math.Abs(XMAX) - Xmin)
+        Y0 = 265
 
-        WAKU_NFP_moji(obj, myBrush, myFont1, bai, shou, TmaxByoug)
+        WAKU_NFP_moji(obj, myBrush, myFont1, bai, XMAX, Xmin)
 
-        WAKU_Ey(obj, mypen, bai, UCHOUSEI, shou, TmaxByoug, PSC, PSCY, N, D)
+        WAKU_Ey(obj, mypen, bai, L5, XMAX, Xmin, X0, Y0, N, D)
 
-        ' For example, SEIDO = 0 gives a step of 100, SEIDO = 5 gives 10, and SEIDO ≥ 10 gives
+        ' For example, IDV = 0 gives a step of 100, IDV = 5 gives 10, and IDV ≥ 10 gives
         ' 1 when bai = 1. A larger bai also refines the step.
-        KSTEP = CShort(1 + Int(99 * 10 ^ (-SEIDO / 5)) / bai)
+        KSTEP = CShort(1 + Int(99 * 10 ^ (-IDV / 5)) / bai)
 
-        MODENO = CShort(Val(Text3.Text))
+        MODE = CShort(Val(Text3.Text))
         HFY = Val(Text4.Text)
         HFZ = Val(Text5.Text)
         HEH = Val(Text6.Text)
         HFZ0 = HFZ
 
-        Ey = 0
-        Ex = 0
+        XC0 = 0
+        YC0 = 0
         xg = 0
         yg = 0
-        ND = 10
+        col = 10
         Zmax = 0
         TEF = 0
         Zmin = 0
@@ -648,16 +648,16 @@ L54:
 
         For K = -800 To 1600 Step KSTEP
 
-            ' K from -800 to 1600 maps X from -|shou|/2 to |shou|.
-            X = K * (Math.Abs(shou) - TmaxByoug) / 1600 + TmaxByoug
+            ' K from -800 to 1600 maps X from -|XMAX|/2 to |XMAX|.
+            X = K * (Math.Abs(XMAX) - Xmin) / 1600 + Xmin
 
             Call FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX,
                    FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ,
                    EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
             ' EFh is scaled by the FZ maximum read before the loop, not the running maximum.
-            ' With IW = 0 it keeps its previous value.
-            If IW < 0 Then
+            ' With FX0 = 0 it keeps its previous value.
+            If FX0 < 0 Then
                 EFh = FZI / Math.Abs(HFZ0)
             End If
 
@@ -669,43 +669,43 @@ L54:
 
             If Math.Abs(SSG + Math.Sign(FYR)) < 0.001 Then KOSUU = KOSUU + 1 : SSG = SSG * (-1)
 
-            If IW > 0 Then
-                EFh = FZI / AX(1) / E(1, 0) * IW
+            If FX0 > 0 Then
+                EFh = FZI / AX(1) / E(1, 0) * FX0
             End If
 
             ' EFh = 1 is drawn at y = 15 and EFh = -1 at y = 515.
-            HENKA_kiritsu = PSCY - Int(EFh * 250)
+            YC = Y0 - Int(EFh * 250)
 
-            ' Screen x runs from 50 at X = -|shou|/2 to 650 at X = |shou|.
-            henkaX = Int((X - TmaxByoug) * GENKAX) + PSC
+            ' Screen x runs from 50 at X = -|XMAX|/2 to 650 at X = |XMAX|.
+            XC = Int((X - Xmin) * GENKAX) + X0
 
-            If TmaxByoug = 0 Or X >= TmaxByoug Then
+            If Xmin = 0 Or X >= Xmin Then
 
-                PLOT1(obj, mypen, bai, PLOTSHU, Ey, Ex, henkaX, HENKA_kiritsu, ND)
+                PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
                 Picture1.Refresh()
 
-                ' Ey and Ex carry the previous screen point (x in Ey, y in Ex). They are 0
+                ' XC0 and YC0 carry the previous screen point (x in XC0, y in YC0). They are 0
                 ' before the first point.
-                Ey = henkaX
-                Ex = HENKA_kiritsu
+                XC0 = XC
+                YC0 = YC
 
             End If
 
         Next K
 
         ' Text3 keeps the larger of the stored and newly counted sign changes.
-        If MODENO < KOSUU Then MODENO = KOSUU
+        If MODE < KOSUU Then MODE = KOSUU
 
-        Text3.Text = Str(MODENO)
+        Text3.Text = Str(MODE)
         Text4.Text = Str(HFY)
         Text5.Text = Str(HFZ)
         Text6.Text = Str(HEH)
 
-        If PP2 = 0 Then GoTo L4
+        If PP2 = 0 Then GoTo L04
         MaxYRK = HFYZ / PP2
 
-L4:
+L04:
 
     End Sub
 End Class

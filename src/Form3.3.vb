@@ -6,47 +6,47 @@ Partial Friend Class Form3
 
 	''' <summary>
 	''' Reads the stored results, takes settings from the form, and draws the near-field curve over
-	''' rx offset by rx0, updating Text3 to Text6.
+	''' X offset by Xmin, updating Text3 to Text6.
 	''' </summary>
 	Public Sub Hyouji_NFP(ByVal obj As Object, ByVal mypen As Pen, ByVal myBrush As SolidBrush, ByVal myFont1 As Font, ByRef bai As Single)
 
-        Dim sbs, ssb, jd, jm As Double
-        Dim dx(), dz() As Double
-        Dim kh(,) As Double
-        Dim jk0() As Double
-        Dim jmax1 As Double
-        Dim FY(,,) As Double
-        Dim kh0(,) As Double
-        Dim opt As Short
-        Dim Kekkamoji As String = ""
-        Dim jmax0() As Double
-        Dim ik As Short
-        Dim gn(,) As Double
-        Dim rxgap, xgap, ygap, x2, xx2, rxx As Double
+        Dim sbs, ssb, ABSFY, ABSFZ As Double
+        Dim AD(), AL() As Double
+        Dim AN(,) As Double
+        Dim AX() As Double
+        Dim AZ As Double
+        Dim B(,,) As Double
+        Dim CF(,) As Double
+        Dim col As Short
+        Dim Comment As String = ""
+        Dim D() As Double
+        Dim DMD As Short
+        Dim E(,) As Double
+        Dim EB, EQNL, EQNR, EXH, EXHI, EXHR As Double
         Dim fileno As String
-        Dim DIREC, ry2, lr, y2, sr, ad, ax, jmax, ay, ac As Double
-        Dim sign1, ant2, opt1 As Short
-        Dim mxmin0() As Short
-        Dim f As Double
+        Dim FX0, FYI, FYR, FZI, FZR, HEH, HFY, jmax, HFZ, HEH0 As Double
+        Dim sign1, ant2, IDV As Short
+        Dim iK() As Short
+        Dim iMax As Double
         Dim dg, irx As Short
-        Dim jdpa As Double
-        Dim dy(), ry1() As Double
-        Dim jdmax1 As Double
-        Dim flagh, mxmninfor, ps, LPC, ant1, pe, ante, wakunnn, nnn As Short
-        Dim Recordmoji As String = ""
-        Dim yy(40), xx(40) As Double
-        Dim Len1i, Len1, Len2 As Short
-        Dim Kh1(40, 1) As Double
-        Dim jdmaxmin(40) As Double
-        Dim moji3 As String = ""
-        Dim moji2 As String = ""
-        Dim jmax2, ksb, rxmax, ja, rxi As Double
+        Dim K0 As Double
+        Dim KD(), KX() As Double
+        Dim KZ As Double
+        Dim L1, L2, L3, L4, L5, L6, loss, MODE, nnn As Short
+        Dim MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim N, NB1, NB2 As Short
+        Dim NH(40, 1) As Double
+        Dim DH(40) As Double
+        Dim FILE0 As String = ""
+        Dim DT As String = ""
+        Dim PHOTON, PP2, SHEXH, SHFY, SHFZ As Double
         Dim kekanx, kekany As Single
-        Dim wl, wl0, rx As Double
-        Dim ymaxmin, plotx2, plotx1 As Single
-        Dim j_I As Double
-        Dim rx0, YMIN, eiyl As Double
-        Dim YMAX, ploty2, ploty1 As Single
+        Dim wl, WLH, X As Double
+        Dim X0, XC, XC0 As Single
+        Dim XMAX As Double
+        Dim Xmin, YMIN, eiyl As Double
+        Dim Y0, YC, YC0 As Single
 
         fileno = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 
@@ -54,83 +54,83 @@ Partial Friend Class Form3
         FileOpen(1, fileno, OpenMode.Input)
 
         'データの呼込み
-        get_kekka(Kekkamoji, ante, flagh, mxmninfor, ps, LPC, ant1, pe, Len1i, opt1, Len1, Len2, wl0, j_I, DIREC, f, Recordmoji, yy, xx, Kh1, jdmaxmin, mxmin0, kh0, jdmax1, jmax1, wakunnn, ik, moji2, moji3, ksb)
+        get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
 
         FileClose(1) 'ファイルクローズ
 
-        ' Sizes come from Len1i, which is read from the file, so these must follow get_kekka.
-        ' Indices run 0 to Len1i.
-        ReDim jk0(Len1i)
-        ReDim ry1(Len1i)
-        ReDim dx(Len1i)
-        ReDim dy(Len1i)
-        ReDim jmax0(Len1i)
-        ReDim kh(Len1i, 1)
-        ReDim dz(Len1i)
-        ReDim gn(Len1i, 1)
+        ' Sizes come from N, which is read from the file, so these must follow get_kekka.
+        ' Indices run 0 to N.
+        ReDim AX(N)
+        ReDim KX(N)
+        ReDim AD(N)
+        ReDim KD(N)
+        ReDim D(N)
+        ReDim AN(N, 1)
+        ReDim AL(N)
+        ReDim E(N, 1)
 
         ' The form's values replace whatever get_kekka left in these variables.
-        j_I = Val(Text10.Text)
+        XMAX = Val(Text10.Text)
 
-        rx0 = 0
+        Xmin = 0
 
-        If rx0 < 0 Or System.Math.Abs(j_I) - rx0 <= 0 Then
-            rx0 = 0
+        If Xmin < 0 Or System.Math.Abs(XMAX) - Xmin <= 0 Then
+            Xmin = 0
         End If
 
-        DIREC = Val(Text11.Text)
+        FX0 = Val(Text11.Text)
 
-        f = Val(Text12.Text)
+        iMax = Val(Text12.Text)
 
-        LPC = Val(Text13.Text)
+        L4 = Val(Text13.Text)
 
-        opt1 = Val(Text14.Text)
+        IDV = Val(Text14.Text)
 
-        mxmninfor = Val(Text15.Text)
-        ant1 = Val(Text16.Text)
+        L2 = Val(Text15.Text)
+        L5 = Val(Text16.Text)
 
-        data_conv(ante, flagh, LPC, Len1i, wl, wl0, j_I, Recordmoji, dz, yy, xx, kh, Kh1, jmax0, jdmaxmin, gn, xgap, ygap, rxgap)
+        data_conv(loss, L1, L4, N, wl, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
 
-        ' jdpa = 2π / wl. For example, wl = 0.5 gives about 12.566.
-        jdpa = 6.28318530717958 / wl
+        ' K0 = 2π / wl. For example, wl = 0.5 gives about 12.566.
+        K0 = 6.28318530717958 / wl
 
-        Kari_keisuu(Len1i, kh, jdpa, jk0, ry1, jmax1, jdmax1)  ' 係数計算
+        Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)  ' 係数計算
 
-        AX_KX2AD_KD(Len1i, jk0, ry1, dx, dy, jmax0)
+        AX_KX2AD_KD(N, AX, KX, AD, KD, D)
 
-        ReDim FY(Len1i, 2, 1)
+        ReDim B(N, 2, 1)
 
-        FY_keisu(Len1i, FY, jk0, ry1, dx, dy, gn)
+        FY_keisu(N, B, AX, KX, AD, KD, E)
 
         'フィールドパターン描画
         '**********************************************
-        ymaxmin = 250
+        X0 = 250
 
-        ' Maps rx onto 400 pixels. irx from -800 to 1600 gives rx from -|j_I|/2 to |j_I| when rx0
-        ' = 0, so with ymaxmin = 250 the curve spans x = 50 to 650 for any nonzero j_I.
-        YMIN = 400 / (System.Math.Abs(j_I) - rx0)
+        ' Maps X onto 400 pixels. irx from -800 to 1600 gives X from -|XMAX|/2 to |XMAX| when Xmin
+        ' = 0, so with X0 = 250 the curve spans x = 50 to 650 for any nonzero XMAX.
+        YMIN = 400 / (System.Math.Abs(XMAX) - Xmin)
 
-        YMAX = 265
+        Y0 = 265
 
-        WAKU_NFP_moji(obj, myBrush, myFont1, bai, j_I, rx0)
+        WAKU_NFP_moji(obj, myBrush, myFont1, bai, XMAX, Xmin)
 
-        WAKU_NFP(obj, mypen, bai, ant1, j_I, rx0, ymaxmin, YMAX, Len1i, jmax0)
+        WAKU_NFP(obj, mypen, bai, L5, XMAX, Xmin, X0, Y0, N, D)
 
         'データ間隔を計算
-        dg = 1 + Int(99 * 10 ^ ((-opt1) / 5)) / bai
+        dg = 1 + Int(99 * 10 ^ ((-IDV) / 5)) / bai
 
-        wakunnn = Val(Text3.Text)
-        ax = Val(Text4.Text)
-        ay = Val(Text5.Text)
-        ad = Val(Text6.Text)
-        ac = ad
+        MODE = Val(Text3.Text)
+        HFY = Val(Text4.Text)
+        HFZ = Val(Text5.Text)
+        HEH = Val(Text6.Text)
+        HEH0 = HEH
 
-        plotx1 = 0
-        ploty1 = 0
+        XC0 = 0
+        YC0 = 0
         kekanx = 0
         kekany = 0
 
-        opt = 13
+        col = 13
         sbs = 0
         ssb = 0
 
@@ -140,67 +140,67 @@ Partial Friend Class Form3
 
         For irx = -800 To 1600 Step dg
 
-            rx = irx * (System.Math.Abs(j_I) - rx0) / 1600 + rx0
-            FUNC_FY_FZ(Len1i, rx, jmax0, FY, gn, kh, jmax1, jdmax1, jk0, ry1, lr, ry2, jd, ja, sr, y2, jm, rxi, rxx, xx2, x2, rxmax, jmax2, Recordmoji)
+            X = irx * (System.Math.Abs(XMAX) - Xmin) / 1600 + Xmin
+            FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
-            ' Divides by ad before this sample can raise it, so the scale is the largest x2 seen
-            ' so far, seeded from Text6. With DIREC = 0, eiyl is never set and stays at its
+            ' Divides by HEH before this sample can raise it, so the scale is the largest EXH seen
+            ' so far, seeded from Text6. With FX0 = 0, eiyl is never set and stays at its
             ' previous value.
-            If DIREC < 0 Then
-                eiyl = x2 / ad
+            If FX0 < 0 Then
+                eiyl = EXH / HEH
             End If
 
-            If jd > ax Then
-                ax = jd
+            If ABSFY > HFY Then
+                HFY = ABSFY
             End If
 
-            If jm > ay Then
-                ay = jm
+            If ABSFZ > HFZ Then
+                HFZ = ABSFZ
             End If
 
-            If x2 > ad Then
-                ad = x2
+            If EXH > HEH Then
+                HEH = EXH
             End If
 
-            If jmax2 > jmax Then
-                jmax = jmax2
+            If PHOTON > jmax Then
+                jmax = PHOTON
             End If
 
             'サイドローブ数
-            If System.Math.Abs(sign1 + System.Math.Sign(lr)) < 0.001 Then
+            If System.Math.Abs(sign1 + System.Math.Sign(FYR)) < 0.001 Then
                 nnn = nnn + 1
                 sign1 = sign1 * (-1)
             End If
 
-            If DIREC > 0 Then
-                eiyl = x2 / System.Math.Sqrt(FNX(-jdmax1, jmax1, gn(1, 0), gn(1, 1)) ^ 2 + FNY(-jdmax1, jmax1, gn(1, 0), gn(1, 1)) ^ 2) * DIREC
+            If FX0 > 0 Then
+                eiyl = EXH / System.Math.Sqrt(FNX(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2 + FNY(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2) * FX0
             End If
 
-            ' eiyl = 1 plots 250 pixels above the baseline. With YMAX = 265 that is y = 15.
-            ploty2 = YMAX - Int(eiyl * 250)
-            plotx2 = Int((rx - rx0) * YMIN) + ymaxmin
+            ' eiyl = 1 plots 250 pixels above the baseline. With Y0 = 265 that is y = 15.
+            YC = Y0 - Int(eiyl * 250)
+            XC = Int((X - Xmin) * YMIN) + X0
 
-            If rx0 = 0 Or rx >= rx0 Then
-                ' plotx1 and ploty1 hold the previous point. They start at 0, so the first PLOT1
+            If Xmin = 0 Or X >= Xmin Then
+                ' XC0 and YC0 hold the previous point. They start at 0, so the first PLOT1
                 ' call gets (0, 0) as its previous point.
-                PLOT1(obj, mypen, bai, mxmninfor, plotx1, ploty1, plotx2, ploty2, opt)
+                PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
                 Me.Picture1.Refresh()
 
-                plotx1 = plotx2
-                ploty1 = ploty2
+                XC0 = XC
+                YC0 = YC
             End If
         Next irx
 
         ' Keeps the larger of the stored and the new side-lobe count.
-        If wakunnn < nnn Then wakunnn = nnn
-        Text3.Text = Str(wakunnn)
+        If MODE < nnn Then MODE = nnn
+        Text3.Text = Str(MODE)
 
-        Text4.Text = Str(ax)
+        Text4.Text = Str(HFY)
 
-        Text5.Text = Str(ay)
+        Text5.Text = Str(HFZ)
 
-        Text6.Text = Str(ad)
+        Text6.Text = Str(HEH)
 
     End Sub
     ''' <summary>
@@ -209,51 +209,51 @@ Partial Friend Class Form3
     ''' </summary>
     Public Sub Hyouji_ALL(ByVal obj As Object, ByVal mypen As Pen, ByVal myBrush As SolidBrush, ByVal myFont1 As Font, ByRef bai As Single)
 
-        Dim jd, jm, jmax1 As Double
-        Dim kh0(,) As Double
-        Dim ik As Short
-        Dim rxgap, ffpval, xgap, ygap, x2, xx2, rxx, jmmp, DIREC, ry2, lr, y2, sr, jmaxmaxmax As Double
-        Dim opt1 As Short
-        Dim mxmin0() As Short
-        Dim f, jdmax1 As Double
-        Dim flagh, mxmninfor, ps, LPC, ant1, pe, ante As Short
+        Dim ABSFY, ABSFZ, AZ As Double
+        Dim CF(,) As Double
+        Dim DMD As Short
+        Dim EB, EF, EQNL, EQNR, EXH, EXHI, EXHR, FWHM, FX0, FYI, FYR, FZI, FZR, jmaxmaxmax As Double
+        Dim IDV As Short
+        Dim iK() As Short
+        Dim iMax, KZ As Double
+        Dim L1, L2, L3, L4, L5, L6, loss As Short
         Dim sbsb, ysbmin As Double
-        Dim wakutop1, Len1i, Len1, Len2 As Short
-        Dim jmax2, ksb, jmmm, ffpmax, rxmax, ja, rxi, rxmxmin, pjx, thmax, wl, wl0 As Double
-        Dim plotx2 As Single
-        Dim j_I, eiyl As Double
-        Dim ploty2 As Single
+        Dim MODE, N, NB1, NB2 As Short
+        Dim PHOTON, PP2, SAD, ffpmax, SHEXH, SHFY, SHFZ, shiko0, shita, WFMAX, wl, WLH As Double
+        Dim XC As Single
+        Dim XMAX, eiyl As Double
+        Dim YC As Single
         Dim sbs, ssb As Double
-        Dim dx(), dz() As Double
-        Dim kh(,) As Double
-        Dim jk0() As Double
-        Dim FY(,,) As Double
-        Dim opt As Short
-        Dim Kekkamoji As String = ""
-        Dim jmax0() As Double
+        Dim AD(), AL() As Double
+        Dim AN(,) As Double
+        Dim AX() As Double
+        Dim B(,,) As Double
+        Dim col As Short
+        Dim Comment As String = ""
+        Dim D() As Double
         Dim FZ(,) As Double
         Dim wakunnn As Short
         Dim nn() As Short
-        Dim gn(,), LN(,) As Double
+        Dim E(,), ETA(,) As Double
         Dim ms() As String
         Dim fileno As String
-        Dim ysb, ad, ax, ay, ad0, ax0, ay0 As Double
+        Dim ysb, HEH, HFY, HFZ, HEH0, HFY0, HFZ0 As Double
         Dim sign1, ant2, dg, irx, ith As Short
-        Dim jdpa As Double
-        Dim dy(), ry1() As Double
+        Dim K0 As Double
+        Dim KD(), KX() As Double
         Dim nnn As Short
-        Dim Recordmoji As String = ""
-        Dim yy(40), xx(40) As Double
-        Dim Kh1(40, 1) As Double
-        Dim jdmaxmin(40) As Double
-        Dim moji3 As String = ""
-        Dim moji2 As String = ""
+        Dim MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 1) As Double
+        Dim DH(40) As Double
+        Dim FILE0 As String = ""
+        Dim DT As String = ""
         Dim jj0 As Double
         Dim kekanx, kekany As Single
-        Dim rx As Double
-        Dim ymaxmin, plotx1 As Single
+        Dim X As Double
+        Dim X0, XC0 As Single
         Dim YMIN As Double
-        Dim YMAX, ploty1 As Single
+        Dim Y0, YC0 As Single
 
         fileno = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 
@@ -262,90 +262,90 @@ Partial Friend Class Form3
 
         '****************************************
         'データの呼込み
-        get_kekka(Kekkamoji, ante, flagh, mxmninfor, ps, LPC, ant1, pe, Len1i, opt1, Len1, Len2, wl0, j_I, DIREC, f, Recordmoji, yy, xx, Kh1, jdmaxmin, mxmin0, kh0, jdmax1, jmax1, wakutop1, ik, moji2, moji3, ksb)
+        get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
 
         FileClose(1) 'ファイルクローズ
 
-        ReDim jk0(Len1i)
-        ReDim ry1(Len1i)
-        ReDim dx(Len1i)
-        ReDim dy(Len1i)
-        ReDim jmax0(Len1i)
-        ReDim kh(Len1i, 1)
-        ReDim dz(Len1i)
-        ReDim gn(Len1i, 1)
+        ReDim AX(N)
+        ReDim KX(N)
+        ReDim AD(N)
+        ReDim KD(N)
+        ReDim D(N)
+        ReDim AN(N, 1)
+        ReDim AL(N)
+        ReDim E(N, 1)
 
-        j_I = Val(Text10.Text)
+        XMAX = Val(Text10.Text)
 
-        DIREC = Val(Text11.Text)
+        FX0 = Val(Text11.Text)
 
-        f = Val(Text12.Text)
+        iMax = Val(Text12.Text)
 
-        LPC = Val(Text13.Text)
+        L4 = Val(Text13.Text)
 
-        opt1 = Val(Text14.Text)
+        IDV = Val(Text14.Text)
 
-        mxmninfor = Val(Text15.Text)
-        ant1 = Val(Text16.Text)
+        L2 = Val(Text15.Text)
+        L5 = Val(Text16.Text)
 
-        data_conv(ante, flagh, LPC, Len1i, wl, wl0, j_I, Recordmoji, dz, yy, xx, kh, Kh1, jmax0, jdmaxmin, gn, xgap, ygap, rxgap)
+        data_conv(loss, L1, L4, N, wl, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
 
-        jdpa = 6.28318530717958 / wl
+        K0 = 6.28318530717958 / wl
 
-        Kari_keisuu(Len1i, kh, jdpa, jk0, ry1, jmax1, jdmax1)  ' 係数計算
+        Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)  ' 係数計算
 
-        AX_KX2AD_KD(Len1i, jk0, ry1, dx, dy, jmax0)
+        AX_KX2AD_KD(N, AX, KX, AD, KD, D)
 
         ReDim FZ(2400, 6)
         ReDim nn(12)
         ReDim ms(12)
 
-        ReDim FY(Len1i, 2, 1)
+        ReDim B(N, 2, 1)
 
-        FY_keisu(Len1i, FY, jk0, ry1, dx, dy, gn)
+        FY_keisu(N, B, AX, KX, AD, KD, E)
 
-        ymaxmin = 250
+        X0 = 250
 
-        YMIN = 400 / System.Math.Abs(j_I)
+        YMIN = 400 / System.Math.Abs(XMAX)
 
-        YMAX = 290
+        Y0 = 290
 
-        ReDim LN(Len1i, 1)
+        ReDim ETA(N, 1)
 
-        wakutop1 = Val(Text3.Text)
+        MODE = Val(Text3.Text)
 
-        shiko_center(Len1i, Recordmoji, jmax1, jdmax1, jk0, ry1, dx, dy, FY, gn, LN, xgap, ygap, rxmxmin)
+        shiko_center(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shiko0)
 
-        HMAX_FFP(Len1i, Recordmoji, wakutop1, jmax1, jdmax1, jk0, ry1, dx, dy, FY, gn, LN, xgap, ygap, pjx, jdpa, jmax0, jmmm, ffpval, f, rxmxmin, thmax, jmmp)
+        HMAX_FFP(N, MODENAME, MODE, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, SAD, EF, iMax, shiko0, WFMAX, FWHM)
 
-        ' When wakutop1 > 0, the peak stored in Text7 by an earlier call raises rxmxmin if it is
+        ' When MODE > 0, the peak stored in Text7 by an earlier call raises shiko0 if it is
         ' larger.
-        If wakutop1 > 0 AndAlso rxmxmin < Val(Text7.Text) Then rxmxmin = Val(Text7.Text)
+        If MODE > 0 AndAlso shiko0 < Val(Text7.Text) Then shiko0 = Val(Text7.Text)
 
-        ' If either end of jk0 is zero, the method jumps to the end. Nothing is drawn and no text
+        ' If either end of AX is zero, the method jumps to the end. Nothing is drawn and no text
         ' box changes.
-        If jk0(1) = 0 Or jk0(Len1i) = 0 Then
+        If AX(1) = 0 Or AX(N) = 0 Then
             GoTo 100
         End If
 
-        If wakutop1 = 0 Then
-            FUNC_FWHM(Len1i, Recordmoji, jmax1, jdmax1, jk0, ry1, dx, dy, FY, gn, LN, xgap, ygap, pjx, jdpa, jmax0, rxmxmin, jmmm, ffpval, thmax, jmmp)
+        If MODE = 0 Then
+            FUNC_FWHM(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF, WFMAX, FWHM)
         End If
-        iMAX_conv(f, jmmp, thmax)
+        iMAX_conv(iMax, FWHM, WFMAX)
 
-        ' Cleared after iMAX_conv, so WAKU4_moji receives 0 whenever wakutop1 > 0.
-        If wakutop1 > 0 Then
+        ' Cleared after iMAX_conv, so WAKU4_moji receives 0 whenever MODE > 0.
+        If MODE > 0 Then
 
-            jmmp = 0
+            FWHM = 0
         End If
 
-        WAKU4_moji(obj, myBrush, myFont1, bai, Recordmoji, j_I, f, jmmp)
-        WAKU_Ey(obj, mypen, bai, ant1, j_I, 0, ymaxmin, YMAX, Len1i, jmax0)
+        WAKU4_moji(obj, myBrush, myFont1, bai, MODENAME, XMAX, iMax, FWHM)
+        WAKU_Ey(obj, mypen, bai, L5, XMAX, 0, X0, Y0, N, D)
 
         Me.Picture1.Refresh()
 
         'データ間隔を計算
-        dg = 1 + Int(99 * 10 ^ ((-opt1) / 5)) / bai
+        dg = 1 + Int(99 * 10 ^ ((-IDV) / 5)) / bai
 
         ' Lets pending UI events run so stopflag can be set. Stopping here or at the later checks
         ' leaves partial plots and Text3 to Text6 unchanged, because they are written only after
@@ -354,18 +354,18 @@ Partial Friend Class Form3
         '*****************************************
         If stopflag = True Then Exit Sub
 
-        ax = Val(Text4.Text)
-        ay = Val(Text5.Text)
-        ad = Val(Text6.Text)
-        ' ax0 is fixed before the loop. The lr curve is scaled by the starting |ax| rather than
+        HFY = Val(Text4.Text)
+        HFZ = Val(Text5.Text)
+        HEH = Val(Text6.Text)
+        ' HFY0 is fixed before the loop. The FYR curve is scaled by the starting |HFY| rather than
         ' the running maximum, so a zero Text4 divides by zero.
-        ax0 = ax
+        HFY0 = HFY
 
-        plotx1 = 0
-        ploty1 = 0
+        XC0 = 0
+        YC0 = 0
         kekanx = 0
         kekany = 0
-        opt = 9
+        col = 9
         sbs = 0
         ssb = 0
 
@@ -377,76 +377,76 @@ Partial Friend Class Form3
 
         For irx = -800 To 1600 Step dg
 
-            rx = irx * System.Math.Abs(j_I) / 1600
-            FUNC_FY_FZ(Len1i, rx, jmax0, FY, gn, kh, jmax1, jdmax1, jk0, ry1, lr, ry2, jd, ja, sr, y2, jm, rxi, rxx, xx2, x2, rxmax, jmax2, Recordmoji)
+            X = irx * System.Math.Abs(XMAX) / 1600
+            FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
-            If DIREC < 0 Then
-                eiyl = lr / System.Math.Abs(ax0)
+            If FX0 < 0 Then
+                eiyl = FYR / System.Math.Abs(HFY0)
             End If
 
-            If jd > ax Then
-                ax = jd
+            If ABSFY > HFY Then
+                HFY = ABSFY
             End If
 
-            If jm > ay Then
-                ay = jm
+            If ABSFZ > HFZ Then
+                HFZ = ABSFZ
             End If
 
-            If x2 > ad Then
-                ad = x2
+            If EXH > HEH Then
+                HEH = EXH
             End If
 
-            If jmax2 > jmaxmaxmax Then
-                jmaxmaxmax = jmax2
+            If PHOTON > jmaxmaxmax Then
+                jmaxmaxmax = PHOTON
             End If
 
-            If lr < sbsb Then
-                sbsb = lr
+            If FYR < sbsb Then
+                sbsb = FYR
             End If
 
             'サイドローブ数
-            If System.Math.Abs(sign1 + System.Math.Sign(lr)) < 0.001 Then
+            If System.Math.Abs(sign1 + System.Math.Sign(FYR)) < 0.001 Then
                 nnn = nnn + 1
                 sign1 = sign1 * (-1)
             End If
 
-            If DIREC > 0 Then
-                eiyl = jd * DIREC
+            If FX0 > 0 Then
+                eiyl = ABSFY * FX0
             End If
 
-            ploty2 = YMAX - Int(eiyl * 250)
-            plotx2 = Int(rx * YMIN) + ymaxmin
+            YC = Y0 - Int(eiyl * 250)
+            XC = Int(X * YMIN) + X0
 
-            PLOT1(obj, mypen, bai, mxmninfor, plotx1, ploty1, plotx2, ploty2, opt)
+            PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
             Me.Picture1.Refresh()
 
-            plotx1 = plotx2
-            ploty1 = ploty2
+            XC0 = XC
+            YC0 = YC
 
         Next irx
 
-        ' wakutop1 ends as the largest count from the three field loops and the stored value.
-        If wakutop1 < nnn Then wakutop1 = nnn
+        ' MODE ends as the largest count from the three field loops and the stored value.
+        If MODE < nnn Then MODE = nnn
 
         ' Moves the second plot 700 pixels right, to x = 750 to 1350, on the same baseline.
-        ymaxmin = 950
-        YMAX = 290
+        X0 = 950
+        Y0 = 290
 
         mypen.Color = Color.Black
-        WAKU_Ey(obj, mypen, bai, ant1, j_I, 0, ymaxmin, YMAX, Len1i, jmax0)
+        WAKU_Ey(obj, mypen, bai, L5, XMAX, 0, X0, Y0, N, D)
 
         System.Windows.Forms.Application.DoEvents()
         '*****************************************
         If stopflag = True Then Exit Sub
 
-        ay0 = ay
+        HFZ0 = HFZ
 
-        plotx1 = 0
-        ploty1 = 0
+        XC0 = 0
+        YC0 = 0
         kekanx = 0
         kekany = 0
-        opt = 10
+        col = 10
         sbs = 0
         ssb = 0
 
@@ -459,75 +459,75 @@ Partial Friend Class Form3
 
         For irx = -800 To 1600 Step dg
 
-            rx = irx * System.Math.Abs(j_I) / 1600
+            X = irx * System.Math.Abs(XMAX) / 1600
 
-            FUNC_FY_FZ(Len1i, rx, jmax0, FY, gn, kh, jmax1, jdmax1, jk0, ry1, lr, ry2, jd, ja, sr, y2, jm, rxi, rxx, xx2, x2, rxmax, jmax2, Recordmoji)
+            FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
-            If DIREC < 0 Then
-                eiyl = y2 / System.Math.Abs(ay0)
+            If FX0 < 0 Then
+                eiyl = FZI / System.Math.Abs(HFZ0)
             End If
 
-            If jd > ax Then
-                ax = jd
+            If ABSFY > HFY Then
+                HFY = ABSFY
             End If
 
-            If jm > ay Then
-                ay = jm
+            If ABSFZ > HFZ Then
+                HFZ = ABSFZ
             End If
 
-            If x2 > ad Then
-                ad = x2
+            If EXH > HEH Then
+                HEH = EXH
             End If
 
-            If jmax2 > jmaxmaxmax Then
-                jmaxmaxmax = jmax2
+            If PHOTON > jmaxmaxmax Then
+                jmaxmaxmax = PHOTON
             End If
 
-            If y2 < ysbmin Then
-                ysbmin = y2
+            If FZI < ysbmin Then
+                ysbmin = FZI
             End If
 
-            If System.Math.Abs(sign1 + System.Math.Sign(lr)) < 0.001 Then
+            If System.Math.Abs(sign1 + System.Math.Sign(FYR)) < 0.001 Then
                 nnn = nnn + 1
                 sign1 = sign1 * (-1)
             End If
 
-            If DIREC > 0 Then
-                eiyl = y2 / jk0(1) / gn(1, 0) * DIREC
+            If FX0 > 0 Then
+                eiyl = FZI / AX(1) / E(1, 0) * FX0
             End If
 
-            ploty2 = YMAX - Int(eiyl * 250)
-            plotx2 = Int(rx * YMIN) + ymaxmin
+            YC = Y0 - Int(eiyl * 250)
+            XC = Int(X * YMIN) + X0
 
-            PLOT1(obj, mypen, bai, mxmninfor, plotx1, ploty1, plotx2, ploty2, opt)
+            PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
             Me.Picture1.Refresh()
 
-            plotx1 = plotx2
-            ploty1 = ploty2
+            XC0 = XC
+            YC0 = YC
 
         Next irx
 
-        If wakutop1 < nnn Then wakutop1 = nnn
+        If MODE < nnn Then MODE = nnn
 
         ' The third plot returns to x = 50 to 650 with a lower baseline at 850.
-        ymaxmin = 250
-        YMAX = 850
+        X0 = 250
+        Y0 = 850
 
         System.Windows.Forms.Application.DoEvents()
         '*****************************************
         If stopflag = True Then Exit Sub
 
         mypen.Color = Color.Black
-        WAKU_NFP(obj, mypen, bai, ant1, j_I, 0, ymaxmin, YMAX, Len1i, jmax0)
+        WAKU_NFP(obj, mypen, bai, L5, XMAX, 0, X0, Y0, N, D)
 
-        ad0 = ad
+        HEH0 = HEH
 
-        plotx1 = 0
-        ploty1 = 0
+        XC0 = 0
+        YC0 = 0
         kekanx = 0
         kekany = 0
-        opt = 13
+        col = 13
         sbs = 0
         ssb = 0
 
@@ -539,59 +539,59 @@ Partial Friend Class Form3
 
         For irx = -800 To 1600 Step dg
 
-            rx = irx * System.Math.Abs(j_I) / 1600
-            FUNC_FY_FZ(Len1i, rx, jmax0, FY, gn, kh, jmax1, jdmax1, jk0, ry1, lr, ry2, jd, ja, sr, y2, jm, rxi, rxx, xx2, x2, rxmax, jmax2, Recordmoji)
+            X = irx * System.Math.Abs(XMAX) / 1600
+            FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
-            If DIREC < 0 Then
-                ' ad already includes the maxima from the two earlier loops, since every loop
+            If FX0 < 0 Then
+                ' HEH already includes the maxima from the two earlier loops, since every loop
                 ' updates it.
-                eiyl = x2 / ad
+                eiyl = EXH / HEH
             End If
 
-            If jd > ax Then
-                ax = jd
+            If ABSFY > HFY Then
+                HFY = ABSFY
             End If
 
-            If jm > ay Then
-                ay = jm
+            If ABSFZ > HFZ Then
+                HFZ = ABSFZ
             End If
 
-            If x2 > ad Then
-                ad = x2
+            If EXH > HEH Then
+                HEH = EXH
             End If
 
-            If jmax2 > jmaxmaxmax Then
-                jmaxmaxmax = jmax2
+            If PHOTON > jmaxmaxmax Then
+                jmaxmaxmax = PHOTON
             End If
 
-            If System.Math.Abs(sign1 + System.Math.Sign(lr)) < 0.001 Then
+            If System.Math.Abs(sign1 + System.Math.Sign(FYR)) < 0.001 Then
                 nnn = nnn + 1
                 sign1 = sign1 * (-1)
             End If
 
-            If DIREC > 0 Then
-                eiyl = x2 / System.Math.Sqrt(FNX(-jdmax1, jmax1, gn(1, 0), gn(1, 1)) ^ 2 + FNY(-jdmax1, jmax1, gn(1, 0), gn(1, 1)) ^ 2) * DIREC
+            If FX0 > 0 Then
+                eiyl = EXH / System.Math.Sqrt(FNX(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2 + FNY(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2) * FX0
             End If
 
-            ploty2 = YMAX - Int(eiyl * 250)
-            plotx2 = Int(rx * YMIN) + ymaxmin
+            YC = Y0 - Int(eiyl * 250)
+            XC = Int(X * YMIN) + X0
 
-            PLOT1(obj, mypen, bai, mxmninfor, plotx1, ploty1, plotx2, ploty2, opt)
+            PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
             Me.Picture1.Refresh()
 
-            plotx1 = plotx2
-            ploty1 = ploty2
+            XC0 = XC
+            YC0 = YC
 
         Next irx
 
-        If wakutop1 < nnn Then wakutop1 = nnn
+        If MODE < nnn Then MODE = nnn
 
-        Text3.Text = Str(wakutop1)
+        Text3.Text = Str(MODE)
 
-        Text4.Text = Str(ax)
-        Text5.Text = Str(ay)
-        Text6.Text = Str(ad)
+        Text4.Text = Str(HFY)
+        Text5.Text = Str(HFZ)
+        Text6.Text = Str(HEH)
 
         System.Windows.Forms.Application.DoEvents()
         '*****************************************
@@ -599,67 +599,67 @@ Partial Friend Class Form3
 
         'FFPの中心指向性パターンの描画
         '*************************************
-        ymaxmin = 1050
-        YMAX = 870
+        X0 = 1050
+        Y0 = 870
 
-        plotx1 = 0
-        ploty1 = 0
+        XC0 = 0
+        YC0 = 0
 
-        opt = 12
+        col = 12
 
         ' Pixels per degree. f = 30 gives 10, so angles -30 to 30 span x = 750 to 1350. When |f| >
         ' 300, Int gives 0 and every point lands at x = 1050.
-        YMIN = Int(300 / System.Math.Abs(f))
+        YMIN = Int(300 / System.Math.Abs(iMax))
 
         mypen.Color = Color.Black
-        WAKU_FFP(obj, mypen, bai, f, ymaxmin, YMAX)
+        WAKU_FFP(obj, mypen, bai, iMax, X0, Y0)
 
         wakunnn = 0
         For ith = -1200 To 1200 Step dg
 
-            rx = ith * System.Math.Abs(f) / 1200
+            X = ith * System.Math.Abs(iMax) / 1200
             ' Degrees to radians.
-            pjx = rx * 3.14159265358979 / 180
-            FUNC_FFP(Len1i, Recordmoji, jmax1, jdmax1, jk0, ry1, dx, dy, FY, gn, LN, xgap, ygap, pjx, jdpa, jmax0, rxmxmin, jmmm, ffpval)
+            shita = X * 3.14159265358979 / 180
+            FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
 
-            ' ffpmax starts at 0. The peak jmmm and its angle in degrees are tracked only when
-            ' wakutop1 > 0.
-            If wakutop1 > 0 AndAlso ffpmax < jmmm Then
-                ffpmax = jmmm
-                thmax = pjx * 180 / 3.14159265358979
+            ' ffpmax starts at 0. The peak SAD and its angle in degrees are tracked only when
+            ' MODE > 0.
+            If MODE > 0 AndAlso ffpmax < SAD Then
+                ffpmax = SAD
+                WFMAX = shita * 180 / 3.14159265358979
             End If
 
-            eiyl = ffpval
+            eiyl = EF
 
-            ' Samples with |eiyl| > 10 are not drawn, but plotx2 and ploty2 still hold the last
+            ' Samples with |eiyl| > 10 are not drawn, but XC and YC still hold the last
             ' drawn point, so the next drawn segment starts from that point and bridges the gap.
             If System.Math.Abs(eiyl) > 10 Then
 
             Else
 
-                ploty2 = YMAX - Int(eiyl * 250)
-                plotx2 = Int(rx * YMIN) + ymaxmin
+                YC = Y0 - Int(eiyl * 250)
+                XC = Int(X * YMIN) + X0
 
-                PLOT1(obj, mypen, bai, mxmninfor, plotx1, ploty1, plotx2, ploty2, opt)
+                PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
                 Me.Picture1.Refresh()
             End If
 
-            plotx1 = plotx2
-            ploty1 = ploty2
+            XC0 = XC
+            YC0 = YC
 
         Next ith
 
         ' Text7 written here is read back at the top of the next call.
-        If wakutop1 > 0 Then rxmxmin = ffpmax
+        If MODE > 0 Then shiko0 = ffpmax
 
-        If wakutop1 > 0 Then
-            Text7.Text = Str(rxmxmin)
+        If MODE > 0 Then
+            Text7.Text = Str(shiko0)
         End If
 
-        ' Stops before dividing by a zero ksb, so the energy label is not drawn.
-        If ksb = 0 Then Exit Sub
-        jj0 = jmaxmaxmax / ksb
+        ' Stops before dividing by a zero PP2, so the energy label is not drawn.
+        If PP2 = 0 Then Exit Sub
+        jj0 = jmaxmaxmax / PP2
 
         ' The factor 1000 matches the mJ unit in the label. jj0 = 0.0125 prints "12.5".
         obj.DrawString("光子max=" + VB6.Format(jj0 * 1000, "##0.0") + "[mJ/m3]", myFont1, myBrush, 300 * bai, 0 * bai)

@@ -8,186 +8,186 @@ Partial Friend Class Form3
     Public WithEvents Text1 As System.Windows.Forms.TextBox
 
     Sub Hyouji_FFP(ByVal obj As Object, ByVal mypen As System.Drawing.Pen, ByVal myBrush As System.Drawing.SolidBrush, ByVal myFont1 As System.Drawing.Font, ByRef bai As Single)
+		Dim ALH() As Double
+		ReDim ALH(40)
+		Dim ALF() As Double
+		ReDim ALF(40)
+		Dim DH() As Double
+		ReDim DH(40)
+		Dim AD() As Double
+		Dim AN(,) As Double
+		Dim CF(,) As Double
 		Dim KX() As Double
-		ReDim KX(40)
 		Dim KD() As Double
-		ReDim KD(40)
-		Dim D() As Double
-		ReDim D(40)
-		Dim AL() As Double
-		Dim AD(,) As Double
-		Dim E(,) As Double
-		Dim FYAD() As Double
-		Dim FYKD() As Double
 		Dim AX() As Double
-		Dim IO() As Double
-		Dim JO() As Double
-		Dim numd As Short
-		Dim AMP As Double
+		Dim D() As Double
+		Dim AL() As Double
+		Dim DMD As Short
+		Dim EF As Double
 		Dim AZ As Double
 		Dim KZ As Double
 		Dim K0 As Double
-		Dim shiko As Double
 		Dim shiko0 As Double
+		Dim SAD As Double
 		Dim SS As Double
         Dim col As Short
-		Dim KX1(40, 1) As Double
-        Dim BF As Double
+		Dim NH(40, 1) As Double
+        Dim XMAX As Double
         Dim DK As Short
-		Dim KAi As String
-		KAi = ""
+		Dim Comment As String
+		Comment = ""
         Dim WL As Double
         Dim N As Short
-        Dim GBF As Double, GBG As Double, DX As Double
+        Dim EQNL As Double, EQNR As Double, EB As Double
 		Dim DT As String
-        Dim BBB As Short
-        Dim KZ1(,) As Double
-        Dim ZU As String
-        ZU = ""
-
-        Dim DP As Double
-
+        Dim NB2 As Short
+        Dim E(,) As Double
         Dim MODENAME As String
-		MODENAME = ""
+        MODENAME = ""
+
+        Dim PP2 As Double
+
+        Dim FILE0 As String
+		FILE0 = ""
         DT = ""
 		
 		'パラメータ読み込み
-        Dim N1Mode1 As Short
-        Dim L3 As Short
-        Dim NMAX2 As Short
-        Dim NB1 As Short
-        Dim LPEN As Short
-        Dim RDIG As Short
-        Dim RMIN As Short
-        Dim K As Short
-        Dim HMAX As Double
-        Dim IKL As Double
-        Dim LMAX As Double
+        Dim L1 As Short
         Dim MODE As Short
-        Dim iiK As Short
-        Dim dig() As Short
-        Dim Vf As Double
-        Dim tetaD As Double
-        Dim HHH As Double
+        Dim loss As Short
+        Dim L3 As Short
+        Dim L2 As Short
+        Dim L5 As Short
+        Dim IDV As Short
+        Dim L6 As Short
+        Dim WLH As Double
+        Dim FX0 As Double
+        Dim iMax As Double
+        Dim L4 As Short
+        Dim NB1 As Short
+        Dim iK() As Short
+        Dim shita As Double
+        Dim WFMAX As Double
+        Dim FWHM As Double
         Dim I As Short
-        Dim DMD As Double
+        Dim WF As Double
         Dim VL As Double
         Dim ANLE As Double
         Dim X0 As Single, Y0 As Single
-        Dim X00 As Single, Y00 As Single
-        Dim X1 As Single, Y1 As Single
+        Dim XC0 As Single, YC0 As Single
+        Dim YC As Single, XC As Single
 		
         Dim PP As String
         PP = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
         FileOpen(1, PP, OpenMode.Input)
 		
-        Call get_kekka(KAi, NMAX2, N1Mode1, LPEN, NB1, MODE, RDIG, K, N, RMIN, iiK, BBB, HMAX, BF, IKL, LMAX, ZU, KX, KD, KX1, D, dig, E, KZ, AZ, L3, numd, DT, MODENAME, DP)
+        Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
         FileClose(1)
 
         ' N comes from the file, so these arrays can only be sized after get_kekka.
         ReDim AX(N)
-        ReDim FYAD(N)
+        ReDim KX(N)
+        ReDim AD(N)
+        ReDim KD(N)
+        ReDim D(N)
+        ReDim AN(N, 1)
         ReDim AL(N)
-        ReDim FYKD(N)
-        ReDim IO(N)
-        ReDim AD(N, 1)
-        ReDim JO(N)
-        ReDim KZ1(N, 1)
+        ReDim E(N, 1)
 
         ' Text-box values override those read from the file. Val gives 0 for non-numeric text, and
         ' CShort fails above 32767.
-        L3 = CShort(Val(Text3.Text)) '=0偶関数  ≠0奇関数
+        MODE = CShort(Val(Text3.Text)) '=0偶関数  ≠0奇関数
 
-        BF = Val(Text10.Text)
-        IKL = Val(Text11.Text)
-        LMAX = Val(Text12.Text)
+        XMAX = Val(Text10.Text)
+        FX0 = Val(Text11.Text)
+        iMax = Val(Text12.Text)
 
-        MODE = CShort(Val(Text13.Text))
-        RMIN = CShort(Val(Text14.Text))
-        LPEN = CShort(Val(Text15.Text))
-        RDIG = CShort(Val(Text16.Text))
-        Call data_conv(NMAX2, N1Mode1, MODE, N, WL, HMAX, BF, ZU, JO, KX, KD, AD, KX1, IO, D, KZ1, GBF, GBG, DX)
+        L4 = CShort(Val(Text13.Text))
+        IDV = CShort(Val(Text14.Text))
+        L2 = CShort(Val(Text15.Text))
+        L5 = CShort(Val(Text16.Text))
+        Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
         ' WL is in metres, since it is shown ×1e6 as μm. WL=1.55e-6 gives K0≈4.054e6 per metre.
         ' This must follow data_conv, which sets WL.
         K0 = CDbl(2 * System.Math.PI / WL)
         '初期複素屈折率
-        Call Kari_keisuu(N, AD, K0, AX, FYAD, AZ, KZ)
-        Call AX_KX2AD_KD(N, AX, FYAD, AL, FYKD, IO)
+        Call Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)
+        Call AX_KX2AD_KD(N, AX, KX, AD, KD, D)
 
         '誘導係数
-        Dim FY(,,) As Double
-        ReDim FY(N, 2, 1)
-        Call FY_keisu(N, FY, AX, FYAD, AL, FYKD, KZ1)
+        Dim B(,,) As Double
+        ReDim B(N, 2, 1)
+        Call FY_keisu(N, B, AX, KX, AD, KD, E)
         Dim ETA(,) As Double
         ReDim ETA(N, 1)
-        Call shiko_center(N, ZU, AZ, KZ, AX, FYAD, AL, FYKD, FY, KZ1, ETA, GBF, GBG, shiko)
-        Call HMAX_FFP(N, ZU, L3, AZ, KZ, AX, FYAD, AL, FYKD, FY, KZ1, ETA, GBF, GBG, Vf, K0, IO, shiko0, AMP, LMAX, shiko, tetaD, HHH)
+        Call shiko_center(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shiko0)
+        Call HMAX_FFP(N, MODENAME, MODE, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, SAD, EF, iMax, shiko0, WFMAX, FWHM)
 
-        ' For L3>0, the peak shown in Text7 is kept as a lower bound.
-        If L3 > 0 Then
-            If shiko < Val(Text7.Text) Then shiko = Val(Text7.Text)
+        ' For MODE>0, the peak shown in Text7 is kept as a lower bound.
+        If MODE > 0 Then
+            If shiko0 < Val(Text7.Text) Then shiko0 = Val(Text7.Text)
         End If
-		' Int is applied before dividing by bai, then CShort rounds. With bai=1: RMIN=0 gives a
-		' step of 100, RMIN=5 gives 1+Int(9.9)=10, and RMIN=10 gives 1. A larger RMIN therefore
+		' Int is applied before dividing by bai, then CShort rounds. With bai=1: IDV=0 gives a
+		' step of 100, IDV=5 gives 1+Int(9.9)=10, and IDV=10 gives 1. A larger IDV therefore
 		' plots more points.
-		DK = CShort(1 + Int(99 * (10 ^ (-RMIN / 5))) / bai)
+		DK = CShort(1 + Int(99 * (10 ^ (-IDV / 5))) / bai)
 		
 		' When either outer layer has AX=0, nothing is plotted and Text7 keeps its value.
 		If AX(1) = 0 Or AX(N) = 0 Then
         Else
 	
-		If L3 = 0 Then Call FUNC_FWHM(N, ZU, AZ, KZ, AX, FYAD, AL, FYKD, FY, KZ1, ETA, GBF, GBG, Vf, K0, IO, shiko, shiko0, AMP, tetaD, HHH)
+		If MODE = 0 Then Call FUNC_FWHM(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF, WFMAX, FWHM)
 		
-		Call iMAX_conv(LMAX, HHH, tetaD)
+		Call iMAX_conv(iMax, FWHM, WFMAX)
 		
 		
-		' This runs before WAKU_FFP_moji, so for L3>0 the frame text receives 0.
-		If L3 > 0 Then HHH = 0
+		' This runs before WAKU_FFP_moji, so for MODE>0 the frame text receives 0.
+		If MODE > 0 Then FWHM = 0
 		
 		' Starting at 0 makes PLOT1 skip the line for the first point, because it needs XC0>0 and
 		' YC0>0.
-		X00 = 0
-		Y00 = 0
+		XC0 = 0
+		YC0 = 0
 		col = 12
 		'原点座標
 		X0 = 350
 		Y0 = 310
-		' VL is pixels per degree. LMAX=60 gives 5, so ±60° spans 300 px on each side of X0.
-		VL = Int(300 / Abs(LMAX))
-        Call WAKU_FFP_moji(obj, myBrush, myFont1, bai, LMAX, HHH)
-        Call WAKU_FFP(obj, mypen, bai, LMAX, X0, Y0)
+		' VL is pixels per degree. iMax=60 gives 5, so ±60° spans 300 px on each side of X0.
+		VL = Int(300 / Abs(iMax))
+        Call WAKU_FFP_moji(obj, myBrush, myFont1, bai, iMax, FWHM)
+        Call WAKU_FFP(obj, mypen, bai, iMax, X0, Y0)
 		For I = -1200 To 1200 Step DK
 			'角度
-			DMD = I * Abs(LMAX) / 1200
-            Vf = CDbl(DMD * System.Math.PI / 180)
-			Call FUNC_FFP(N, ZU, AZ, KZ, AX, FYAD, AL, FYKD, FY, KZ1, ETA, GBF, GBG, Vf, K0, IO, shiko, shiko0, AMP)
-			If L3 > 0 Then
-				' SS starts at 0 and keeps the peak shiko0 and its angle across the sweep.
-				If SS < shiko0 Then
-					SS = shiko0
-					tetaD = Vf * 180 / System.Math.PI
+			WF = I * Abs(iMax) / 1200
+            shita = CDbl(WF * System.Math.PI / 180)
+			Call FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
+			If MODE > 0 Then
+				' SS starts at 0 and keeps the peak SAD and its angle across the sweep.
+				If SS < SAD Then
+					SS = SAD
+					WFMAX = shita * 180 / System.Math.PI
 				End If
 			End If
 			
-			ANLE = AMP
-			' Out-of-range points are not drawn, but X00/Y00 still take the last drawn point. The
+			ANLE = EF
+			' Out-of-range points are not drawn, but XC0/YC0 still take the last drawn point. The
 			' next segment therefore joins across the gap.
 			If Abs(ANLE) > 10 Then GoTo XYYY
 			
-			' X1 holds the vertical pixel and Y1 the horizontal one, and PLOT1 receives them
-			' swapped back. With ANLE=1 the point sits 250 px above Y0, at 60.
-			X1 = Y0 - Int(ANLE * 250)
-			Y1 = Int(DMD * VL) + X0
-            Call PLOT1(obj, mypen, bai, LPEN, X00, Y00, Y1, X1, col)
+			' YC is the vertical pixel and XC the horizontal one. With ANLE=1 the point sits 250 px
+			' above Y0, at 60.
+			YC = Y0 - Int(ANLE * 250)
+			XC = Int(WF * VL) + X0
+            Call PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 			Picture1.Refresh()
 XYYY: 
-			X00 = Y1
-			Y00 = X1
+			XC0 = XC
+			YC0 = YC
 		Next I
-		If L3 > 0 Then
-			shiko = SS
+		If MODE > 0 Then
+			shiko0 = SS
 		End If
-		If L3 > 0 Then Text7.Text = Str(shiko)
+		If MODE > 0 Then Text7.Text = Str(shiko0)
         End If
     End Sub
     Sub Loss_NASHI2(ByRef KAi As String, ByRef N As Short, ByRef DMD As Short, ByRef AN(,) As Double, ByRef iK() As Short, ByRef iiK As Short, ByRef KZREF As Double, ByRef MODE As Short, ByRef K0 As Double, ByRef AZ As Double, ByRef KZ As Double, ByRef AX() As Double, ByRef KX() As Double, ByRef AD() As Double, ByRef KD() As Double, ByRef E(,) As Double, ByRef EB As Double, ByRef L3 As Short, ByRef NB1 As Short, ByRef KZ1(,) As Double, ByRef B(,,) As Double, ByRef DT As String, ByRef D() As Double)

@@ -10,52 +10,52 @@ Partial Friend Class Form3
 	''' </summary>
 	Private Sub Command8_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command8.Click
 		
-		Dim PLM0, PLM1, direction As Short
-		Dim l, NL, G, Im_kc As Double
-		Dim dx, omega_cut, c0 As Double
-		Dim lamdax, lamda2, lamda, Hx_Lz1, Bx_L1, rL3, Hy_Lz1, A1, L1, L3, lamda4, By_L1 As Double
-		Dim kr, ki, delta_kr As Double
-		Dim YxSpecificImpedance As Double
-		Dim c_light, omega, myu0, tan_A, PaPb As Double
-		Dim system_name, ID3, index2, Show_s, Polarity, index7, jj, Pole, index, x3, sumG_p0 As Short
-		Dim existence_status, G_p0 As Short
-		Dim Nr_junban1, SumAki0, max_array As Short
-		Dim i, j, zzz, tsuka, Pole_Zero As Short
-		Dim m_junban() As Short
+		Dim LL0, LL1, direction As Short
+		Dim FX0, iMax, KZ, AZ As Double
+		Dim WLH, XMAX, WL As Double
+		Dim FYR, FYI, ABSFY, FZR, FZI, ABSFZ, EXH, PHOTON, HFY, HFZ, HEH, HFYZ As Double
+		Dim EQNL, EQNR, EB As Double
+		Dim PP2 As Double
+		Dim c_light, K0, myu0, KPRE, KZREF As Double
+		Dim loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2 As Short
+		Dim MODE, DMD As Short
+		Dim i3, Pos1, PosN As Short
+		Dim i, j, LL, iiK, Pole_Zero As Short
+		Dim H1() As Short
 		Dim TMP_mmy() As Short
-		Dim m_Even_Odd() As Short
-		Dim digit() As Short
-		Dim Linear1() As Double
-		Dim Im_kc2() As Double
-		Dim Re0() As Double
-		Dim mzp() As Double
-		Dim H() As Double
-		Dim Im0() As Double
-		Dim Transform_E2H_E() As Double
-		Dim mP_junban() As Double
-		Dim m_mode() As Double
+		Dim iK() As Short
+		Dim Dig() As Short
+		Dim ALH() As Double
+		Dim ALF() As Double
+		Dim DH() As Double
+		Dim AL() As Double
+		Dim AX() As Double
+		Dim KX() As Double
+		Dim D() As Double
+		Dim AD() As Double
+		Dim KD() As Double
 		Dim mlambda() As Double
-		Dim m_map(,) As Double
-		Dim Linear(,) As Double
-		Dim So(,) As Double
-		Dim my_Beta_mode(,) As Double
+		Dim AN(,) As Double
+		Dim E(,) As Double
+		Dim KZ0(,) As Double
+		Dim KZ1(,) As Double
 		Dim mrho(,) As Double
 		Dim Im_kc_TE_TM(,) As Double
-		Dim m_ori(,) As Double
-		Dim A_mode(,,) As Double
-		Dim PLM As String = ""
-		Dim mode_str As String = ""
-		Dim mode As String
-		Dim Calc_junban_s, Calc_junban_f As String
+		Dim CF(,) As Double
+		Dim B(,,) As Double
+		Dim Comment As String = ""
+		Dim MODENAME As String = ""
+		Dim KAi As String
+		Dim FILE0, DT As String
 		Dim pen_file, My_File, FNum As String
-		ReDim Linear1(40)
-		ReDim Im_kc2(40)
+		ReDim ALH(40)
+		ReDim ALF(40)
 		Dim my_new As System.Drawing.SolidBrush
 		Dim pn As System.Drawing.Pen
-		Dim ma_str(40, 1) As Double
-		ReDim Re0(40)
-		Calc_junban_s = ""
-		Calc_junban_f = ""
+		Dim NH(40, 1) As Double
+		ReDim DH(40)
+		FILE0 = ""
+		DT = ""
 		' The same settings file is read at load time and written back by put2_kekka. Each click
 		' therefore starts from the last saved state.
 		pen_file = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
@@ -65,128 +65,128 @@ Partial Friend Class Form3
 		
 		
 		' Module1.vb により一度に変数を読み込む
-		Call get_kekka(PLM, system_name, ID3, index2, Show_s, Polarity, index7, jj, Pole, index, x3, sumG_p0, dx, omega_cut, l, NL, mode_str, Linear1, Im_kc2, ma_str, Re0, m_Even_Odd, m_ori, G, Im_kc, existence_status, G_p0, Calc_junban_f, Calc_junban_s, YxSpecificImpedance)
+		Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
 		FileClose(1)
 		
-		' Arrays can only be sized once get_kekka has supplied Pole and G_p0. m_map ends up sized
-		' by G_p0, because the later ReDim wins.
-		ReDim H(Pole)
-		ReDim Im0(Pole)
-		ReDim Transform_E2H_E(Pole)
-		ReDim m_map(Pole, 1)
-		ReDim mzp(Pole)
-		ReDim Linear(Pole, 1)
-		ReDim m_map(G_p0, 1)
-		ReDim mzp(Pole)
-		ReDim Transform_E2H_E(Pole)
-		ReDim Im0(Pole)
-		ReDim H(Pole)
-		ReDim So(G_p0, 1)
-		ReDim my_Beta_mode(x3, 1)
-		ReDim mrho(Pole * 2, 1)
-		ReDim A_mode(Pole, 2, 1)
-		ReDim m_mode(Pole - 1)
-		ReDim mP_junban(Pole - 1)
-		ReDim m_junban(G_p0)
-		ReDim TMP_mmy(G_p0)
-		ReDim mlambda(G_p0)
-		' ReDim without Preserve throws away the m_Even_Odd and m_ori values that get_kekka read.
-		ReDim m_Even_Odd(Pole)
-		ReDim m_ori(Pole, 1)
-		ReDim Linear(Pole, 1)
-		ReDim Im_kc_TE_TM(Pole, 1)
+		' Arrays can only be sized once get_kekka has supplied N and DMD. AN ends up sized
+		' by DMD, because the later ReDim wins.
+		ReDim AX(N)
+		ReDim KX(N)
+		ReDim D(N)
+		ReDim AN(N, 1)
+		ReDim AL(N)
+		ReDim E(N, 1)
+		ReDim AN(DMD, 1)
+		ReDim AL(N)
+		ReDim D(N)
+		ReDim KX(N)
+		ReDim AX(N)
+		ReDim KZ0(DMD, 1)
+		ReDim KZ1(NB1, 1)
+		ReDim mrho(N * 2, 1)
+		ReDim B(N, 2, 1)
+		ReDim KD(N - 1)
+		ReDim AD(N - 1)
+		ReDim H1(DMD)
+		ReDim TMP_mmy(DMD)
+		ReDim mlambda(DMD)
+		' ReDim without Preserve throws away the iK and CF values that get_kekka read.
+		ReDim iK(N)
+		ReDim CF(N, 1)
+		ReDim E(N, 1)
+		ReDim Im_kc_TE_TM(N, 1)
 		pn = New System.Drawing.Pen(System.Drawing.Color.Black, 1)
 		my_new = New System.Drawing.SolidBrush(System.Drawing.Color.Black)
 		
 		
-		Call data_conv(system_name, ID3, Polarity, Pole, c0, dx, omega_cut, mode_str, mzp, Linear1, Im_kc2, m_map, ma_str, Transform_E2H_E, Re0, Linear, kr, ki, delta_kr)
+		Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
 		c_light = 2.99792458 * 10 ^ 8 'm/s
-		' omega is 2π divided by c0. For example, c0 = 1.55 gives omega ≈ 4.054.
-		omega = 6.28318530717958 / c0
+		' K0 is 2π divided by WL. For example, WL = 1.55 gives K0 ≈ 4.054.
+		K0 = 6.28318530717958 / WL
 		myu0 = 1.256637061435916E-06
-		PaPb = G
-		Pole_Zero = 2 * Pole - 2
-		Call NR_junban(system_name, Pole, m_map, G_p0, m_junban, omega, Transform_E2H_E, Nr_junban1)
-		' Finds where layer 1 and layer Pole fall in the m_junban order. If neither is found, both
+		KZREF = KZ
+		Pole_Zero = 2 * N - 2
+		Call NR_junban(loss, N, AN, DMD, H1, K0, D, i3)
+		' Finds where layer 1 and layer N fall in the H1 order. If neither is found, both
 		' stay 0, i becomes 0, and the scan below runs no steps.
-		For i = 1 To Nr_junban1
-			If m_junban(i) = 1 Then
-				SumAki0 = i
+		For i = 1 To i3
+			If H1(i) = 1 Then
+				Pos1 = i
 			End If
-			If m_junban(i) = Pole Then
-				max_array = i
+			If H1(i) = N Then
+				PosN = i
 			End If
 		Next i
 		' i is the later of the two positions. The scan stops at i-1 because each step also reads
-		' entry zzz+1.
-		If SumAki0 >= max_array Then
-			i = SumAki0
+		' entry LL+1.
+		If Pos1 >= PosN Then
+			i = Pos1
 		Else
-			i = max_array
+			i = PosN
 		End If
 		
-		' Fixes the direction to backwards. The Show_s value loaded from the file is overwritten
+		' Fixes the direction to backwards. The L3 value loaded from the file is overwritten
 		' here.
-		Show_s = -1
-		' x3 is read back from the box, not from the file. Str puts a space before positive
+		L3 = -1
+		' NB1 is read back from the box, not from the file. Str puts a space before positive
 		' numbers, so four characters hold at most three digits: " 250" reads as 250. Text that is
 		' not a number gives 0.
-		x3 = Val(Strings.Left(Text18.Text, 4))
-		ReDim my_Beta_mode(x3, 1)
+		NB1 = Val(Strings.Left(Text18.Text, 4))
+		ReDim KZ1(NB1, 1)
 		stopflag = False
-		tan_A = m_map(m_junban(1), 0) * omega * 2
+		KPRE = AN(H1(1), 0) * K0 * 2
 		'1個ずつの固有値の計算を行う
-		If Show_s > 0 Then
-			PLM0 = 1
-			PLM1 = i - 1
+		If L3 > 0 Then
+			LL0 = 1
+			LL1 = i - 1
 			direction = 1
 		Else
-			PLM0 = i - 1
-			PLM1 = 1
+			LL0 = i - 1
+			LL1 = 1
 			direction = -1
 		End If
-		ReDim digit(12)
+		ReDim Dig(12)
 		' Every pass that finds a mode leaves through Exit Sub. Finishing the loop therefore means
 		' no mode was found in this direction.
-		For zzz = PLM0 To PLM1 Step direction
-			existence_status = 0
-			For j = 1 To Pole
-				' Layers whose m_map value lies above the midpoint of two neighbouring candidates
+		For LL = LL0 To LL1 Step direction
+			MODE = 0
+			For j = 1 To N
+				' Layers whose AN value lies above the midpoint of two neighbouring candidates
 				' get -1, and the rest get 1. With candidates 1.50 and 1.60 the midpoint is 1.55,
 				' so a layer at 1.58 gets -1.
-				If (m_map(m_junban(zzz), 0) + m_map(m_junban(zzz + 1), 0)) / 2 < m_map(j, 0) Then
-					m_Even_Odd(j) = -1
+				If (AN(H1(LL), 0) + AN(H1(LL + 1), 0)) / 2 < AN(j, 0) Then
+					iK(j) = -1
 				Else
-					m_Even_Odd(j) = 1
+					iK(j) = 1
 				End If
 			Next j
 			' A candidate is skipped when either outer layer is marked -1.
-			If m_Even_Odd(1) < 0 Or m_Even_Odd(Pole) < 0 Then Continue For
-			tsuka = 0
-			' tsuka counts the inner layers marked 1. The outer layers are left out of the count.
-			For j = 2 To Pole - 1
-				If m_Even_Odd(j) > 0 Then
-					tsuka = tsuka + m_Even_Odd(j)
+			If iK(1) < 0 Or iK(N) < 0 Then Continue For
+			iiK = 0
+			' iiK counts the inner layers marked 1. The outer layers are left out of the count.
+			For j = 2 To N - 1
+				If iK(j) > 0 Then
+					iiK = iiK + iK(j)
 				End If
 			Next j
-			Call KZ_shoki1(zzz, So, m_map, omega, m_junban)
-			If So(zzz, 0) < So(zzz, 1) Then Continue For
-			Call KZ_shoki2(system_name, tsuka, zzz, So, my_Beta_mode, x3)
+			Call KZ_shoki1(LL, KZ0, AN, K0, H1)
+			If KZ0(LL, 0) < KZ0(LL, 1) Then Continue For
+			Call KZ_shoki2(loss, iiK, LL, KZ0, KZ1, NB1)
 			' "解なし" is the no-solution marker. If mode still holds it after Loss_NASHI2, the
 			' candidate is skipped.
-			mode = "解なし"
-			Call Loss_NASHI2(mode, Pole, G_p0, m_map, m_Even_Odd, tsuka, PaPb, existence_status, omega, Im_kc, G, H, Im0, mP_junban, m_mode, Linear, delta_kr, Show_s, x3, my_Beta_mode, A_mode, Calc_junban_f, Transform_E2H_E)
+			KAi = "解なし"
+			Call Loss_NASHI2(KAi, N, DMD, AN, iK, iiK, KZREF, MODE, K0, AZ, KZ, AX, KX, AD, KD, E, EB, L3, NB1, KZ1, B, DT, D)
 			' Lets the form handle a stop request during the search. A stop leaves before anything
 			' is saved or redrawn.
 			Application.DoEvents()
 			If stopflag = True Then Exit Sub
-			If mode = "解なし" Then Continue For
-			Call FY_keisu(Pole, A_mode, H, Im0, mP_junban, m_mode, Linear)
-			Call CONFINEMENT_factor(Pole, Im_kc, G, A_mode, H, Im0, mP_junban, m_mode, Transform_E2H_E, m_Even_Odd, Linear, m_ori, YxSpecificImpedance)
+			If KAi = "解なし" Then Continue For
+			Call FY_keisu(N, B, AX, KX, AD, KD, E)
+			Call CONFINEMENT_factor(N, AZ, KZ, B, AX, KX, AD, KD, D, iK, E, CF, PP2)
 			My_File = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 			' The result is saved before the display is rebuilt, so the next click continues from
 			' this mode.
-			Call put2_kekka(My_File, PLM, system_name, ID3, index2, Show_s, Polarity, index7, Pole, index, x3, sumG_p0, dx, omega_cut, l, NL, mode_str, Linear1, Im_kc2, ma_str, Re0, m_Even_Odd, G, Im_kc, existence_status, G_p0, Calc_junban_f, Calc_junban_s, m_ori, YxSpecificImpedance)
+			Call put2_kekka(My_File, Comment, loss, L1, L2, L3, L4, L5, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, KZ, AZ, MODE, DMD, DT, FILE0, CF, PP2)
 			' The boxes are cleared before the field data is recalculated.
 			Text3.Text = "0"
 			Text4.Text = "0"
@@ -194,9 +194,9 @@ Partial Friend Class Form3
 			Text6.Text = "0"
 			Text7.Text = "0"
 			' These three calls run in the same order as in Form3_Load.
-			Call AX_KX2AD_KD(Pole, H, Im0, mP_junban, m_mode, Transform_E2H_E)
-			Call FY_keisu(Pole, A_mode, H, Im0, mP_junban, m_mode, Linear)
-			Call HMAX_FY_FZ(Pole, Transform_E2H_E, A_mode, Linear, m_map, Im_kc, G, H, Im0, lamdax, lamda2, lamda, Hx_Lz1, Bx_L1, rL3, Hy_Lz1, A1, L1, L3, lamda4, By_L1, YxSpecificImpedance, mode_str)
+			Call AX_KX2AD_KD(N, AX, KX, AD, KD, D)
+			Call FY_keisu(N, B, AX, KX, AD, KD, E)
+			Call HMAX_FY_FZ(N, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, FZR, FZI, ABSFZ, EXH, PHOTON, HFY, HFZ, HEH, HFYZ, PP2, MODENAME)
 			
 			
 			' 画面のlayerに対するteisuuの書き上げ
@@ -205,13 +205,13 @@ Partial Friend Class Form3
 			' cannot be read.
 			FileOpen(1, FNum, OpenMode.Input)
 			For j = 1 To 12
-				Input(1, digit(j))
+				Input(1, Dig(j))
 			Next j
 			FileClose(1)
-			Call teisuu_hyouji(ID3, Pole, mode_str, mzp, m_map, H, Im0, Transform_E2H_E, m_ori, c0, G, omega, digit)
+			Call teisuu_hyouji(L1, N, MODENAME, AL, AN, AX, KX, D, CF, WL, KZ, K0, Dig)
 			my_new.Color = System.Drawing.ColorTranslator.FromOle(-2147483633)
 			Exit Sub
-		Next zzz
+		Next LL
 		' Clearing endflag first stops FormClosed from ending the whole application. Control goes
 		' back to Form1.
 		endflag = False
@@ -220,181 +220,181 @@ Partial Friend Class Form3
 		
 	End Sub
 	''' <summary>
-	''' Same steps as Command8_Click, except that Show_s = 1 scans forwards from 1 up to i-1.
+	''' Same steps as Command8_Click, except that L3 = 1 scans forwards from 1 up to i-1.
 	''' </summary>
 	Private Sub Command9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command9.Click
 		
-		Dim PLM0, PLM1, direction As Short
-		Dim l, NL, G, Im_kc As Double
-		Dim dx, omega_cut, c0 As Double
-		Dim lamdax, lamda2, lamda, Hx_Lz1, Bx_L1, rL3, Hy_Lz1, A1, L1, L3, lamda4, By_L1 As Double
-		Dim kr, ki, delta_kr As Double
-		Dim YxSpecificImpedance As Double
-		Dim c_light, omega, myu0, tan_A, PaPb As Double
-		Dim system_name, ID3, index2, Show_s, Polarity, index7, jj, Pole, index, x3, sumG_p0 As Short
-		Dim existence_status, G_p0 As Short
-		Dim Nr_junban1, SumAki0, max_array As Short
-		Dim i, j, zzz, tsuka, Pole_Zero As Short
-		Dim m_junban() As Short
+		Dim LL0, LL1, direction As Short
+		Dim FX0, iMax, KZ, AZ As Double
+		Dim WLH, XMAX, WL As Double
+		Dim FYR, FYI, ABSFY, FZR, FZI, ABSFZ, EXH, PHOTON, HFY, HFZ, HEH, HFYZ As Double
+		Dim EQNL, EQNR, EB As Double
+		Dim PP2 As Double
+		Dim c_light, K0, myu0, KPRE, KZREF As Double
+		Dim loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2 As Short
+		Dim MODE, DMD As Short
+		Dim i3, Pos1, PosN As Short
+		Dim i, j, LL, iiK, Pole_Zero As Short
+		Dim H1() As Short
 		Dim TMP_mmy() As Short
-		Dim m_Even_Odd() As Short
-		Dim digit() As Short
-		Dim Linear1() As Double
-		Dim Im_kc2() As Double
-		Dim Re0() As Double
-		Dim mzp() As Double
-		Dim H() As Double
-		Dim Im0() As Double
-		Dim Transform_E2H_E() As Double
-		Dim mP_junban() As Double
-		Dim m_mode() As Double
+		Dim iK() As Short
+		Dim Dig() As Short
+		Dim ALH() As Double
+		Dim ALF() As Double
+		Dim DH() As Double
+		Dim AL() As Double
+		Dim AX() As Double
+		Dim KX() As Double
+		Dim D() As Double
+		Dim AD() As Double
+		Dim KD() As Double
 		Dim mlambda() As Double
-		Dim m_map(,) As Double
-		Dim Linear(,) As Double
-		Dim So(,) As Double
-		Dim my_Beta_mode(,) As Double
+		Dim AN(,) As Double
+		Dim E(,) As Double
+		Dim KZ0(,) As Double
+		Dim KZ1(,) As Double
 		Dim mrho(,) As Double
 		Dim Im_kc_TE_TM(,) As Double
-		Dim m_ori(,) As Double
-		Dim A_mode(,,) As Double
-		Dim PLM As String = ""
-		Dim mode_str As String = ""
-		Dim mode As String
-		Dim Calc_junban_s, Calc_junban_f As String
+		Dim CF(,) As Double
+		Dim B(,,) As Double
+		Dim Comment As String = ""
+		Dim MODENAME As String = ""
+		Dim KAi As String
+		Dim FILE0, DT As String
 		Dim pen_file, My_File, FNum As String
-		ReDim Linear1(40)
-		ReDim Im_kc2(40)
+		ReDim ALH(40)
+		ReDim ALF(40)
 		Dim my_new As System.Drawing.Pen
-		Dim ma_str(40, 1) As Double
-		ReDim Re0(40)
-		Calc_junban_s = ""
-		Calc_junban_f = ""
+		Dim NH(40, 1) As Double
+		ReDim DH(40)
+		FILE0 = ""
+		DT = ""
 		pen_file = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 		FileOpen(1, pen_file, OpenMode.Input)
 		
 		
 		' Module1.vb により一度に変数を読み込む
-		Call get_kekka(PLM, system_name, ID3, index2, Show_s, Polarity, index7, jj, Pole, index, x3, sumG_p0, dx, omega_cut, l, NL, mode_str, Linear1, Im_kc2, ma_str, Re0, m_Even_Odd, m_ori, G, Im_kc, existence_status, G_p0, Calc_junban_f, Calc_junban_s, YxSpecificImpedance)
+		Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
 		FileClose(1)
 		
-		ReDim H(Pole)
-		ReDim Im0(Pole)
-		ReDim Transform_E2H_E(Pole)
-		ReDim m_map(Pole, 1)
-		ReDim mzp(Pole)
-		ReDim Linear(Pole, 1)
-		ReDim m_map(G_p0, 1)
-		ReDim mzp(Pole)
-		ReDim Transform_E2H_E(Pole)
-		ReDim Im0(Pole)
-		ReDim H(Pole)
-		ReDim So(G_p0, 1)
-		ReDim my_Beta_mode(x3, 1)
-		ReDim mrho(Pole * 2, 1)
-		ReDim A_mode(Pole, 2, 1)
-		ReDim m_mode(Pole - 1)
-		ReDim mP_junban(Pole - 1)
-		ReDim m_junban(G_p0)
-		ReDim TMP_mmy(G_p0)
-		ReDim mlambda(G_p0)
-		ReDim m_Even_Odd(Pole)
-		ReDim m_ori(Pole, 1)
-		ReDim Linear(Pole, 1)
-		ReDim Im_kc_TE_TM(Pole, 1)
+		ReDim AX(N)
+		ReDim KX(N)
+		ReDim D(N)
+		ReDim AN(N, 1)
+		ReDim AL(N)
+		ReDim E(N, 1)
+		ReDim AN(DMD, 1)
+		ReDim AL(N)
+		ReDim D(N)
+		ReDim KX(N)
+		ReDim AX(N)
+		ReDim KZ0(DMD, 1)
+		ReDim KZ1(NB1, 1)
+		ReDim mrho(N * 2, 1)
+		ReDim B(N, 2, 1)
+		ReDim KD(N - 1)
+		ReDim AD(N - 1)
+		ReDim H1(DMD)
+		ReDim TMP_mmy(DMD)
+		ReDim mlambda(DMD)
+		ReDim iK(N)
+		ReDim CF(N, 1)
+		ReDim E(N, 1)
+		ReDim Im_kc_TE_TM(N, 1)
 		my_new = New System.Drawing.Pen(System.Drawing.Color.Black, 1)
 		
 		
-		Call data_conv(system_name, ID3, Polarity, Pole, c0, dx, omega_cut, mode_str, mzp, Linear1, Im_kc2, m_map, ma_str, Transform_E2H_E, Re0, Linear, kr, ki, delta_kr)
+		Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
 		
 		c_light = 2.99792458 * 10 ^ 8 'm/s
-		omega = 6.28318530717958 / c0
+		K0 = 6.28318530717958 / WL
 		myu0 = 1.256637061435916E-06
-		PaPb = G
-		Pole_Zero = 2 * Pole - 2
-		Call NR_junban(system_name, Pole, m_map, G_p0, m_junban, omega, Transform_E2H_E, Nr_junban1)
-		For i = 1 To Nr_junban1
-			If m_junban(i) = 1 Then
-				SumAki0 = i
+		KZREF = KZ
+		Pole_Zero = 2 * N - 2
+		Call NR_junban(loss, N, AN, DMD, H1, K0, D, i3)
+		For i = 1 To i3
+			If H1(i) = 1 Then
+				Pos1 = i
 			End If
-			If m_junban(i) = Pole Then
-				max_array = i
+			If H1(i) = N Then
+				PosN = i
 			End If
 		Next i
-		If SumAki0 >= max_array Then
-			i = SumAki0
+		If Pos1 >= PosN Then
+			i = Pos1
 		Else
-			i = max_array
+			i = PosN
 		End If
 		
 		' Fixes the direction to forwards, whatever value was saved.
-		Show_s = 1
-		x3 = Val(Strings.Left(Text18.Text, 4))
-		ReDim my_Beta_mode(x3, 1)
+		L3 = 1
+		NB1 = Val(Strings.Left(Text18.Text, 4))
+		ReDim KZ1(NB1, 1)
 		stopflag = False
-		tan_A = m_map(m_junban(1), 0) * omega * 2
+		KPRE = AN(H1(1), 0) * K0 * 2
 		'1個ずつの固有値の計算を行う
-		If Show_s > 0 Then
-			PLM0 = 1
-			PLM1 = i - 1
+		If L3 > 0 Then
+			LL0 = 1
+			LL1 = i - 1
 			direction = 1
 		Else
-			PLM0 = i - 1
-			PLM1 = 1
+			LL0 = i - 1
+			LL1 = 1
 			direction = -1
 		End If
-		ReDim digit(12)
-		For zzz = PLM0 To PLM1 Step direction
-			existence_status = 0
-			For j = 1 To Pole
-				If (m_map(m_junban(zzz), 0) + m_map(m_junban(zzz + 1), 0)) / 2 < m_map(j, 0) Then
-					m_Even_Odd(j) = -1
+		ReDim Dig(12)
+		For LL = LL0 To LL1 Step direction
+			MODE = 0
+			For j = 1 To N
+				If (AN(H1(LL), 0) + AN(H1(LL + 1), 0)) / 2 < AN(j, 0) Then
+					iK(j) = -1
 				Else
-					m_Even_Odd(j) = 1
+					iK(j) = 1
 				End If
 			Next j
-			If m_Even_Odd(1) < 0 Or m_Even_Odd(Pole) < 0 Then Continue For
-			tsuka = 0
-			For j = 2 To Pole - 1
-				If m_Even_Odd(j) > 0 Then
-					tsuka = tsuka + m_Even_Odd(j)
+			If iK(1) < 0 Or iK(N) < 0 Then Continue For
+			iiK = 0
+			For j = 2 To N - 1
+				If iK(j) > 0 Then
+					iiK = iiK + iK(j)
 				End If
 			Next j
-			Call KZ_shoki1(zzz, So, m_map, omega, m_junban)
-			If So(zzz, 0) < So(zzz, 1) Then Continue For
-			Call KZ_shoki2(system_name, tsuka, zzz, So, my_Beta_mode, x3)
-			mode = "解なし"
-			Call Loss_NASHI2(mode, Pole, G_p0, m_map, m_Even_Odd, tsuka, PaPb, existence_status, omega, Im_kc, G, H, Im0, mP_junban, m_mode, Linear, delta_kr, Show_s, x3, my_Beta_mode, A_mode, Calc_junban_f, Transform_E2H_E)
+			Call KZ_shoki1(LL, KZ0, AN, K0, H1)
+			If KZ0(LL, 0) < KZ0(LL, 1) Then Continue For
+			Call KZ_shoki2(loss, iiK, LL, KZ0, KZ1, NB1)
+			KAi = "解なし"
+			Call Loss_NASHI2(KAi, N, DMD, AN, iK, iiK, KZREF, MODE, K0, AZ, KZ, AX, KX, AD, KD, E, EB, L3, NB1, KZ1, B, DT, D)
 			Application.DoEvents()
 			If stopflag = True Then Exit Sub
-			If mode = "解なし" Then Continue For
-			Call FY_keisu(Pole, A_mode, H, Im0, mP_junban, m_mode, Linear)
-			Call CONFINEMENT_factor(Pole, Im_kc, G, A_mode, H, Im0, mP_junban, m_mode, Transform_E2H_E, m_Even_Odd, Linear, m_ori, YxSpecificImpedance)
+			If KAi = "解なし" Then Continue For
+			Call FY_keisu(N, B, AX, KX, AD, KD, E)
+			Call CONFINEMENT_factor(N, AZ, KZ, B, AX, KX, AD, KD, D, iK, E, CF, PP2)
 			My_File = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 			
-			Call put2_kekka(My_File, PLM, system_name, ID3, index2, Show_s, Polarity, index7, Pole, index, x3, sumG_p0, dx, omega_cut, l, NL, mode_str, Linear1, Im_kc2, ma_str, Re0, m_Even_Odd, G, Im_kc, existence_status, G_p0, Calc_junban_f, Calc_junban_s, m_ori, YxSpecificImpedance)
+			Call put2_kekka(My_File, Comment, loss, L1, L2, L3, L4, L5, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, KZ, AZ, MODE, DMD, DT, FILE0, CF, PP2)
 			Text3.Text = "0"
 			Text4.Text = "0"
 			Text5.Text = "0"
 			Text6.Text = "0"
 			Text7.Text = "0"
-			Call AX_KX2AD_KD(Pole, H, Im0, mP_junban, m_mode, Transform_E2H_E)
+			Call AX_KX2AD_KD(N, AX, KX, AD, KD, D)
 			
-			Call FY_keisu(Pole, A_mode, H, Im0, mP_junban, m_mode, Linear)
+			Call FY_keisu(N, B, AX, KX, AD, KD, E)
 			
-			Call HMAX_FY_FZ(Pole, Transform_E2H_E, A_mode, Linear, m_map, Im_kc, G, H, Im0, lamdax, lamda2, lamda, Hx_Lz1, Bx_L1, rL3, Hy_Lz1, A1, L1, L3, lamda4, By_L1, YxSpecificImpedance, mode_str)
+			Call HMAX_FY_FZ(N, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, FZR, FZI, ABSFZ, EXH, PHOTON, HFY, HFZ, HEH, HFYZ, PP2, MODENAME)
 			
 			
 			' 画面のlayerに対するteisuuの書き上げ
 			FNum = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\digit.tmp"
 			FileOpen(1, FNum, OpenMode.Input)
 			For j = 1 To 12
-				Input(1, digit(j))
+				Input(1, Dig(j))
 			Next j
 			FileClose(1)
-			Call teisuu_hyouji(ID3, Pole, mode_str, mzp, m_map, H, Im0, Transform_E2H_E, m_ori, c0, G, omega, digit)
+			Call teisuu_hyouji(L1, N, MODENAME, AL, AN, AX, KX, D, CF, WL, KZ, K0, Dig)
 			my_new.Color = System.Drawing.ColorTranslator.FromOle(-2147483633)
 			Exit Sub
-		Next zzz
+		Next LL
 		endflag = False
 		Me.Close()
 		Form1.Visible = True
@@ -405,41 +405,41 @@ Partial Friend Class Form3
 	''' </summary>
 	Private Sub Form3_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
-		Dim lamdax, lamda2, lamda, Hx_Lz1, Bx_L1, rL3, Hy_Lz1, A1, L1, L3, lamda4, By_L1 As Double
-		Dim kr, ki, delta_kr As Double
-		Dim l, NL, G, Im_kc As Double
-		Dim c0, dx, omega_cut As Double
-		Dim YxSpecificImpedance As Double
-		Dim system_name, ID3, index2, Show_s, Polarity, index7, jj, Pole, index, x3, sumG_p0 As Short
-		Dim existence_status, G_p0 As Short
-		Dim m_Even_Odd() As Short
-		Dim m_ori(,) As Double
+		Dim FYR, FYI, ABSFY, FZR, FZI, ABSFZ, EXH, PHOTON, HFY, HFZ, HEH, HFYZ As Double
+		Dim EQNL, EQNR, EB As Double
+		Dim FX0, iMax, KZ, AZ As Double
+		Dim WL, WLH, XMAX As Double
+		Dim PP2 As Double
+		Dim loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2 As Short
+		Dim MODE, DMD As Short
+		Dim iK() As Short
+		Dim CF(,) As Double
 		' While this is True, closing the form ends the program.
 		endflag = True
 		Dim ret1 As Integer
 		Dim ret2 As Integer
-		Dim mP_junban() As Double
-		Dim mzp() As Double
-		Dim Im_kc2() As Double
-		Dim Linear1() As Double
-		Dim m_map(,) As Double
-		Dim H() As Double
-		Dim A_mode(,,) As Double
-		Dim PLM As String
-		Dim Transform_E2H_E() As Double
-		Dim Re0() As Double
-		Dim digit() As Short
-		Dim Calc_junban_f As String
-		Dim Linear(,) As Double
-		Dim pen_file, Calc_junban_s, FNum As String
+		Dim AD() As Double
+		Dim AL() As Double
+		Dim ALF() As Double
+		Dim ALH() As Double
+		Dim AN(,) As Double
+		Dim AX() As Double
+		Dim B(,,) As Double
+		Dim Comment As String
+		Dim D() As Double
+		Dim DH() As Double
+		Dim Dig() As Short
+		Dim DT As String
+		Dim E(,) As Double
+		Dim pen_file, FILE0, FNum As String
 		Dim i As Short
-		Dim omega As Double
-		Dim m_mode() As Double
-		Dim Im0() As Double
+		Dim K0 As Double
+		Dim KD() As Double
+		Dim KX() As Double
 		Dim sample As Short
-		Dim mode_str As String
+		Dim MODENAME As String
 		Dim my_new As System.Drawing.Pen
-		Dim ma_str(,) As Double
+		Dim NH(,) As Double
 		Dim gr As System.Drawing.Graphics
 		' Centers the form on the primary screen and changes only its position. For example, a
 		' screen 1920 wide and a form 800 wide give x = 560.
@@ -453,14 +453,14 @@ Partial Friend Class Form3
 		ret2 = -2147483633
 		color_change(ret1, ret2)
 		
-		PLM = ""
-		mode_str = ""
-		ReDim Linear1(40)
-		ReDim Im_kc2(40)
-		ReDim ma_str(40, 1)
-		ReDim Re0(40)
-		Calc_junban_s = ""
-		Calc_junban_f = ""
+		Comment = ""
+		MODENAME = ""
+		ReDim ALH(40)
+		ReDim ALF(40)
+		ReDim NH(40, 1)
+		ReDim DH(40)
+		FILE0 = ""
+		DT = ""
 		gr = AutoRepaint(Picture1)
 		my_new = New System.Drawing.Pen(System.Drawing.Color.Black, 1)
 		sample = 1
@@ -469,90 +469,90 @@ Partial Friend Class Form3
 		pen_file = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 		FileOpen(1, pen_file, OpenMode.Input)
 		' Module1.vb により一度に変数を読み込む
-		Call get_kekka(PLM, system_name, ID3, index2, Show_s, Polarity, index7, jj, Pole, index, x3, sumG_p0, dx, omega_cut, l, NL, mode_str, Linear1, Im_kc2, ma_str, Re0, m_Even_Odd, m_ori, G, Im_kc, existence_status, G_p0, Calc_junban_f, Calc_junban_s, YxSpecificImpedance)
+		Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
 		FileClose(1)
 		
 		' For any mode other than TE or TM, the buttons keep their designer captions.
-		If mode_str = "TE" Then
+		If MODENAME = "TE" Then
 			Command2.Text = "Ｅy or Ｈx"
 			Command3.Text = "Ｈz"
 		End If
-		If mode_str = "TM" Then
+		If MODENAME = "TM" Then
 			Command2.Text = "Hy or Ex･n"
 			Command3.Text = "Ｅz"
 		End If
-		ReDim H(Pole)
-		ReDim Im0(Pole)
-		ReDim mP_junban(Pole)
-		ReDim m_mode(Pole)
-		ReDim Transform_E2H_E(Pole)
-		ReDim m_map(Pole, 1)
-		ReDim mzp(Pole)
-		ReDim Linear(Pole, 1)
+		ReDim AX(N)
+		ReDim KX(N)
+		ReDim AD(N)
+		ReDim KD(N)
+		ReDim D(N)
+		ReDim AN(N, 1)
+		ReDim AL(N)
+		ReDim E(N, 1)
 		
 		
-		Call data_conv(system_name, ID3, Polarity, Pole, c0, dx, omega_cut, mode_str, mzp, Linear1, Im_kc2, m_map, ma_str, Transform_E2H_E, Re0, Linear, kr, ki, delta_kr)
-		omega = 6.28318530717958 / c0
+		Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
+		K0 = 6.28318530717958 / WL
 		
-		Call Kari_keisuu(Pole, m_map, omega, H, Im0, Im_kc, G)
+		Call Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)
 		Text2.Text = "0"
 		Text3.Text = "0"
 		Text4.Text = "0"
 		Text5.Text = "0"
 		Text6.Text = "0"
 		Text7.Text = "0"
-		Text10.Text = Str(omega_cut)
+		Text10.Text = Str(XMAX)
 		' A negative setting means the value is chosen automatically. The label click handlers
 		' switch this by changing the sign, and 0 is never shown as automatic.
-		If omega_cut < 0# Then
+		If XMAX < 0# Then
 			Text20.Text = "(自動) "
 		Else
 			' Shown scaled by 10^6, so 1.55E-06 is shown as 1.55.
-			Text20.Text = Str(Math.Abs(omega_cut) * (10 ^ 6))
+			Text20.Text = Str(Math.Abs(XMAX) * (10 ^ 6))
 		End If
-		Text11.Text = Str(l)
-		If l < 0# Then
+		Text11.Text = Str(FX0)
+		If FX0 < 0# Then
 			Text21.Text = "(自動) "
 		Else
-			Text21.Text = Str(Math.Abs(l))
+			Text21.Text = Str(Math.Abs(FX0))
 		End If
-		Text12.Text = Str(NL)
-		If NL < 0# Then
+		Text12.Text = Str(iMax)
+		If iMax < 0# Then
 			Text22.Text = "(自動) "
 		Else
-			Text22.Text = Str(Math.Abs(NL))
+			Text22.Text = Str(Math.Abs(iMax))
 		End If
-		Text13.Text = Str(Polarity)
+		Text13.Text = Str(L4)
 		' Only a positive value means no reflection handling. Zero counts as non-reflecting.
-		If Polarity > 0 Then
+		If L4 > 0 Then
 			Label23.Text = " 無し  "
 		Else
 			Label23.Text = "無反射 "
 		End If
-		Text14.Text = Str(index)
-		Text15.Text = Str(index2)
-		If index2 > 0 Then
+		Text14.Text = Str(IDV)
+		Text15.Text = Str(L2)
+		If L2 > 0 Then
 			Label25.Text = "点で表示"
 		Else
 			Label25.Text = "線で結ぶ"
 		End If
-		Text16.Text = Str(index7)
-		If index7 > 0 Then
+		Text16.Text = Str(L5)
+		If L5 > 0 Then
 			Label26.Text = "両端のみ"
 		Else
 			Label26.Text = "全層境界"
 		End If
-		Text18.Text = Str(x3)
+		Text18.Text = Str(NB1)
 		Text24.Text = "1"
 		Label27.Text = "細い"
-		Call AX_KX2AD_KD(Pole, H, Im0, mP_junban, m_mode, Transform_E2H_E)
-		ReDim A_mode(Pole, 2, 1)
+		Call AX_KX2AD_KD(N, AX, KX, AD, KD, D)
+		ReDim B(N, 2, 1)
 		
-		Call FY_keisu(Pole, A_mode, H, Im0, mP_junban, m_mode, Linear)
-		Call HMAX_FY_FZ(Pole, Transform_E2H_E, A_mode, Linear, m_map, Im_kc, G, H, Im0, lamdax, lamda2, lamda, Hx_Lz1, Bx_L1, rL3, Hy_Lz1, A1, L1, L3, lamda4, By_L1, YxSpecificImpedance, mode_str)
+		Call FY_keisu(N, B, AX, KX, AD, KD, E)
+		Call HMAX_FY_FZ(N, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, FZR, FZI, ABSFZ, EXH, PHOTON, HFY, HFZ, HEH, HFYZ, PP2, MODENAME)
 		
 		
-		ReDim digit(12)
+		ReDim Dig(12)
 		' Any failure while reading the digit settings (missing file, too few values) jumps to
 		' 1000, which closes the file and writes the defaults back.
 		On Error GoTo 1000
@@ -560,32 +560,32 @@ Partial Friend Class Form3
 		FNum = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\digit.tmp"
 		FileOpen(1, FNum, OpenMode.Input)
 		For i = 1 To 12
-			Input(1, digit(i))
+			Input(1, Dig(i))
 		Next i
 		FileClose(1)
 		GoTo 2000
 1000: 
-		digit(1) = 3
-		digit(2) = 0
-		digit(3) = 0
-		digit(4) = 3
-		digit(5) = 3
-		digit(6) = 3
-		digit(7) = 2
-		digit(8) = 4
-		digit(9) = 4
-		digit(10) = 0
-		digit(11) = 0
-		digit(12) = 3
+		Dig(1) = 3
+		Dig(2) = 0
+		Dig(3) = 0
+		Dig(4) = 3
+		Dig(5) = 3
+		Dig(6) = 3
+		Dig(7) = 2
+		Dig(8) = 4
+		Dig(9) = 4
+		Dig(10) = 0
+		Dig(11) = 0
+		Dig(12) = 3
 		FileClose(1)
 		FileOpen(1, FNum, OpenMode.Output)
 		For i = 1 To 12
-			Write(1, digit(i))
+			Write(1, Dig(i))
 		Next i
 		FileClose(1)
 2000: 
-		Text30.Text = PLM
-		Call teisuu_hyouji(ID3, Pole, mode_str, mzp, m_map, H, Im0, Transform_E2H_E, m_ori, c0, G, omega, digit)
+		Text30.Text = Comment
+		Call teisuu_hyouji(L1, N, MODENAME, AL, AN, AX, KX, D, CF, WL, KZ, K0, Dig)
 	End Sub
 	Private Sub Form3_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 		' End stops the whole application, not just this form.

@@ -153,23 +153,23 @@ Partial Friend Class Form3
 	''' </summary>
 	Sub NlayWrite_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles NlayWrite.Click
         On Error GoTo hairimasen 'ファイルがない時にジャンプ
-        Dim ebeta(40) As Double
-        Dim beta(40) As Double
-        Dim filename As String = ""
-        Dim namae As String = ""
-        Dim dousetu(40, 1) As Double
-        Dim nL(40) As Double
+        Dim ALH(40) As Double
+        Dim ALF(40) As Double
+        Dim Comment As String = ""
+        Dim MODENAME As String = ""
+        Dim NH(40, 1) As Double
+        Dim DH(40) As Double
         Dim NL_file, hozon_file As String
-        Dim Nlmd, ixnb, mdns, Nlry, mdcut, mdloss, Nltm, mdn, mdprot, Nlthe, Nlvol, mdfie, nexx As Short
-        Dim Nlwid, lmobe, lnumb, Nlres, gamax, buetm, Nlpr2 As Double
-        Dim nlelc() As Short
-        Dim tojikome(,) As Double
-        Dim buespc, Nlpr1 As String
+        Dim loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, MODE, DMD As Short
+        Dim WLH, XMAX, FX0, iMax, KZ, AZ, PP2 As Double
+        Dim iK() As Short
+        Dim CF(,) As Double
+        Dim DT, FILE0 As String
         NL_file = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Education\NL5.tmp"
         ' File number 1 is also used by the print handler. The error handler closes it so that a
         ' failed read does not leave it open for the next FileOpen(1).
         FileOpen(1, NL_file, OpenMode.Input) 'ファイルを開く
-        Call get_kekka(filename, Nlmd, ixnb, mdns, Nlry, mdcut, mdloss, Nltm, mdn, mdprot, Nlthe, Nlvol, Nlwid, lmobe, lnumb, Nlres, namae, ebeta, beta, dousetu, nL, nlelc, tojikome, gamax, buetm, mdfie, nexx, buespc, Nlpr1, Nlpr2)
+        Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
         FileClose(1) 'ファイルを閉じる
         Dim hozon_shori As System.Windows.Forms.DialogResult
         hozon_file = ""
@@ -181,15 +181,15 @@ Partial Friend Class Form3
         ' A blank name or a cancelled dialog skips writing and leaves the handler through label 19.
         If hozon_file = "" Or hozon_shori <> DialogResult.OK Then GoTo 19 'ファイル名が与えられていない時終了
         '結果ファイルに書き込むデータも変わるテキストボックスの中から取り出す
-        mdfie = Val(Text3.Text)
-        lmobe = Val(Text10.Text)
-        lnumb = Val(Text11.Text)
-        Nlres = Val(Text12.Text)
-        mdcut = Val(Text13.Text)
-        mdprot = Val(Text14.Text)
-        mdns = Val(Text15.Text)
-        mdloss = Val(Text16.Text)
-        Call put2_kekka(hozon_file, filename, Nlmd, ixnb, mdns, Nlry, mdcut, mdloss, mdn, mdprot, Nlthe, Nlvol, Nlwid, lmobe, lnumb, Nlres, namae, ebeta, beta, dousetu, nL, nlelc, gamax, buetm, mdfie, nexx, buespc, Nlpr1, tojikome, Nlpr2)
+        MODE = Val(Text3.Text)
+        XMAX = Val(Text10.Text)
+        FX0 = Val(Text11.Text)
+        iMax = Val(Text12.Text)
+        L4 = Val(Text13.Text)
+        IDV = Val(Text14.Text)
+        L2 = Val(Text15.Text)
+        L5 = Val(Text16.Text)
+        Call put2_kekka(hozon_file, Comment, loss, L1, L2, L3, L4, L5, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, KZ, AZ, MODE, DMD, DT, FILE0, CF, PP2)
         Exit Sub
 hairimasen: 
         '開いていなかったらここに飛ぶ
@@ -245,14 +245,14 @@ hairimasen:
 	''' NL5.tmp. The number of decimal places comes from digit.tmp.
 	''' </summary>
 	Private Sub pd_PrintPage(ByVal [sender] As Object, ByVal e As PrintPageEventArgs)
-        Dim Nlmd, ixnb, mdns, Nlry, mdcut, mdloss, Nltm, mdn, mdprot, Nlthe, Nlvol, mdfie, nexx As Short
-        Dim Nlwid, lmobe, lnumb, Nlres, gamax, buetm, Nlpr2 As Double
-        Dim nlelc() As Short
-        Dim tojikome(,) As Double
-        Dim Ltm_ns, omega, lmbd0, kai As Double
-        Dim k_0 As Double
-        Dim gx(), neffx(), D_nai(), AL() As Double
-        Dim dousetu(,), nL_saikeisan(,) As Double
+        Dim loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, MODE, DMD As Short
+        Dim WLH, XMAX, FX0, iMax, KZ, AZ, PP2 As Double
+        Dim iK() As Short
+        Dim CF(,) As Double
+        Dim WL, EQNL, EQNR, EB As Double
+        Dim K0 As Double
+        Dim AX(), KX(), D(), AL() As Double
+        Dim AN(,), nL_saikeisan(,) As Double
         Dim moji As Single
         Dim ixn As Short
         Dim k As Short
@@ -261,13 +261,13 @@ hairimasen:
         Dim mypen As New System.Drawing.Pen(Color.Black, 1) '枠を描く時の色
         Dim mybrush As New System.Drawing.SolidBrush(Color.Black) '文字の色
         Dim Myfont As New Font("MS UI Gothic", 10.5, FontStyle.Regular)
-        Dim filename As String = ""
-        Dim namae As String = ""
-        Dim ebeta_save(40), beta_save(40) As Double
-        Dim dousetu_save(40, 1) As Double
-        Dim nL(40) As Double
-        Dim Nlpr1 As String = ""
-        Dim buespc As String = ""
+        Dim Comment As String = ""
+        Dim MODENAME As String = ""
+        Dim ALH(40), ALF(40) As Double
+        Dim NH(40, 1) As Double
+        Dim DH(40) As Double
+        Dim FILE0 As String = ""
+        Dim DT As String = ""
         Dim siyou_keta(12) As Short
 
         Dim NL_file, Print_file As String
@@ -309,23 +309,23 @@ hairimasen:
 
             NL_file = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Education\NL5.tmp"
             FileOpen(1, NL_file, OpenMode.Input) 'ファイルを開く
-            Call get_kekka(filename, Nlmd, ixnb, mdns, Nlry, mdcut, mdloss, Nltm, mdn, _
-mdprot, Nlthe, Nlvol, Nlwid, lmobe, lnumb, _
-Nlres, namae, ebeta_save, beta_save, dousetu_save, nL, nlelc, tojikome, _
-gamax, buetm, mdfie, nexx, buespc, Nlpr1, Nlpr2)
+            Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, _
+IDV, NB1, NB2, WLH, XMAX, FX0, _
+iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, _
+KZ, AZ, MODE, DMD, DT, FILE0, PP2)
             FileClose(1)
-            ' The arrays are sized from the layer count mdn just read, and the rows use indexes 1
-            ' to mdn.
-            ReDim gx(mdn), neffx(mdn), D_nai(mdn), dousetu(mdn, 1), AL(mdn), nL_saikeisan(mdn, 1)
-            Call data_conv(Nlmd, ixnb, mdcut, mdn, _
-Ltm_ns, Nlwid, lmobe, _
-namae, AL, ebeta_save, beta_save, dousetu, dousetu_save, _
-D_nai, nL, nL_saikeisan, omega, lmbd0, kai)
+            ' The arrays are sized from the layer count N just read, and the rows use indexes 1
+            ' to N.
+            ReDim AX(N), KX(N), D(N), AN(N, 1), AL(N), nL_saikeisan(N, 1)
+            Call data_conv(loss, L1, L4, N, _
+WL, WLH, XMAX, _
+MODENAME, AL, ALH, ALF, AN, NH, _
+D, DH, nL_saikeisan, EQNL, EQNR, EB)
 
-            ' Ltm_ns is printed ×1,000,000 as μm, so it is in metres. For example, 1.55e-6 gives
-            ' k_0 ≈ 4.05e6 per metre, and the printed effective index is gamax / k_0.
-            k_0 = 2 * PI / Ltm_ns
-            Call Kari_keisuu(mdn, dousetu, k_0, gx, neffx, buetm, gamax)
+            ' WL is printed ×1,000,000 as μm, so it is in metres. For example, 1.55e-6 gives
+            ' K0 ≈ 4.05e6 per metre, and the printed effective index is KZ / K0.
+            K0 = 2 * PI / WL
+            Call Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)
 
             Dim shotai(12) As String
             ' Digit counts 0 to 7 map to format patterns, and any other count leaves that pattern
@@ -341,32 +341,32 @@ D_nai, nL, nL_saikeisan, omega, lmbd0, kai)
                 If siyou_keta(ixn) = 7 Then shotai(ixn) = "0.0000000"
             Next
 
-            gs.DrawString(namae + Text3.Text + "モード" + "   " + "波長" + VB6.Format(Ltm_ns * 1000000, shotai(1)) + "μm" + "   " + "κz=" + VB6.Format(gamax, shotai(3)) + "（等価屈折率=" + VB6.Format(gamax / k_0, shotai(4)) + "）", Myfont, mybrush, 10 * moji, 1000 * moji)
-            ' Odd ixnb prints only the rows below. Even ixnb prints rows with an AL column and
+            gs.DrawString(MODENAME + Text3.Text + "モード" + "   " + "波長" + VB6.Format(WL * 1000000, shotai(1)) + "μm" + "   " + "κz=" + VB6.Format(KZ, shotai(3)) + "（等価屈折率=" + VB6.Format(KZ / K0, shotai(4)) + "）", Myfont, mybrush, 10 * moji, 1000 * moji)
+            ' Odd L1 prints only the rows below. Even L1 prints rows with an AL column and
             ' leaves the copies loop after one pass.
-            If ixnb Mod 2 = 1 Then
+            If L1 Mod 2 = 1 Then
             Else
-                For ixn = 1 To mdn
+                For ixn = 1 To N
                     ' The first and last layers get no thickness column.
-                    If ixn = 1 Or ixn = mdn Then
+                    If ixn = 1 Or ixn = N Then
                         gs.DrawString("第" + VB6.Format(ixn, "00") + " 層             ", Myfont, mybrush, 10 * moji, (1000 + ixn * 30) * moji)
                     Else
-                        gs.DrawString("第" + VB6.Format(ixn, "00") + " 層  D=" + VB6.Format(D_nai(ixn) * 1000000, shotai(6)) + "μm", Myfont, mybrush, 10 * moji, (1000 + ixn * 30) * moji)
+                        gs.DrawString("第" + VB6.Format(ixn, "00") + " 層  D=" + VB6.Format(D(ixn) * 1000000, shotai(6)) + "μm", Myfont, mybrush, 10 * moji, (1000 + ixn * 30) * moji)
                     End If
                     ' The imaginary part is printed as its magnitude, after the output of FNsgn
                     ' and "j".
-                    gs.DrawString(" AL=" + VB6.Format(AL(ixn), shotai(7)) + " n=" + VB6.Format(dousetu(ixn, 0), shotai(8)) + " γx=" + VB6.Format(gx(ixn), shotai(10)) + FNsgn(neffx(ixn)) + "j" + VB6.Format(Abs(neffx(ixn)), shotai(11)) + " 閉込=" + VB6.Format(tojikome(ixn, 0), shotai(12)), Myfont, mybrush, 300 * moji, (1000 + ixn * 30) * moji)
+                    gs.DrawString(" AL=" + VB6.Format(AL(ixn), shotai(7)) + " n=" + VB6.Format(AN(ixn, 0), shotai(8)) + " γx=" + VB6.Format(AX(ixn), shotai(10)) + FNsgn(KX(ixn)) + "j" + VB6.Format(Abs(KX(ixn)), shotai(11)) + " 閉込=" + VB6.Format(CF(ixn, 0), shotai(12)), Myfont, mybrush, 300 * moji, (1000 + ixn * 30) * moji)
                 Next
                 Exit For
             End If
 
-            For ixn = 1 To mdn
-                If ixn = 1 Or ixn = mdn Then
+            For ixn = 1 To N
+                If ixn = 1 Or ixn = N Then
                     gs.DrawString("第" + VB6.Format(ixn, "00") + " 層             ", Myfont, mybrush, 10 * moji, (1000 + ixn * 30) * moji)
                 Else
-                    gs.DrawString("第" + VB6.Format(ixn, "00") + " 層  D=" + VB6.Format(D_nai(ixn) * 1000000, shotai(6)) + "μm", Myfont, mybrush, 10 * moji, (1000 + ixn * 30) * moji)
+                    gs.DrawString("第" + VB6.Format(ixn, "00") + " 層  D=" + VB6.Format(D(ixn) * 1000000, shotai(6)) + "μm", Myfont, mybrush, 10 * moji, (1000 + ixn * 30) * moji)
                 End If
-                gs.DrawString(" n=" + VB6.Format(dousetu(ixn, 0), shotai(8)) + "  γx=" + VB6.Format(gx(ixn), shotai(10)) + FNsgn(neffx(ixn)) + "j" + VB6.Format(Abs(neffx(ixn)), shotai(11)) + "  閉込=" + VB6.Format(tojikome(ixn, 0), shotai(12)), Myfont, mybrush, 300 * moji, (1000 + ixn * 30) * moji)
+                gs.DrawString(" n=" + VB6.Format(AN(ixn, 0), shotai(8)) + "  γx=" + VB6.Format(AX(ixn), shotai(10)) + FNsgn(KX(ixn)) + "j" + VB6.Format(Abs(KX(ixn)), shotai(11)) + "  閉込=" + VB6.Format(CF(ixn, 0), shotai(12)), Myfont, mybrush, 300 * moji, (1000 + ixn * 30) * moji)
             Next
         Next
         mypen.Dispose() : mybrush.Dispose() : Myfont.Dispose()

@@ -69,41 +69,41 @@ Partial Friend Class Form3
         Text7.ForeColor = System.Drawing.ColorTranslator.FromOle(a2)
     End Sub
     Public Sub Hyouji_Ey(ByVal obj As Object, ByVal mypen As System.Drawing.Pen, ByVal myBrush As System.Drawing.SolidBrush, ByVal myFont1 As Font, ByRef bai As Single)
-        Dim WX1 As Double, WX2 As Double, EQN As Double, EY4 As Double
-        Dim fiy() As Double, VV1() As Double, BB4() As Double, hh0() As Double
-        Dim KAx(,) As Double, KX2() As Double, KZ As Double
-        Dim B1(,,) As Double, ETA1(,) As Double
-        Dim NODE As Short
-        Dim ey() As Double, eta() As Double
-        Dim k16 As Short, ZTITLE2 As String, kdy(,) As Double
-        Dim EZ As Double, BZ As Double, BDY As Double, W2 As Double, Y2 As Double, Y1 As Double
-        Dim AOSS As String, ZTITLE As String
-        Dim NZ As Double, EZF As Double, EYF As Double, FIZ4 As Double, EZ4 As Double
-        Dim ty As Double, k As Double, Y4MAX As Double, l18 As Double, j1 As Double
-        Dim iyn As Short, ii As Short, iz1 As Short, g8() As Short
-        Dim KKD As Double, nf As Short, c1 As Short, shita As Double
-        Dim KX41() As Double, KD2() As Double, EF As Double
-        Dim i16 As Short, j16 As Short, i17 As Short, K0 As Short, iz2 As Short, i4 As Short, nn As Short
-        Dim EYMAX As Double, sg As Short, c6 As Short
+        Dim WX1 As Double, WX2 As Double, ABSFY As Double, ABSFZ As Double
+        Dim AD() As Double, AL() As Double, ALF() As Double, ALH() As Double
+        Dim AN(,) As Double, AX() As Double, AZ As Double
+        Dim B(,,) As Double, CF(,) As Double
+        Dim col As Short
+        Dim D() As Double, DH() As Double
+        Dim DMD As Short, DT As String, E(,) As Double
+        Dim EB As Double, EQNL As Double, EQNR As Double, EXH As Double, EXHI As Double, EXHR As Double
+        Dim AOSS As String, FILE0 As String
+        Dim FX0 As Double, FYI As Double, FYR As Double, FZI As Double, FZR As Double
+        Dim HEH As Double, HFY As Double, Y4MAX As Double, HFZ As Double, j1 As Double
+        Dim iyn As Short, ii As Short, IDV As Short, iK() As Short
+        Dim iMax As Double, nf As Short, c1 As Short, K0 As Double
+        Dim KD() As Double, KX() As Double, KZ As Double
+        Dim L1 As Short, L2 As Short, L3 As Short, L4 As Short, L5 As Short, L6 As Short, loss As Short
+        Dim EYMAX As Double, MODE As Short, c6 As Short
         Dim MODENAME As String = ""
-        Dim bu As Double, Y4 As Double, EYMAX1 As Double, Y3 As Double, GFZ As Double, Y0 As Double
+        Dim bu As Double, PHOTON As Double, PP2 As Double, SHEXH As Double, SHFY As Double, SHFZ As Double
         Dim l_tx As Single, L_ty1 As Single
-        Dim KEI As Double, KT As Double, y9 As Double
-        Dim J2 As Single, tx As Single, U As Single
-        Dim KOZAI As Double, DR As Double, EYS As Double, X1 As Double
-        Dim J As Single, U1 As Single, V As Single
-        Dim kq(,) As Double
+        Dim WL As Double, WLH As Double, X As Double
+        Dim X0 As Single, XC As Single, XC0 As Single
+        Dim XMAX As Double, Xmin As Double, EYS As Double, X1 As Double
+        Dim Y0 As Single, YC As Single, YC0 As Single
+        Dim NH(,) As Double
 
 
-        ReDim hh0(40)
-        ReDim BB4(40)
-        Dim NL As Short, itta As Short, kh As Short
-        ReDim kq(40, 1)
-        ReDim eta(40)
-        Dim FN As String = "" '####90.01.05 追加
+        ReDim ALH(40)
+        ReDim ALF(40)
+        Dim N As Short, NB1 As Short, NB2 As Short
+        ReDim NH(40, 1)
+        ReDim DH(40)
+        Dim Comment As String = "" '####90.01.05 追加
 
-        ZTITLE = ""
-        ZTITLE2 = ""
+        FILE0 = ""
+        DT = ""
         AOSS = ""
 
 
@@ -111,125 +111,125 @@ Partial Friend Class Form3
         ' can reuse that number.
         AOSS = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
         FileOpen(1, AOSS, OpenMode.Input)
-        Call get_kekka(FN, nn, i16, j16, i17, K0, iz2, i4, NL, iz1, itta, kh, KT, KOZAI, NZ, KKD, MODENAME, hh0, BB4, kq, eta, g8, ETA1, EF, KZ, sg, k16, ZTITLE2, ZTITLE, EYMAX1)
+        Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
         FileClose(1)
 
-        ' These arrays are sized to NL only after get_kekka has read it.
-        ReDim KX2(NL)
-        ReDim KD2(NL)
-        ReDim fiy(NL)
-        ReDim KX41(NL)
-        ReDim ey(NL)
-        ReDim KAx(NL, 1)
-        ReDim VV1(NL)
-        ReDim kdy(NL, 1)
+        ' These arrays are sized to N only after get_kekka has read it.
+        ReDim AX(N)
+        ReDim KX(N)
+        ReDim AD(N)
+        ReDim KD(N)
+        ReDim D(N)
+        ReDim AN(N, 1)
+        ReDim AL(N)
+        ReDim E(N, 1)
         ' The typed values replace those read from the file. They must be set before data_conv
         ' uses them. Val gives 0 for non-numeric text.
-        KOZAI = Val(Text10.Text)
-        DR = 0
-        If DR < 0 Or Math.Abs(KOZAI) - DR <= 0 Then DR = 0
-        NZ = Val(Text11.Text)
-        KKD = Val(Text12.Text)
-        K0 = Val(Text13.Text)
-        iz1 = Val(Text14.Text)
-        j16 = Val(Text15.Text)
-        iz2 = Val(Text16.Text)
-        Call data_conv(nn, i16, K0, NL, KEI, KT, KOZAI, MODENAME, VV1, hh0, BB4, KAx, kq, ey, eta, kdy, BZ, BDY, EZ)
+        XMAX = Val(Text10.Text)
+        Xmin = 0
+        If Xmin < 0 Or Math.Abs(XMAX) - Xmin <= 0 Then Xmin = 0
+        FX0 = Val(Text11.Text)
+        iMax = Val(Text12.Text)
+        L4 = Val(Text13.Text)
+        IDV = Val(Text14.Text)
+        L2 = Val(Text15.Text)
+        L5 = Val(Text16.Text)
+        Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
 
-        shita = 2 * System.Math.PI / KEI
-        Call Kari_keisuu(NL, KAx, shita, KX2, KD2, KZ, EF)
-        Call AX_KX2AD_KD(NL, KX2, KD2, fiy, KX41, ey)
+        K0 = 2 * System.Math.PI / WL
+        Call Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)
+        Call AX_KX2AD_KD(N, AX, KX, AD, KD, D)
 
-        ReDim B1(NL, 2, 1)
-        Call FY_keisu(NL, B1, KX2, KD2, fiy, KX41, kdy)
+        ReDim B(N, 2, 1)
+        Call FY_keisu(N, B, AX, KX, AD, KD, E)
 
-        J2 = 250
-        ' This gives 400 pixels across |KOZAI| - DR. DR is zero here, so KOZAI = 8 gives 50 pixels
+        X0 = 250
+        ' This gives 400 pixels across |XMAX| - Xmin. Xmin is zero here, so XMAX = 8 gives 50 pixels
         ' per unit.
-        EYS = 400 / (Math.Abs(KOZAI) - DR)
+        EYS = 400 / (Math.Abs(XMAX) - Xmin)
 
-        J = 265
-        Call WAKU_NFP_moji(obj, myBrush, myFont1, bai, KOZAI, DR)
+        Y0 = 265
+        Call WAKU_NFP_moji(obj, myBrush, myFont1, bai, XMAX, Xmin)
 
-        Call WAKU_Ey(obj, mypen, bai, iz2, KOZAI, DR, J2, J, NL, ey)
+        Call WAKU_Ey(obj, mypen, bai, L5, XMAX, Xmin, X0, Y0, N, D)
 
         ' This is the sampling step in c1 and is never below 1. Int acts before the division by
-        ' bai. With bai = 1: iz1 = 0 gives 100, iz1 = 5 gives 1 + Int(9.9) = 10, and iz1 = 10
+        ' bai. With bai = 1: IDV = 0 gives 100, IDV = 5 gives 1 + Int(9.9) = 10, and IDV = 10
         ' gives 1.
-        nf = CShort(1 + Int(99 * 10 ^ (-iz1 / 5)) / bai)
-        sg = Val(Text3.Text)
+        nf = CShort(1 + Int(99 * 10 ^ (-IDV / 5)) / bai)
+        MODE = Val(Text3.Text)
 
 
-        k = Val(Text4.Text)
-        l18 = Val(Text5.Text)
-        ty = Val(Text6.Text)
-        j1 = k
-        U = 0
-        V = 0
+        HFY = Val(Text4.Text)
+        HFZ = Val(Text5.Text)
+        HEH = Val(Text6.Text)
+        j1 = HFY
+        XC0 = 0
+        YC0 = 0
         l_tx = 0
         L_ty1 = 0
-        NODE = 9
+        col = 9
         WX1 = 0 : WX2 = 0
         ii = 0
         iyn = 1
         c6 = 0
         For c1 = -800 To 1600 Step nf
-            ' c1 runs from -800 to 1600, so y9 spans -0.5 to 1 times |KOZAI| above DR. For KOZAI =
-            ' 8 and DR = 0, y9 goes from -4 to 8.
-            y9 = CDbl(c1) * (Math.Abs(KOZAI) - DR) / (1600) + DR
-            Call FUNC_FY_FZ(NL, y9, ey, B1, kdy, KAx, KZ, EF, KX2, KD2, EYF, EZF, EQN, GFZ, EZ4, FIZ4, EY4, Y0, Y1, Y2, W2, Y3, Y4, MODENAME)
-            ' When NZ is zero neither branch runs, so X1 keeps its last value (initially 0).
-            If NZ < 0 Then
-                X1 = EYF / Math.Abs(j1)
+            ' c1 runs from -800 to 1600, so X spans -0.5 to 1 times |XMAX| above Xmin. For XMAX =
+            ' 8 and Xmin = 0, X goes from -4 to 8.
+            X = CDbl(c1) * (Math.Abs(XMAX) - Xmin) / (1600) + Xmin
+            Call FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
+            ' When FX0 is zero neither branch runs, so X1 keeps its last value (initially 0).
+            If FX0 < 0 Then
+                X1 = FYR / Math.Abs(j1)
             End If
             ' These maxima are seeded from the text boxes and written back afterwards, so they
             ' only grow across runs.
-            If EQN > k Then
-                k = EQN
+            If ABSFY > HFY Then
+                HFY = ABSFY
             End If
-            If EY4 > l18 Then
-                l18 = EY4
+            If ABSFZ > HFZ Then
+                HFZ = ABSFZ
             End If
-            If W2 > ty Then
-                ty = W2
+            If EXH > HEH Then
+                HEH = EXH
             End If
-            If Y4 > Y4MAX Then
-                Y4MAX = Y4
+            If PHOTON > Y4MAX Then
+                Y4MAX = PHOTON
             End If
-            If EYF < EYMAX Then
-                EYMAX = EYF
+            If FYR < EYMAX Then
+                EYMAX = FYR
             End If
             '##90.01.01 追加S
-            If Math.Abs(iyn + System.Math.Sign(EYF)) < 0.001 Then
+            If Math.Abs(iyn + System.Math.Sign(FYR)) < 0.001 Then
                 c6 = c6 + 1
                 iyn = iyn * -1
             End If
             '##S
-            If NZ > 0 Then
-                X1 = EQN * NZ
+            If FX0 > 0 Then
+                X1 = ABSFY * FX0
             End If
             ' The vertical pixel uses a baseline of 265 and 250 pixels per unit, and positive
             ' values go up. X1 = 1 gives 15.
-            U1 = J - Int(X1 * 250)
-            tx = Int((y9 - DR) * EYS) + J2
-            ' With DR at zero every sample is plotted. U and V carry the previous pixel into the
+            YC = Y0 - Int(X1 * 250)
+            XC = Int((X - Xmin) * EYS) + X0
+            ' With Xmin at zero every sample is plotted. XC0 and YC0 carry the previous pixel into the
             ' next PLOT1 call and start at 0.
-            If DR = 0 Or y9 >= DR Then
-                PLOT1(obj, mypen, bai, j16, U, V, tx, U1, NODE)
+            If Xmin = 0 Or X >= Xmin Then
+                PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
                 Picture1.Refresh()
-                U = tx
-                V = U1
+                XC0 = XC
+                YC0 = YC
             End If
 
         Next c1
-        If sg < c6 Then sg = c6
-        Text3.Text = Str(sg)
-        Text4.Text = Str(k)
-        Text5.Text = Str(l18)
-        Text6.Text = Str(ty)
-        ' When EYMAX1 is zero the photon line is skipped, which avoids a division by zero.
-        If EYMAX1 = 0 Then Exit Sub
-        bu = Y4MAX / EYMAX1
+        If MODE < c6 Then MODE = c6
+        Text3.Text = Str(MODE)
+        Text4.Text = Str(HFY)
+        Text5.Text = Str(HFZ)
+        Text6.Text = Str(HEH)
+        ' When PP2 is zero the photon line is skipped, which avoids a division by zero.
+        If PP2 = 0 Then Exit Sub
+        bu = Y4MAX / PP2
         ' bu is multiplied by 1000 for the mJ/m3 label.
         obj.DrawString("光子max=" & VB6.Format(bu * 1000, "##0.0") & "[mJ/m3]", myFont1, myBrush, 460 * bai, 20 * bai)
         Picture1.Refresh()
