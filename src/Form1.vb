@@ -31,7 +31,7 @@ Friend Class Form1
 		Dim TH_Hw As Integer = Me.Handle.ToInt32()
 		' The help path is resolved against the current directory at the time of the click.
 		Dim OPEN_L As String = CurDir() & "\NLhlp\gamen1.htm"
-		Dim NlayWay As Integer = ShellExecute(TH_Hw, vbNullString, OPEN_L, vbNullString, "\", 1)
+		Dim ret As Integer = ShellExecute(TH_Hw, vbNullString, OPEN_L, vbNullString, "\", SW_SHOWNORMAL)
 	End Sub
 
 	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click

@@ -34,7 +34,6 @@ Partial Friend Class Form2
 		Dim Y3 As Double
 		Dim Epsilon As Double
 		Dim loss As Short
-		Dim i As Short
 		Dim z0 As Double
 		Dim z1 As Double
 		Dim Y13 As Double
@@ -43,8 +42,6 @@ Partial Friend Class Form2
 		Dim checks3 As Double
 		Dim zz1 As Short
 		Dim zz3 As Short
-		Dim DMD As Short
-		Dim MOD_Renamed As Short
 		Dim AZ As Double
 		
 		Dim Gr As System.Drawing.Graphics 'PictureBox のオブジェクト 作成
@@ -182,7 +179,6 @@ Partial Friend Class Form2
 		Dim L() As String
 		ReDim L(40)
 		Dim i As Short
-		Dim n As Integer
 		For i = 0 To 40
 			L(i) = ""
 		Next 
@@ -239,7 +235,6 @@ Partial Friend Class Form2
 		Dim L() As String
 		ReDim L(40)
 		Dim i As Short
-		Dim n As Integer
 		For i = 0 To 40
 			L(i) = ""
 		Next 
@@ -395,7 +390,6 @@ Partial Friend Class Form2
 	''' </summary>
 	Private Sub Command11_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command11.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String
@@ -416,7 +410,6 @@ Partial Friend Class Form2
 	
 	Private Sub Command12_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command12.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String
@@ -436,7 +429,6 @@ Partial Friend Class Form2
 	
 	Private Sub Command13_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command13.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String
@@ -456,7 +448,6 @@ Partial Friend Class Form2
 	
 	Private Sub Command14_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command14.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String
@@ -476,7 +467,6 @@ Partial Friend Class Form2
 	
 	Private Sub Command15_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command15.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String
@@ -496,7 +486,6 @@ Partial Friend Class Form2
 	
 	Private Sub Command16_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command16.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String
@@ -516,7 +505,6 @@ Partial Friend Class Form2
 	
 	Private Sub Command17_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command17.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String
@@ -536,7 +524,6 @@ Partial Friend Class Form2
 	
 	Private Sub Command18_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command18.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String
@@ -555,7 +542,6 @@ Partial Friend Class Form2
 	
 	Private Sub Command19_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command19.Click
 		
-		Dim Fl As String
 		
 		Dim mydocument As String
 		Dim iefilepath As String

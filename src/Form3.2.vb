@@ -110,17 +110,17 @@ L03:
         ABSFY = Math.Sqrt(FYR ^ 2 + FYI ^ 2)
 
 
-        If FYR = 0 Then SHFY = (3.14159265358979 / 2) * Math.Sign(FYI)
+        If FYR = 0 Then SHFY = (Pi / 2) * Math.Sign(FYI)
         ' When FYI = 0 this gives 0 for FYR > 0 and π for FYR < 0. When both parts are 0 it
         ' overrides the line above and gives π/2.
-        If FYI = 0 Then SHFY = (3.14159265358979 / 2) * (1 - Math.Sign(FYR))
+        If FYI = 0 Then SHFY = (Pi / 2) * (1 - Math.Sign(FYR))
 
         If FYI <> 0 And FYR <> 0 Then SHFY = FNSHITA(FYR, FYI)
         ABSFZ = Math.Sqrt(FZR ^ 2 + FZI ^ 2)
 
-        If FZR = 0 Then SHFZ = (3.14159265358979 / 2) * Math.Sign(FZI)
+        If FZR = 0 Then SHFZ = (Pi / 2) * Math.Sign(FZI)
 
-        If FZI = 0 Then SHFZ = (3.14159265358979 / 2) * (1 - Math.Sign(FZR))
+        If FZI = 0 Then SHFZ = (Pi / 2) * (1 - Math.Sign(FZR))
 
         If FZI <> 0 And FZR <> 0 Then SHFZ = FNSHITA(FZR, FZI)
         ' AN(I,0)² - AN(I,1)² is the real part of the squared complex index. Dividing it by
@@ -132,9 +132,9 @@ L03:
         EXH = Math.Sqrt(EXHR ^ 2 + EXHI ^ 2)
 
 
-        If EXHR = 0 Then SHEXH = (3.14159265358979 / 2) * Math.Sign(EXHI)
+        If EXHR = 0 Then SHEXH = (Pi / 2) * Math.Sign(EXHI)
 
-        If EXHI = 0 Then SHEXH = (3.14159265358979 / 2) * (1 - Math.Sign(EXHR))
+        If EXHI = 0 Then SHEXH = (Pi / 2) * (1 - Math.Sign(EXHR))
 
         If EXHR <> 0 And EXHI <> 0 Then SHEXH = FNSHITA(EXHR, EXHI)
 
@@ -344,7 +344,7 @@ L04:
          ByRef SAD As Double, ByRef EF As Double, ByRef WFMAX As Double, ByRef FWHM As Double)
         Dim WFMIN As Double, WFMid As Double, WFMAXR As Double, HWHM As Double
 
-        WFMIN = -90 * System.Math.PI / 180 : WFMAXR = WFMAX * 3.14159265358979 / 180
+        WFMIN = -90 * System.Math.PI / 180 : WFMAXR = WFMAX * Pi / 180
 
         shita = WFMIN
 
@@ -372,7 +372,7 @@ L04:
             If EF > 1 Or EF < 0 Then FWHM = 0 : GoTo L50 '  EF = 1 or 0   μ < 50G より強い場合
 
 
-            If Math.Abs(EF - 0.5) <= 0.001 Then HWHM = shita * 180 / 3.14159265358979 : Exit Do
+            If Math.Abs(EF - 0.5) <= 0.001 Then HWHM = shita * 180 / Pi : Exit Do
 
             If EF < 0.5 Then
                 WFMIN = shita
@@ -485,14 +485,14 @@ L54:
 
 
             WF = IP * Math.Abs(iMax) / 300
-            shita = WF * 3.14159265358979 / 180 '   shitaは　　MMAX 度 に設定する
+            shita = WF * Pi / 180 '   shitaは　　MMAX 度 に設定する
 
             Call FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
 
 
             If MSD0 < SAD Then
                 MSD0 = SAD
-                WFMAX = shita * 180 / 3.14159265358979
+                WFMAX = shita * 180 / Pi
             ElseIf SAD < 0.6 * MSD0 And SAD > 0.4 * MSD0 Then
                 ' For example, MODE = 0 and WF = 10 gives 10·1·2/0.7 ≈ 28.6. FWHM stays 90 if
                 ' no sample falls between 40% and 60% of the running peak.
@@ -510,11 +510,11 @@ L54:
         For IP = ISHI - 20 To ISHI + 20 Step 2
 
             WF = IP * Math.Abs(iMax) / 300
-            shita = WF * 3.14159265358979 / 180 '   shitaは　　MMAX 度 に設定する
+            shita = WF * Pi / 180 '   shitaは　　MMAX 度 に設定する
 
             Call FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
 
-            If MSD0 < SAD Then MSD0 = SAD : WFMAX = shita * 180 / 3.14159265358979
+            If MSD0 < SAD Then MSD0 = SAD : WFMAX = shita * 180 / Pi
 
         Next
 

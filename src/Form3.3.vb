@@ -619,14 +619,14 @@ Partial Friend Class Form3
 
             X = ith * System.Math.Abs(iMax) / 1200
             ' Degrees to radians.
-            shita = X * 3.14159265358979 / 180
+            shita = X * Pi / 180
             FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
 
             ' ffpmax starts at 0. The peak SAD and its angle in degrees are tracked only when
             ' MODE > 0.
             If MODE > 0 AndAlso ffpmax < SAD Then
                 ffpmax = SAD
-                WFMAX = shita * 180 / 3.14159265358979
+                WFMAX = shita * 180 / Pi
             End If
 
             eiyl = EF

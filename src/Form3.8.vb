@@ -144,7 +144,7 @@ Partial Friend Class Form3
 
         ' The help path is built from CurDir(), so it depends on the current working directory
         ' rather than on where the program lives.
-        Result = ShellExecute(hwnt, Nothing, CurDir() & "\NLhlp\gamen3.htm", Nothing, "\", 1) 'SW_SHOWNORMAL
+        Result = ShellExecute(hwnt, Nothing, CurDir() & "\NLhlp\gamen3.htm", Nothing, "\", SW_SHOWNORMAL)
     End Sub
 	
 	''' <summary>

@@ -166,7 +166,6 @@ err:
 	
 	
 	Private Sub TextBox2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
-		Dim file1 As String
 		Dim inputStr As String
 
 		Dim f() As String

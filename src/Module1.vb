@@ -21,7 +21,7 @@ Module Module1
     ' Options for the RemoveMenu function.
     Private Const MF_BYPOSITION As Integer = &H400
     ' Options for SetWindowLong.
-    Private Const MAXIMIXE_BUTTON As Integer = &HFFFEFFFF
+    Private Const MAXIMIZE_BUTTON As Integer = &HFFFEFFFF
 
     ''' <summary>
     ''' Each mask clears one window-style bit: &amp;HFFFEFFFF clears &amp;H10000 and &amp;HFFFDFFFF
@@ -62,7 +62,7 @@ Module Module1
                 windowStyle = getWindowLong(TargetForm.Handle.ToInt32(), GWL_STYLE)
                 ' Tell Windows you are removing a button.
                 If MenuToRemove = RemoveMenuEnum.rmMaximize Then
-                    windowStyle = windowStyle And MAXIMIXE_BUTTON
+                    windowStyle = windowStyle And MAXIMIZE_BUTTON
                 Else
                     windowStyle = windowStyle And MINIMIZE_BUTTON
                 End If
