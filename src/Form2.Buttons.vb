@@ -231,7 +231,7 @@ Partial Friend Class Form2
         ReDim KZ1(NB1, 1), Mar_giho_w(N * 2, 1), ato_moji(NB2, 1), B(N, 2, 1), KD(N - 1), AD(N - 1)
         ReDim H1(DMD), ko_moji_koshin(DMD), kairyou_ZL(DMD), iK(N)
         ReDim moji_bitti(N, 1), E(N, 1), bunpu_B_m2(N, 1)
-        '点群の色データ変換
+        '入力データを計算用に変換
         Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
         ' Speed of light in m/s.
         C = 2.99792458E+08
@@ -243,12 +243,12 @@ Partial Friend Class Form2
         KZREF = KZ
         ' For N = 5 this is 8.
         L = 2 * N - 2
-        '地層番号付け
+        '屈折率の候補を大きい順に並べる
         Call NR_junban(loss, N, AN, DMD, H1, K0, D, i3)
         ' Cleared before the passes. It is read only after each DoEvents below, so a stop takes
         ' effect between passes.
         stopflag = False
-        '折れ曲りのシミュレーション開始
+        '探索する区間の数
         If loss > 0 Then
             LLmax = i3
         Else
@@ -264,7 +264,7 @@ Partial Friend Class Form2
                 LLmax = PosN
             End If
         End If
-        '元の傾斜
+        '直前の解（初めはどの区間よりも大きい値）
         KPRE = AN(H1(1), 0) * K0 * 2
         ' Each pass uses LL and LL + 1 as positions in H1, so the range ends at
         ' LLmax - 1. When L3 > 0 the positions run upward from 1; otherwise they
@@ -274,12 +274,12 @@ Partial Friend Class Form2
         Else
             LL0 = LLmax - 1 : LL1 = 1 : direction = -1
         End If
-        '入れ替り開始
+        '区間ごとに解を探す
         For LL = LL0 To LL1 Step direction
             MODE = 0
             ' Zero takes this branch here but the Loss_ARI branch below, which tests < 0.
             If loss <= 0 Then
-                '流向きを決める（流量がプラスの時には東西入れ替って計算する）
+                '区間の中央より屈折率の大きい層に -1 を付ける
                 For i = 1 To N
                     ' Marks each layer against the mean of the pair. With values 2 and 4 the mean
                     ' is 3, so a layer at 5 gets -1 and one at 3 gets 1; equal to the mean counts
@@ -292,14 +292,13 @@ Partial Friend Class Form2
                 ' and it stays 0.
                 iiK = 0
                 For i = 2 To N - 1
-                    '界面のない地層はスキップ
                     If iK(i) > 0 Then iiK = iiK + iK(i)
                 Next i
             End If
             Call KZ_shoki1(LL, KZ0, AN, K0, H1)
-            If KZ0(LL, 0) < KZ0(LL, 1) Then Continue For '記号変換されていない地層はスキップ
+            If KZ0(LL, 0) < KZ0(LL, 1) Then Continue For '上端が下端より小さい区間はスキップ
             Call KZ_shoki2(loss, iiK, LL, KZ0, KZ1, NB1)
-            '地層数が少ない場合
+            '損失なし
             If loss < 0 Then
                 Call Loss_NASHI(N, DMD, AN, iK, iiK, KZREF, MODE, K0, AZ, KZ, AX, KX, AD, KD, E, EB, L3, NB1, KZ1, B, DT, D, KAi)
                 System.Windows.Forms.Application.DoEvents()
@@ -312,7 +311,7 @@ Partial Friend Class Form2
                     backcol = &H80000005 : forcol = &H80000008
                     Call hyouji_shusei(backcol, forcol) : Exit Sub
                 End If
-                '地層数が多い場合
+                '損失あり
             Else
                 Call Loss_ARI(N, DMD, L3, AN, iK, KZ1, NB1, NB2, K0, AZ, KZ, MODE, AX, KX, AD, KD, D, B, EB, E, KZREF, KPRE, DT, KAi)
                 System.Windows.Forms.Application.DoEvents()
@@ -332,16 +331,16 @@ Partial Friend Class Form2
         Form1.Visible = True
     End Sub
     Private Sub Command33_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Dim Mysyori_ari_nasi, Error_code As Integer
-        Dim Yousosuu, Sign As Short
+        Dim backcol, forcol As Integer
+        Dim loss, Sign As Short
         Sign = -1
         ' Sign * (-1) is always 1, so Text2 becomes " 1" whatever it held. This sets the value
         ' rather than negating it as the other handlers do.
-        Yousosuu = Sign * (-1)
-        Text2.Text = Str(Yousosuu)
+        loss = Sign * (-1)
+        Text2.Text = Str(loss)
         Label22.Text = " 無し "
-        Yousosuu = Val(Text3.Text)
-        Mysyori_ari_nasi = &H8000000F : Error_code = &H8000000F
+        loss = Val(Text3.Text)
+        backcol = &H8000000F : forcol = &H8000000F
     End Sub
     Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
         'Integer型は-2147483648～2147483647です。

@@ -3,7 +3,7 @@ Partial Friend Class Form3
 
     Public WithEvents Label1 As System.Windows.Forms.Label
 
-    '*****  IV-1-④-２ 図4-21  FY　FZ 計算                    *****
+    '*****  FY　FZ 計算                    *****
     Sub FUNC_FY_FZ(ByRef N As Short, ByRef X As Double, ByRef D As Double(), ByRef B As Double(,,), ByRef E As Double(,),
                    ByRef AN As Double(,), ByRef AZ As Double, ByRef KZ As Double, ByRef AX As Double(), ByRef KX As Double(),
                     ByRef FYR As Double, ByRef FYI As Double, ByRef ABSFY As Double, ByRef SHFY As Double,
@@ -142,7 +142,7 @@ L04:
 
     End Sub
 
-    '*****  IV-1-③ ２ 図4-20  Hasamiuchi1  複素数計算用   ********
+    '*****  Hasamiuchi  複素数計算用   ********
 
     Sub Hasamiuchi(ByRef N As Short, ByRef AN As Double(,), ByRef KAi As String, ByRef K0 As Double, ByRef KZ As Double,
                   ByRef L3 As Short, ByRef LL2 As Short, ByRef KZ1 As Double(,), ByRef iiK As Short, ByRef E As Double(,),
@@ -392,7 +392,7 @@ L50:
 
     End Sub
 
-    '*****  IV-1-④-２ ※ 図4-21  HMAX FY,FZ  計算              *****
+    '*****  HMAX FY,FZ  計算              *****
 
 
     Sub HMAX_FY_FZ(ByRef N As Short, ByRef D As Double(), ByRef B As Double(,,), ByRef E As Double(,),
@@ -464,7 +464,7 @@ L54:
 
     End Sub
 
-    '*****  IV-1-④-② 図4-68  HMAX_FYIFZI 精密計算 *****
+    '*****  HMAX_FFP 精密計算 *****
 
     Sub HMAX_FFP(ByRef N As Short, ByRef MODENAME As String, ByRef MODE As Short, ByRef AZ As Double, ByRef KZ As Double, ByRef AX As Double(),
                  ByRef KX As Double(), ByRef AD As Double(), ByRef KD As Double(), ByRef B As Double(,,),

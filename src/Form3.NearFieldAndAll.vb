@@ -23,16 +23,16 @@ Partial Friend Class Form3
         Dim DMD As Short
         Dim E(,) As Double
         Dim EB, EQNL, EQNR, EXH, EXHI, EXHR As Double
-        Dim fileno As String
-        Dim FX0, FYI, FYR, FZI, FZR, HEH, HFY, jmax, HFZ, HEH0 As Double
-        Dim sign1, ant2, IDV As Short
+        Dim fname As String
+        Dim FX0, FYI, FYR, FZI, FZR, HEH, HFY, HFYZ, HFZ, HEH0 As Double
+        Dim SSG, ant2, IDV As Short
         Dim iK() As Short
         Dim iMax As Double
-        Dim dg, irx As Short
+        Dim KSTEP, K As Short
         Dim K0 As Double
         Dim KD(), KX() As Double
         Dim KZ As Double
-        Dim L1, L2, L3, L4, L5, L6, loss, MODE, nnn As Short
+        Dim L1, L2, L3, L4, L5, L6, loss, MODE, KOSUU As Short
         Dim MODENAME As String = ""
         Dim ALH(40), ALF(40) As Double
         Dim N, NB1, NB2 As Short
@@ -45,13 +45,13 @@ Partial Friend Class Form3
         Dim wl, WLH, X As Double
         Dim X0, XC, XC0 As Single
         Dim XMAX As Double
-        Dim Xmin, YMIN, eiyl As Double
+        Dim Xmin, GENKAX, EFh As Double
         Dim Y0, YC, YC0 As Single
 
-        fileno = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
+        fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 
         'ファイルオープン
-        FileOpen(1, fileno, OpenMode.Input)
+        FileOpen(1, fname, OpenMode.Input)
 
         'データの呼込み
         get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
@@ -106,9 +106,9 @@ Partial Friend Class Form3
         '**********************************************
         X0 = 250
 
-        ' Maps X onto 400 pixels. irx from -800 to 1600 gives X from -|XMAX|/2 to |XMAX| when Xmin
+        ' Maps X onto 400 pixels. K from -800 to 1600 gives X from -|XMAX|/2 to |XMAX| when Xmin
         ' = 0, so with X0 = 250 the curve spans x = 50 to 650 for any nonzero XMAX.
-        YMIN = 400 / (System.Math.Abs(XMAX) - Xmin)
+        GENKAX = 400 / (System.Math.Abs(XMAX) - Xmin)
 
         Y0 = 265
 
@@ -117,7 +117,7 @@ Partial Friend Class Form3
         WAKU_NFP(obj, mypen, bai, L5, XMAX, Xmin, X0, Y0, N, D)
 
         'データ間隔を計算
-        dg = 1 + Int(99 * 10 ^ ((-IDV) / 5)) / bai
+        KSTEP = 1 + Int(99 * 10 ^ ((-IDV) / 5)) / bai
 
         MODE = Val(Text3.Text)
         HFY = Val(Text4.Text)
@@ -135,19 +135,19 @@ Partial Friend Class Form3
         ssb = 0
 
         ant2 = 0
-        sign1 = 1
-        nnn = 0   'サイドローブ数
+        SSG = 1
+        KOSUU = 0   'サイドローブ数
 
-        For irx = -800 To 1600 Step dg
+        For K = -800 To 1600 Step KSTEP
 
-            X = irx * (System.Math.Abs(XMAX) - Xmin) / 1600 + Xmin
+            X = K * (System.Math.Abs(XMAX) - Xmin) / 1600 + Xmin
             FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
             ' Divides by HEH before this sample can raise it, so the scale is the largest EXH seen
-            ' so far, seeded from Text6. With FX0 = 0, eiyl is never set and stays at its
+            ' so far, seeded from Text6. With FX0 = 0, EFh is never set and stays at its
             ' previous value.
             If FX0 < 0 Then
-                eiyl = EXH / HEH
+                EFh = EXH / HEH
             End If
 
             If ABSFY > HFY Then
@@ -162,23 +162,23 @@ Partial Friend Class Form3
                 HEH = EXH
             End If
 
-            If PHOTON > jmax Then
-                jmax = PHOTON
+            If PHOTON > HFYZ Then
+                HFYZ = PHOTON
             End If
 
             'サイドローブ数
-            If System.Math.Abs(sign1 + System.Math.Sign(FYR)) < 0.001 Then
-                nnn = nnn + 1
-                sign1 = sign1 * (-1)
+            If System.Math.Abs(SSG + System.Math.Sign(FYR)) < 0.001 Then
+                KOSUU = KOSUU + 1
+                SSG = SSG * (-1)
             End If
 
             If FX0 > 0 Then
-                eiyl = EXH / System.Math.Sqrt(FNX(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2 + FNY(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2) * FX0
+                EFh = EXH / System.Math.Sqrt(FNX(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2 + FNY(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2) * FX0
             End If
 
-            ' eiyl = 1 plots 250 pixels above the baseline. With Y0 = 265 that is y = 15.
-            YC = Y0 - Int(eiyl * 250)
-            XC = Int((X - Xmin) * YMIN) + X0
+            ' EFh = 1 plots 250 pixels above the baseline. With Y0 = 265 that is y = 15.
+            YC = Y0 - Int(EFh * 250)
+            XC = Int((X - Xmin) * GENKAX) + X0
 
             If Xmin = 0 Or X >= Xmin Then
                 ' XC0 and YC0 hold the previous point. They start at 0, so the first PLOT1
@@ -190,10 +190,10 @@ Partial Friend Class Form3
                 XC0 = XC
                 YC0 = YC
             End If
-        Next irx
+        Next K
 
         ' Keeps the larger of the stored and the new side-lobe count.
-        If MODE < nnn Then MODE = nnn
+        If MODE < KOSUU Then MODE = KOSUU
         Text3.Text = Str(MODE)
 
         Text4.Text = Str(HFY)
@@ -212,16 +212,16 @@ Partial Friend Class Form3
         Dim ABSFY, ABSFZ, AZ As Double
         Dim CF(,) As Double
         Dim DMD As Short
-        Dim EB, EF, EQNL, EQNR, EXH, EXHI, EXHR, FWHM, FX0, FYI, FYR, FZI, FZR, jmaxmaxmax As Double
+        Dim EB, EF, EQNL, EQNR, EXH, EXHI, EXHR, FWHM, FX0, FYI, FYR, FZI, FZR, HFYZ As Double
         Dim IDV As Short
         Dim iK() As Short
         Dim iMax, KZ As Double
         Dim L1, L2, L3, L4, L5, L6, loss As Short
-        Dim sbsb, ysbmin As Double
+        Dim FYRMIN, ysbmin As Double
         Dim MODE, N, NB1, NB2 As Short
         Dim PHOTON, PP2, SAD, ffpmax, SHEXH, SHFY, SHFZ, shiko0, shita, WFMAX, wl, WLH As Double
         Dim XC As Single
-        Dim XMAX, eiyl As Double
+        Dim XMAX, EFh As Double
         Dim YC As Single
         Dim sbs, ssb As Double
         Dim AD(), AL() As Double
@@ -236,12 +236,12 @@ Partial Friend Class Form3
         Dim nn() As Short
         Dim E(,), ETA(,) As Double
         Dim ms() As String
-        Dim fileno As String
+        Dim fname As String
         Dim ysb, HEH, HFY, HFZ, HEH0, HFY0, HFZ0 As Double
-        Dim sign1, ant2, dg, irx, ith As Short
+        Dim SSG, ant2, KSTEP, K, ith As Short
         Dim K0 As Double
         Dim KD(), KX() As Double
-        Dim nnn As Short
+        Dim KOSUU As Short
         Dim MODENAME As String = ""
         Dim ALH(40), ALF(40) As Double
         Dim NH(40, 1) As Double
@@ -252,13 +252,13 @@ Partial Friend Class Form3
         Dim kekanx, kekany As Single
         Dim X As Double
         Dim X0, XC0 As Single
-        Dim YMIN As Double
+        Dim GENKAX As Double
         Dim Y0, YC0 As Single
 
-        fileno = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
+        fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 
         'ファイルオープン
-        FileOpen(1, fileno, OpenMode.Input)
+        FileOpen(1, fname, OpenMode.Input)
 
         '****************************************
         'データの呼込み
@@ -306,7 +306,7 @@ Partial Friend Class Form3
 
         X0 = 250
 
-        YMIN = 400 / System.Math.Abs(XMAX)
+        GENKAX = 400 / System.Math.Abs(XMAX)
 
         Y0 = 290
 
@@ -345,7 +345,7 @@ Partial Friend Class Form3
         Me.Picture1.Refresh()
 
         'データ間隔を計算
-        dg = 1 + Int(99 * 10 ^ ((-IDV) / 5)) / bai
+        KSTEP = 1 + Int(99 * 10 ^ ((-IDV) / 5)) / bai
 
         ' Lets pending UI events run so stopflag can be set. Stopping here or at the later checks
         ' leaves partial plots and Text3 to Text6 unchanged, because they are written only after
@@ -370,18 +370,18 @@ Partial Friend Class Form3
         ssb = 0
 
         ant2 = 0
-        sign1 = 1
-        nnn = 0   'サイドローブ数
+        SSG = 1
+        KOSUU = 0   'サイドローブ数
 
         wakunnn = 0
 
-        For irx = -800 To 1600 Step dg
+        For K = -800 To 1600 Step KSTEP
 
-            X = irx * System.Math.Abs(XMAX) / 1600
+            X = K * System.Math.Abs(XMAX) / 1600
             FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
             If FX0 < 0 Then
-                eiyl = FYR / System.Math.Abs(HFY0)
+                EFh = FYR / System.Math.Abs(HFY0)
             End If
 
             If ABSFY > HFY Then
@@ -396,26 +396,26 @@ Partial Friend Class Form3
                 HEH = EXH
             End If
 
-            If PHOTON > jmaxmaxmax Then
-                jmaxmaxmax = PHOTON
+            If PHOTON > HFYZ Then
+                HFYZ = PHOTON
             End If
 
-            If FYR < sbsb Then
-                sbsb = FYR
+            If FYR < FYRMIN Then
+                FYRMIN = FYR
             End If
 
             'サイドローブ数
-            If System.Math.Abs(sign1 + System.Math.Sign(FYR)) < 0.001 Then
-                nnn = nnn + 1
-                sign1 = sign1 * (-1)
+            If System.Math.Abs(SSG + System.Math.Sign(FYR)) < 0.001 Then
+                KOSUU = KOSUU + 1
+                SSG = SSG * (-1)
             End If
 
             If FX0 > 0 Then
-                eiyl = ABSFY * FX0
+                EFh = ABSFY * FX0
             End If
 
-            YC = Y0 - Int(eiyl * 250)
-            XC = Int(X * YMIN) + X0
+            YC = Y0 - Int(EFh * 250)
+            XC = Int(X * GENKAX) + X0
 
             PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
@@ -424,10 +424,10 @@ Partial Friend Class Form3
             XC0 = XC
             YC0 = YC
 
-        Next irx
+        Next K
 
         ' MODE ends as the largest count from the three field loops and the stored value.
-        If MODE < nnn Then MODE = nnn
+        If MODE < KOSUU Then MODE = KOSUU
 
         ' Moves the second plot 700 pixels right, to x = 750 to 1350, on the same baseline.
         X0 = 950
@@ -451,20 +451,20 @@ Partial Friend Class Form3
         ssb = 0
 
         ant2 = 0
-        sign1 = 1
-        nnn = 0   'サイドローブ数
+        SSG = 1
+        KOSUU = 0   'サイドローブ数
 
         ysb = 0
         wakunnn = 0
 
-        For irx = -800 To 1600 Step dg
+        For K = -800 To 1600 Step KSTEP
 
-            X = irx * System.Math.Abs(XMAX) / 1600
+            X = K * System.Math.Abs(XMAX) / 1600
 
             FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
             If FX0 < 0 Then
-                eiyl = FZI / System.Math.Abs(HFZ0)
+                EFh = FZI / System.Math.Abs(HFZ0)
             End If
 
             If ABSFY > HFY Then
@@ -479,25 +479,25 @@ Partial Friend Class Form3
                 HEH = EXH
             End If
 
-            If PHOTON > jmaxmaxmax Then
-                jmaxmaxmax = PHOTON
+            If PHOTON > HFYZ Then
+                HFYZ = PHOTON
             End If
 
             If FZI < ysbmin Then
                 ysbmin = FZI
             End If
 
-            If System.Math.Abs(sign1 + System.Math.Sign(FYR)) < 0.001 Then
-                nnn = nnn + 1
-                sign1 = sign1 * (-1)
+            If System.Math.Abs(SSG + System.Math.Sign(FYR)) < 0.001 Then
+                KOSUU = KOSUU + 1
+                SSG = SSG * (-1)
             End If
 
             If FX0 > 0 Then
-                eiyl = FZI / AX(1) / E(1, 0) * FX0
+                EFh = FZI / AX(1) / E(1, 0) * FX0
             End If
 
-            YC = Y0 - Int(eiyl * 250)
-            XC = Int(X * YMIN) + X0
+            YC = Y0 - Int(EFh * 250)
+            XC = Int(X * GENKAX) + X0
 
             PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
@@ -506,9 +506,9 @@ Partial Friend Class Form3
             XC0 = XC
             YC0 = YC
 
-        Next irx
+        Next K
 
-        If MODE < nnn Then MODE = nnn
+        If MODE < KOSUU Then MODE = KOSUU
 
         ' The third plot returns to x = 50 to 650 with a lower baseline at 850.
         X0 = 250
@@ -532,20 +532,20 @@ Partial Friend Class Form3
         ssb = 0
 
         ant2 = 0
-        sign1 = 1
-        nnn = 0   'サイドローブ数
+        SSG = 1
+        KOSUU = 0   'サイドローブ数
 
         wakunnn = 0
 
-        For irx = -800 To 1600 Step dg
+        For K = -800 To 1600 Step KSTEP
 
-            X = irx * System.Math.Abs(XMAX) / 1600
+            X = K * System.Math.Abs(XMAX) / 1600
             FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
 
             If FX0 < 0 Then
                 ' HEH already includes the maxima from the two earlier loops, since every loop
                 ' updates it.
-                eiyl = EXH / HEH
+                EFh = EXH / HEH
             End If
 
             If ABSFY > HFY Then
@@ -560,21 +560,21 @@ Partial Friend Class Form3
                 HEH = EXH
             End If
 
-            If PHOTON > jmaxmaxmax Then
-                jmaxmaxmax = PHOTON
+            If PHOTON > HFYZ Then
+                HFYZ = PHOTON
             End If
 
-            If System.Math.Abs(sign1 + System.Math.Sign(FYR)) < 0.001 Then
-                nnn = nnn + 1
-                sign1 = sign1 * (-1)
+            If System.Math.Abs(SSG + System.Math.Sign(FYR)) < 0.001 Then
+                KOSUU = KOSUU + 1
+                SSG = SSG * (-1)
             End If
 
             If FX0 > 0 Then
-                eiyl = EXH / System.Math.Sqrt(FNX(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2 + FNY(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2) * FX0
+                EFh = EXH / System.Math.Sqrt(FNX(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2 + FNY(-KZ, AZ, E(1, 0), E(1, 1)) ^ 2) * FX0
             End If
 
-            YC = Y0 - Int(eiyl * 250)
-            XC = Int(X * YMIN) + X0
+            YC = Y0 - Int(EFh * 250)
+            XC = Int(X * GENKAX) + X0
 
             PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
@@ -583,9 +583,9 @@ Partial Friend Class Form3
             XC0 = XC
             YC0 = YC
 
-        Next irx
+        Next K
 
-        If MODE < nnn Then MODE = nnn
+        If MODE < KOSUU Then MODE = KOSUU
 
         Text3.Text = Str(MODE)
 
@@ -609,13 +609,13 @@ Partial Friend Class Form3
 
         ' Pixels per degree. f = 30 gives 10, so angles -30 to 30 span x = 750 to 1350. When |f| >
         ' 300, Int gives 0 and every point lands at x = 1050.
-        YMIN = Int(300 / System.Math.Abs(iMax))
+        GENKAX = Int(300 / System.Math.Abs(iMax))
 
         mypen.Color = Color.Black
         WAKU_FFP(obj, mypen, bai, iMax, X0, Y0)
 
         wakunnn = 0
-        For ith = -1200 To 1200 Step dg
+        For ith = -1200 To 1200 Step KSTEP
 
             X = ith * System.Math.Abs(iMax) / 1200
             ' Degrees to radians.
@@ -629,16 +629,16 @@ Partial Friend Class Form3
                 WFMAX = shita * 180 / Pi
             End If
 
-            eiyl = EF
+            EFh = EF
 
-            ' Samples with |eiyl| > 10 are not drawn, but XC and YC still hold the last
+            ' Samples with |EFh| > 10 are not drawn, but XC and YC still hold the last
             ' drawn point, so the next drawn segment starts from that point and bridges the gap.
-            If System.Math.Abs(eiyl) > 10 Then
+            If System.Math.Abs(EFh) > 10 Then
 
             Else
 
-                YC = Y0 - Int(eiyl * 250)
-                XC = Int(X * YMIN) + X0
+                YC = Y0 - Int(EFh * 250)
+                XC = Int(X * GENKAX) + X0
 
                 PLOT1(obj, mypen, bai, L2, XC0, YC0, XC, YC, col)
 
@@ -659,7 +659,7 @@ Partial Friend Class Form3
 
         ' Stops before dividing by a zero PP2, so the energy label is not drawn.
         If PP2 = 0 Then Exit Sub
-        jj0 = jmaxmaxmax / PP2
+        jj0 = HFYZ / PP2
 
         ' The factor 1000 matches the mJ unit in the label. jj0 = 0.0125 prints "12.5".
         obj.DrawString("光子max=" + VB6.Format(jj0 * 1000, "##0.0") + "[mJ/m3]", myFont1, myBrush, 300 * bai, 0 * bai)

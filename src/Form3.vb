@@ -77,20 +77,20 @@ Partial Friend Class Form3
         Dim D() As Double, DH() As Double
         Dim DMD As Short, DT As String, E(,) As Double
         Dim EB As Double, EQNL As Double, EQNR As Double, EXH As Double, EXHI As Double, EXHR As Double
-        Dim AOSS As String, FILE0 As String
+        Dim fname As String, FILE0 As String
         Dim FX0 As Double, FYI As Double, FYR As Double, FZI As Double, FZR As Double
-        Dim HEH As Double, HFY As Double, Y4MAX As Double, HFZ As Double, j1 As Double
-        Dim iyn As Short, ii As Short, IDV As Short, iK() As Short
-        Dim iMax As Double, nf As Short, c1 As Short, K0 As Double
+        Dim HEH As Double, HFY As Double, HFYZ As Double, HFZ As Double, HFY0 As Double
+        Dim SSG As Short, ii As Short, IDV As Short, iK() As Short
+        Dim iMax As Double, KSTEP As Short, K As Short, K0 As Double
         Dim KD() As Double, KX() As Double, KZ As Double
         Dim L1 As Short, L2 As Short, L3 As Short, L4 As Short, L5 As Short, L6 As Short, loss As Short
-        Dim EYMAX As Double, MODE As Short, c6 As Short
+        Dim FYRMIN As Double, MODE As Short, KOSUU As Short
         Dim MODENAME As String = ""
-        Dim bu As Double, PHOTON As Double, PP2 As Double, SHEXH As Double, SHFY As Double, SHFZ As Double
+        Dim MaxYRK As Double, PHOTON As Double, PP2 As Double, SHEXH As Double, SHFY As Double, SHFZ As Double
         Dim l_tx As Single, L_ty1 As Single
         Dim WL As Double, WLH As Double, X As Double
         Dim X0 As Single, XC As Single, XC0 As Single
-        Dim XMAX As Double, Xmin As Double, EYS As Double, X1 As Double
+        Dim XMAX As Double, Xmin As Double, GENKAX As Double, EFh As Double
         Dim Y0 As Single, YC As Single, YC0 As Single
         Dim NH(,) As Double
 
@@ -104,13 +104,13 @@ Partial Friend Class Form3
 
         FILE0 = ""
         DT = ""
-        AOSS = ""
+        fname = ""
 
 
         ' get_kekka runs while file number 1 is open. The file is closed before any other FileOpen
         ' can reuse that number.
-        AOSS = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
-        FileOpen(1, AOSS, OpenMode.Input)
+        fname = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
+        FileOpen(1, fname, OpenMode.Input)
         Call get_kekka(Comment, loss, L1, L2, L3, L4, L5, L6, N, IDV, NB1, NB2, WLH, XMAX, FX0, iMax, MODENAME, ALH, ALF, NH, DH, iK, CF, KZ, AZ, MODE, DMD, DT, FILE0, PP2)
         FileClose(1)
 
@@ -146,24 +146,24 @@ Partial Friend Class Form3
         X0 = 250
         ' This gives 400 pixels across |XMAX| - Xmin. Xmin is zero here, so XMAX = 8 gives 50 pixels
         ' per unit.
-        EYS = 400 / (Math.Abs(XMAX) - Xmin)
+        GENKAX = 400 / (Math.Abs(XMAX) - Xmin)
 
         Y0 = 265
         Call WAKU_NFP_moji(obj, myBrush, myFont1, bai, XMAX, Xmin)
 
         Call WAKU_Ey(obj, mypen, bai, L5, XMAX, Xmin, X0, Y0, N, D)
 
-        ' This is the sampling step in c1 and is never below 1. Int acts before the division by
+        ' This is the sampling step in K and is never below 1. Int acts before the division by
         ' bai. With bai = 1: IDV = 0 gives 100, IDV = 5 gives 1 + Int(9.9) = 10, and IDV = 10
         ' gives 1.
-        nf = CShort(1 + Int(99 * 10 ^ (-IDV / 5)) / bai)
+        KSTEP = CShort(1 + Int(99 * 10 ^ (-IDV / 5)) / bai)
         MODE = Val(Text3.Text)
 
 
         HFY = Val(Text4.Text)
         HFZ = Val(Text5.Text)
         HEH = Val(Text6.Text)
-        j1 = HFY
+        HFY0 = HFY
         XC0 = 0
         YC0 = 0
         l_tx = 0
@@ -171,16 +171,16 @@ Partial Friend Class Form3
         col = 9
         WX1 = 0 : WX2 = 0
         ii = 0
-        iyn = 1
-        c6 = 0
-        For c1 = -800 To 1600 Step nf
-            ' c1 runs from -800 to 1600, so X spans -0.5 to 1 times |XMAX| above Xmin. For XMAX =
+        SSG = 1
+        KOSUU = 0
+        For K = -800 To 1600 Step KSTEP
+            ' K runs from -800 to 1600, so X spans -0.5 to 1 times |XMAX| above Xmin. For XMAX =
             ' 8 and Xmin = 0, X goes from -4 to 8.
-            X = CDbl(c1) * (Math.Abs(XMAX) - Xmin) / (1600) + Xmin
+            X = CDbl(K) * (Math.Abs(XMAX) - Xmin) / (1600) + Xmin
             Call FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
-            ' When FX0 is zero neither branch runs, so X1 keeps its last value (initially 0).
+            ' When FX0 is zero neither branch runs, so EFh keeps its last value (initially 0).
             If FX0 < 0 Then
-                X1 = FYR / Math.Abs(j1)
+                EFh = FYR / Math.Abs(HFY0)
             End If
             ' These maxima are seeded from the text boxes and written back afterwards, so they
             ' only grow across runs.
@@ -193,25 +193,25 @@ Partial Friend Class Form3
             If EXH > HEH Then
                 HEH = EXH
             End If
-            If PHOTON > Y4MAX Then
-                Y4MAX = PHOTON
+            If PHOTON > HFYZ Then
+                HFYZ = PHOTON
             End If
-            If FYR < EYMAX Then
-                EYMAX = FYR
+            If FYR < FYRMIN Then
+                FYRMIN = FYR
             End If
             '##90.01.01 追加S
-            If Math.Abs(iyn + System.Math.Sign(FYR)) < 0.001 Then
-                c6 = c6 + 1
-                iyn = iyn * -1
+            If Math.Abs(SSG + System.Math.Sign(FYR)) < 0.001 Then
+                KOSUU = KOSUU + 1
+                SSG = SSG * -1
             End If
             '##S
             If FX0 > 0 Then
-                X1 = ABSFY * FX0
+                EFh = ABSFY * FX0
             End If
             ' The vertical pixel uses a baseline of 265 and 250 pixels per unit, and positive
-            ' values go up. X1 = 1 gives 15.
-            YC = Y0 - Int(X1 * 250)
-            XC = Int((X - Xmin) * EYS) + X0
+            ' values go up. EFh = 1 gives 15.
+            YC = Y0 - Int(EFh * 250)
+            XC = Int((X - Xmin) * GENKAX) + X0
             ' With Xmin at zero every sample is plotted. XC0 and YC0 carry the previous pixel into the
             ' next PLOT1 call and start at 0.
             If Xmin = 0 Or X >= Xmin Then
@@ -221,17 +221,17 @@ Partial Friend Class Form3
                 YC0 = YC
             End If
 
-        Next c1
-        If MODE < c6 Then MODE = c6
+        Next K
+        If MODE < KOSUU Then MODE = KOSUU
         Text3.Text = Str(MODE)
         Text4.Text = Str(HFY)
         Text5.Text = Str(HFZ)
         Text6.Text = Str(HEH)
         ' When PP2 is zero the photon line is skipped, which avoids a division by zero.
         If PP2 = 0 Then Exit Sub
-        bu = Y4MAX / PP2
-        ' bu is multiplied by 1000 for the mJ/m3 label.
-        obj.DrawString("光子max=" & VB6.Format(bu * 1000, "##0.0") & "[mJ/m3]", myFont1, myBrush, 460 * bai, 20 * bai)
+        MaxYRK = HFYZ / PP2
+        ' MaxYRK is multiplied by 1000 for the mJ/m3 label.
+        obj.DrawString("光子max=" & VB6.Format(MaxYRK * 1000, "##0.0") & "[mJ/m3]", myFont1, myBrush, 460 * bai, 20 * bai)
         Picture1.Refresh()
     End Sub
 	

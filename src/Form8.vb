@@ -106,9 +106,9 @@ err:
 		Dim file1 As String
 		Dim buf As String
 		
-		Dim Commnnt As String
+		Dim Comment As String
 		
-		Commnnt = ""
+		Comment = ""
 		
 		On Error GoTo err
 		' Items.Clear also fires this handler with no selection.
@@ -116,8 +116,8 @@ err:
 		buf = TextBox2.Text & "\" & ListBox1.SelectedItem
 		FileOpen(1, buf, OpenMode.Input)
 		' Only the first field of the file is read as the comment.
-		Input(1, Commnnt)
-		TextBox1.Text = Commnnt
+		Input(1, Comment)
+		TextBox1.Text = Comment
 		FileClose(1)
 		Exit Sub
 err: 
