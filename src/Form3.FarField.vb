@@ -109,7 +109,7 @@ Partial Friend Class Form3
         Call data_conv(loss, L1, L4, N, WL, WLH, XMAX, MODENAME, AL, ALH, ALF, AN, NH, D, DH, E, EQNL, EQNR, EB)
         ' WL is in metres, since it is shown ×1e6 as μm. WL=1.55e-6 gives K0≈4.054e6 per metre.
         ' This must follow data_conv, which sets WL.
-        K0 = CDbl(2 * System.Math.PI / WL)
+        K0 = 2 * System.Math.PI / WL
         '初期複素屈折率
         Call Kari_keisuu(N, AN, K0, AX, KX, AZ, KZ)
         Call AX_KX2AD_KD(N, AX, KX, AD, KD, D)
@@ -159,7 +159,7 @@ Partial Friend Class Form3
 		For I = -1200 To 1200 Step DK
 			'角度
 			WF = I * Abs(iMax) / 1200
-            shita = CDbl(WF * System.Math.PI / 180)
+            shita = WF * System.Math.PI / 180
 			Call FUNC_FFP(N, MODENAME, AZ, KZ, AX, KX, AD, KD, B, E, ETA, EQNL, EQNR, shita, K0, D, shiko0, SAD, EF)
 			If MODE > 0 Then
 				' SS starts at 0 and keeps the peak SAD and its angle across the sweep.
@@ -270,8 +270,8 @@ XYYY:
                 For I = 1 To N
                     ' ETA = 1/(E·(KZ-jAZ)), using only the real part E(I,0). If MODENAME is
                     ' neither "TE" nor "TM", ETA keeps its incoming values.
-                    ETA(I, 0) = CDbl(KZ / (E(I, 0) * (KZ ^ 2 + AZ ^ 2)))
-                    ETA(I, 1) = CDbl(AZ / (E(I, 0) * (KZ ^ 2 + AZ ^ 2)))
+                    ETA(I, 0) = KZ / (E(I, 0) * (KZ ^ 2 + AZ ^ 2))
+                    ETA(I, 1) = AZ / (E(I, 0) * (KZ ^ 2 + AZ ^ 2))
                 Next I
             End If
             If MODENAME = "TM" Then
@@ -319,14 +319,14 @@ XYYY:
 
                 '接続損失計算
                 If DRTE < 0 Then
-                    REQ = CDbl((1 - EQNL) / (1 + EQNL))
+                    REQ = (1 - EQNL) / (1 + EQNL)
                 End If
                 If DRTE >= 0 Then
-                    REQ = CDbl((1 - EQNR) / (1 + EQNR))
+                    REQ = (1 - EQNR) / (1 + EQNR)
                 End If
                 ' This is the squared magnitude of a complex sum, so it is never negative. With
                 ' EQNL=0.5, REQ=(1-0.5)/(1+0.5)=1/3. EQN=-1 would divide by zero.
-                shiko0 = CDbl((SYX * (1 + REQ) + SSX * (1 - REQ)) ^ 2 + (SYT * (1 + REQ) + SST * (1 - REQ)) ^ 2)
+                shiko0 = (SYX * (1 + REQ) + SSX * (1 - REQ)) ^ 2 + (SYT * (1 + REQ) + SST * (1 - REQ)) ^ 2
             End If
 
         End If

@@ -176,7 +176,7 @@ Partial Friend Class Form3
         For K = -800 To 1600 Step KSTEP
             ' K runs from -800 to 1600, so X spans -0.5 to 1 times |XMAX| above Xmin. For XMAX =
             ' 8 and Xmin = 0, X goes from -4 to 8.
-            X = CDbl(K) * (Math.Abs(XMAX) - Xmin) / (1600) + Xmin
+            X = K * (Math.Abs(XMAX) - Xmin) / (1600) + Xmin
             Call FUNC_FY_FZ(N, X, D, B, E, AN, AZ, KZ, AX, KX, FYR, FYI, ABSFY, SHFY, FZR, FZI, ABSFZ, SHFZ, EXHR, EXHI, EXH, SHEXH, PHOTON, MODENAME)
             ' When FX0 is zero neither branch runs, so EFh keeps its last value (initially 0).
             If FX0 < 0 Then
