@@ -95,15 +95,12 @@ Event_hdr:
 		' form give x = 759. Size is left unchanged because of BoundsSpecified.Location.
 		Me.SetBounds(VB6.TwipsToPixelsX((VB6.PixelsToTwipsX(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width) - VB6.PixelsToTwipsX(Me.Width)) / 2), VB6.TwipsToPixelsY((VB6.PixelsToTwipsY(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height) - VB6.PixelsToTwipsY(Me.Height)) / 2), 0, 0, System.Windows.Forms.BoundsSpecified.Location)
 		endflag = False
-		Dim Folder As New System.Windows.Forms.FolderBrowserDialog
 		Dim S As String
 		Dim File() As String
 		Dim Cnt As Integer
 		'初期値のパス
 		S = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Education"
 		Me.TextBox2.Text = S
-		'ダイアログの終了
-		Folder.Dispose()
 		'パスが選択されたとき
 		If S <> "" And IO.Directory.Exists(S) Then
 			'選択フォルダの保存内容を表示
@@ -225,15 +222,12 @@ Event_hdr:
 		VBRemoveMenu(Me, RemoveMenuEnum.rmMaximize)
 		Me.SetBounds(VB6.TwipsToPixelsX((VB6.PixelsToTwipsX(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width) - VB6.PixelsToTwipsX(Me.Width)) / 2), VB6.TwipsToPixelsY((VB6.PixelsToTwipsY(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height) - VB6.PixelsToTwipsY(Me.Height)) / 2), 0, 0, System.Windows.Forms.BoundsSpecified.Location)
 		endflag = False
-		Dim Folder As New System.Windows.Forms.FolderBrowserDialog
 		Dim S As String
 		Dim File() As String
 		Dim Cnt As Integer
 		'初期値のパス
 		S = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\Education"
 		Me.TextBox2.Text = S
-		'ダイアログの終了
-		Folder.Dispose()
 		'パスが選択されたとき
 		If S <> "" And IO.Directory.Exists(S) Then
 			'選択フォルダの保存内容を表示

@@ -67,7 +67,6 @@ err:
 		
 		endflag = False
 		
-        Dim dlg As New FolderBrowserDialog
 		Dim file1 As String
 		
 		Dim f() As String
@@ -75,7 +74,6 @@ err:
 		
 		file1 = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education"
 		TextBox2.Text = file1
-		dlg.Dispose()
 		
 		If file1 = "" Or Not System.IO.Directory.Exists(file1) Then Exit Sub
 		f = System.IO.Directory.GetFiles(file1, "*")
