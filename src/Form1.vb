@@ -52,8 +52,8 @@ Friend Class Form1
 		Ei = ""
 		endflag = False
 		NLfile = Me.TextBox2.Text & "\" & (Me.ListBox1.SelectedItem)
-		Di = Me.TextBox2.Text & "\" & "NL5.tmp"
-		' FileCopy overwrites NL5.tmp in the same folder. Any failure here, including no
+		Di = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
+		' FileCopy overwrites NL5.tmp in the data folder. Any failure here, including no
 		' selection, jumps to the "file not found" message.
 		FileCopy(NLfile, Di)
 		FileOpen(1, NLfile, OpenMode.Input)
@@ -167,7 +167,7 @@ Event_hdr:
 		Ei = ""
 		endflag = False
 		NLfile = Me.TextBox2.Text & "\" & (Me.ListBox1.SelectedItem)
-		Di = Me.TextBox2.Text & "\" & "NL5.tmp"
+		Di = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 		FileCopy(NLfile, Di)
 		FileOpen(1, NLfile, OpenMode.Input)
 		Input(1, Di_t(1))

@@ -20,8 +20,8 @@ Partial Friend Class Form8
 		' typ<0 Fly+Read
 		
 		buf = TextBox2.Text & "\" & ListBox1.SelectedItem
-		file1 = TextBox2.Text & "\NL5.tmp"
-		' The chosen file is first copied to NL5.tmp in the same folder, then read only for its
+		file1 = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
+		' The chosen file is first copied to NL5.tmp in the data folder, then read only for its
 		' type field.
 		FileCopy(buf, file1)
 		    endflag = False
@@ -138,7 +138,7 @@ err:
 		' typ = 1 Fly
 		' typ<0 Fly+Read
         buf = TextBox2.Text & "\" & ListBox1.SelectedItem
-		file1 = TextBox2.Text & "\NL5.tmp"
+		file1 = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Education\NL5.tmp"
 		FileCopy(buf, file1)
 	  endflag = False
 		FileOpen(1, buf, OpenMode.Input)

@@ -38,6 +38,9 @@ Public Class ChooserTests
 
     <Fact>
     Public Sub ReadingAChosenResultOpensItOnTheResultsScreen()
+        ' A second result, for a folder other than the data folder.
+        Calculate(" .6")
+        Dim otherResult() As Byte = File.ReadAllBytes(Path.Combine(Education, "NL5.tmp")), otherConstants As String = My.Forms.Form3.Text1.Text
         Calculate()
         File.Move(Path.Combine(Education, "NL5.tmp"), Path.Combine(Education, "r.NL5"))
         Dim f3 As Form3 = My.Forms.Form3
@@ -49,6 +52,16 @@ Public Class ChooserTests
         Assert.Equal(File.ReadAllText(Path.Combine(Education, "r.NL5")), File.ReadAllText(Path.Combine(Education, "NL5.tmp")))
         Assert.True(My.Forms.Form3.Visible)
         Assert.NotSame(f3, My.Forms.Form3)
+        ' A result in another folder, listed after Enter in the folder box, opens with its own constants.
+        Directory.CreateDirectory(Path.Combine(Education, "other"))
+        File.WriteAllBytes(Path.Combine(Education, "other", "o.NL5"), otherResult)
+        My.Forms.Form3.NlayRead.PerformClick()
+        f = My.Forms.Form8
+        f.TextBox2.Text = Path.Combine(Education, "other")
+        Raise(f, "TextBox2_KeyPress", New KeyPressEventArgs(ChrW(13)))
+        f.ListBox1.SelectedItem = "o.NL5"
+        Raise(f, "Command2_Click")
+        Assert.Equal(otherConstants, My.Forms.Form3.Text1.Text)
         CloseAll()
     End Sub
 

@@ -47,6 +47,9 @@ Public Class LauncherTests
 
     <Fact>
     Public Sub ReadingAChosenResultCopiesItAndOpensTheResults()
+        ' A second result, for a folder other than the data folder.
+        Calculate(" .6")
+        Dim otherResult() As Byte = File.ReadAllBytes(Path.Combine(Education, "NL5.tmp")), otherConstants As String = My.Forms.Form3.Text1.Text
         Calculate()
         File.Move(Path.Combine(Education, "NL5.tmp"), Path.Combine(Education, "r.NL5"))
         CloseAll()
@@ -57,6 +60,17 @@ Public Class LauncherTests
         Assert.Equal(File.ReadAllText(Path.Combine(Education, "r.NL5")), File.ReadAllText(Path.Combine(Education, "NL5.tmp")))
         Assert.True(My.Forms.Form3.Visible)
         Assert.Contains("等価屈折率=3.350", My.Forms.Form3.Text1.Text)
+        ' A result in another folder, listed after Enter in the folder box, opens with its own constants.
+        Directory.CreateDirectory(Path.Combine(Education, "other"))
+        File.WriteAllBytes(Path.Combine(Education, "other", "o.NL5"), otherResult)
+        CloseAll()
+        f = My.Forms.Form1
+        Raise(f, "Form1_VisibleChanged")
+        f.TextBox2.Text = Path.Combine(Education, "other")
+        Raise(f, "TextBox2_KeyPress", New KeyPressEventArgs(ChrW(13)))
+        f.ListBox1.SelectedItem = "o.NL5"
+        Raise(f, "Command2_Click")
+        Assert.Equal(otherConstants, My.Forms.Form3.Text1.Text)
         CloseAll()
     End Sub
 
